@@ -1,0 +1,52 @@
+Partial Class Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LOR_value As Label
+    Friend WithEvents grp_ZonalLumensSummaryTable2 As GroupBox
+    Friend WithEvents DataGridViewTextBoxColumn5 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As DataGridViewTextBoxColumn
+    Friend WithEvents rBtn_VerticalSymmetryType3 As System.Windows.Forms.RadioButton
+    Friend WithEvents BallastLampFactor_Value As System.Windows.Forms.Label
+    Friend WithEvents CandellaMultiplierValue As System.Windows.Forms.Label
+    Friend WithEvents Save_MenuItem As ToolStripMenuItem
+    Friend WithEvents SaveAs_MenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents Properties_MenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents tsmi_View As ToolStripMenuItem
+    Friend WithEvents SaveAll_MenuItem As ToolStripMenuItem
+    Friend WithEvents tsmi_Outdoor_BUG As ToolStripMenuItem
+    Friend WithEvents tsmi_Outdoor_CU As ToolStripMenuItem
+    Friend WithEvents tsmi_zonalLumenCalculator As ToolStripMenuItem
+    Friend WithEvents tsmi_coneLumenCalculator As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents tsb_saveAs As ToolStripButton
+    Friend WithEvents tsb_intDistr_table As ToolStripButton
+    Friend WithEvents lbl_AppTitle As Label
+    Friend WithEvents tsmi_Indoor_AnglesAndLumens As ToolStripMenuItem
+    Friend WithEvents tsmi_Indoor_PolarDiagram As ToolStripMenuItem
+    Friend WithEvents tsmi_Outdoor_PolarDiagram As ToolStripMenuItem
+    Friend WithEvents tsmi_Flood_AnglesAndLumens As ToolStripMenuItem
+    Friend WithEvents tsmi_Flood_PolarDiagram As ToolStripMenuItem
+    Friend WithEvents tsmi_GeneralTable As ToolStripMenuItem
+    Friend WithEvents tsmi_KeywordsTable As ToolStripMenuItem
+    Friend WithEvents tsmi_Tilt As ToolStripMenuItem
+    Friend WithEvents tsmi_Dimensions As ToolStripMenuItem
+    Friend WithEvents tsmi_Symmetry As ToolStripMenuItem
+    Friend WithEvents tsmi_AVG_IntDistr As ToolStripMenuItem
+    Friend WithEvents tsmi_ZonalLumensTable As ToolStripMenuItem
+    Friend WithEvents tsmi_PolarDiagram As ToolStripMenuItem
+    Friend WithEvents KeywordsName As DataGridViewTextBoxColumn
+    Friend WithEvents KeywordsValue As DataGridViewTextBoxColumn
+    Friend WithEvents ZonalLumensSummaryDataTable2 As DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn8 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As DataGridViewTextBoxColumn
+    Public WithEvents InformationLabel As Label
+    Friend WithEvents minimizePanel As Panel
+    Friend WithEvents maximazePanel As Panel
+    Friend WithEvents closePanel As Panel
+    Friend WithEvents pnl_AppIcon As Panel
+    Friend WithEvents grp_AutoCorrInfoBox As GroupBox
+End Class

@@ -1,0 +1,63 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+
+''' <summary>
+''' Groups small drawing and screen helpers. Draws turns a circle's centre and radius into the
+''' bounding rectangle that GDI+ ellipse calls take. Helpers compares the desktop resolution
+''' reported by GetDeviceCaps with the primary screen bounds to get display scale factors.
+''' </summary>
+Friend Class DefaultFunctions
+
+    Public Class Calculations
+
+    End Class
+
+    Public Class Draws
+
+        ''' <summary>
+        ''' The rectangle reaches radius past center on every side, so center (10, 10) with radius 5
+        ''' gives Rectangle(5, 5, 10, 10).
+        ''' </summary>
+        Public Shared Function DrawCircle(ByRef center As Point, radius As Integer)
+            Dim rect = New Rectangle(center.X - radius, center.Y - radius, radius * 2, radius * 2)
+            Return rect
+        End Function
+
+
+    End Class
+
+    Public Class Helpers
+
+        ''' <summary>
+        ''' Reads a capability of a device context; the two constants below are the index values
+        ''' passed to it.
+        ''' </summary>
+        Private Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hdc As IntPtr, ByVal nIndex As Integer) As Integer
+        Private Const DESKTOPVERTRES = 117
+        Private Const DESKTOPHORZRES = 118
+
+        ''' <summary>
+        ''' Determine current screen scale factors
+        ''' </summary>
+        Public Shared Function getScaleX() As Single
+            Dim g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
+            Dim desktop As IntPtr = g.GetHdc
+            Dim logicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))
+            ' Ratio of the DESKTOPHORZRES width to the width Screen reports, rounded to two
+            ' decimals: 1920 over 1536 gives 1.25.
+            Dim ScaleX As Single = Math.Round(logicalScreenSize.Width / Screen.PrimaryScreen.Bounds.Width, 2)
+            Return ScaleX
+        End Function
+
+        Public Shared Function getScaleY() As Single
+            Dim g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
+            Dim desktop As IntPtr = g.GetHdc
+            Dim logicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))
+            ' Same ratio using the heights instead, e.g. 1080 over 864 gives 1.25.
+            Dim ScaleY As Single = Math.Round(logicalScreenSize.Height / Screen.PrimaryScreen.Bounds.Height, 2)
+            Return ScaleY
+        End Function
+
+    End Class
+
+End Class
