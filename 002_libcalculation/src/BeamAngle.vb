@@ -1,5 +1,5 @@
 Imports System.Linq
-Imports CoreFunctions
+Imports libcalculation.CoreFunctions
 Imports libcalculation.LineFitting
 ''' <summary>
 ''' Keeps one original intensity distribution in shared fields, and the nested Centroid, Axis and

@@ -1,4 +1,4 @@
-Imports DefaultFunctions
+Imports libvisualization.DefaultFunctions.Helpers
 Imports MapFunctions
 Imports System.IO
 Imports System.Drawing
@@ -6,7 +6,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 Imports System.Windows.Forms
 ''' <summary>
-''' Holds the shared DrawCircle helper and two nested diagram builders. Class b draws a fixed-layout
+''' Holds the shared DrawCircle helper and two nested diagram builders. Class PolarDiagram draws a fixed-layout
 ''' diagram of the C0, C90, C180 and C270 planes, with intensities scaled by its own maximum.
 ''' AdvancedPolarDiagram draws a square-framed, colour- and font-configurable diagram scaled by
 ''' MBCP, either for those four planes or for one chosen pair of rows.
@@ -25,7 +25,7 @@ Public Class PolarDiagram
     End Function
 
     '####################################################################################################
-    Public Class b
+    Public Class PolarDiagram
         Implements IDisposable
         ''' <summary>
         ''' Set by the first Dispose(Boolean) call so that later calls do nothing. The fields are
@@ -1105,7 +1105,7 @@ Public Class PolarDiagram
 
             For MajorPlane = 0 To O_IntDistr.GetUpperBound(0)
                 For MinorPlane = 0 To O_IntDistr.GetUpperBound(1)
-                    ' Unlike class b, there is no division here. MBCP and CandelaMultiplier are
+                    ' Unlike class PolarDiagram, there is no division here. MBCP and CandelaMultiplier are
                     ' applied later, in the drawing and labelling code.
                     IntDistr(MajorPlane, MinorPlane) = O_IntDistr(MajorPlane, MinorPlane)
                 Next
@@ -1340,7 +1340,7 @@ Public Class PolarDiagram
         End Sub
 
         ''' <summary>
-        ''' Draws the four main planes with the same gamma-to-screen mapping as class b, but with
+        ''' Draws the four main planes with the same gamma-to-screen mapping as class PolarDiagram, but with
         ''' the radius set to intensity / MBCP × bigRadius. An intensity equal to MBCP therefore
         ''' reaches 1125 px at Magnification 1. C0/C180 use one pen and C90/C270 a dashed one,
         ''' matching the legend keys in drawInformations.

@@ -156,7 +156,7 @@ Public Class Visualization
         ''' A PolarDiagram created together with this creator. Only its pbx_PolarDiagram member is
         ''' touched, being disposed at the start of CreatePolarDiagramType1_Paint.
         ''' </summary>
-        Dim PolarDiagramForm As New PolarDiagram
+        Dim PolarDiagramForm As New libevaluation.PolarDiagram
 
         ''' <summary>
         ''' Fixed layout size read by every drawing method of this class. All hard-coded label

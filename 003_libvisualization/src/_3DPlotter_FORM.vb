@@ -856,7 +856,7 @@ Public Class _3DPlotter_FORM
 
         ' Blending lets the transparent parts of the label texture show the scene behind them.
         GL.Enable(EnableCap.Blend)
-        GL.BlendFunc(BlendingFactor.SrcAlpha, BlendingFactor.OneMinusSrcAlpha)
+        GL.BlendFunc(BlendingFactorSrc.SrcAlpha, BlendingFactorDest.OneMinusSrcAlpha)
 
         GL.Disable(EnableCap.Lighting)
         GL.ShadeModel(ShadingModel.Flat)

@@ -119,41 +119,41 @@ Public Class ZonalLumensTable
         ' above the grid and the caption.
         BottomPanel.Size = New Size(Size.Width, 1)
         BottomPanel.Location = New Point(0, Size.Height - 1)
-        BottomPanel.BackColor = GlobalVariables.WindowForm_BorderColor
+        BottomPanel.BackColor = GlobalVariables.WindowBorderColor
         BottomPanel.Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom
         Controls.Add(BottomPanel)
         BottomPanel.BringToFront()
 
         TopPanel.Size = New Size(Size.Width, 1)
         TopPanel.Location = New Point(0, 0)
-        TopPanel.BackColor = GlobalVariables.WindowForm_BorderColor
+        TopPanel.BackColor = GlobalVariables.WindowBorderColor
         TopPanel.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right
         Controls.Add(TopPanel)
         TopPanel.BringToFront()
 
         LeftPanel.Size = New Size(1, Size.Height)
         LeftPanel.Location = New Point(0, 0)
-        LeftPanel.BackColor = GlobalVariables.WindowForm_BorderColor
+        LeftPanel.BackColor = GlobalVariables.WindowBorderColor
         LeftPanel.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left
         Controls.Add(LeftPanel)
         LeftPanel.BringToFront()
 
         RightPanel.Size = New Size(1, Size.Height)
         RightPanel.Location = New Point(Size.Width - 1, 0)
-        RightPanel.BackColor = GlobalVariables.WindowForm_BorderColor
+        RightPanel.BackColor = GlobalVariables.WindowBorderColor
         RightPanel.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Right
         Controls.Add(RightPanel)
         RightPanel.BringToFront()
         '========================================================================================WINDOW BORDER
 
         '========================================================================================ICON AND HEADER
-        pnlCaption.BackColor = GlobalVariables.WindowForm_HeaderColor
+        pnlCaption.BackColor = GlobalVariables.WindowHeaderColor
         ' Image.FromFile throws if a configured path does not exist, and the Load handler would
         ' then stop here.
         closePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_ClosePanel_Icon)
         minimizePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_MinimizePanel_Icon)
         maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_MaximazePanel_Icon)
-        Me.Icon = GlobalVariables.Application_Icon
+        Me.Icon = GlobalVariables.AppIcon
         '========================================================================================ICON AND HEADER
     End Sub
 
@@ -187,7 +187,7 @@ Public Class ZonalLumensTable
     End Sub
 
     Private Sub closePanel_MouseLeave(sender As Object, e As EventArgs) Handles closePanel.MouseLeave
-        closePanel.BackColor = GlobalVariables.WindowForm_HeaderColor
+        closePanel.BackColor = GlobalVariables.WindowHeaderColor
     End Sub
 
     Private Sub closePanel_Click(sender As Object, e As EventArgs) Handles closePanel.Click
@@ -200,7 +200,7 @@ Public Class ZonalLumensTable
         maximazePanel.BackColor = GlobalVariables.ControlPanel_BackgroundColor_MinMaxNormPanel_Hover
     End Sub
     Private Sub maximazePanel_MouseLeave(sender As Object, e As EventArgs) Handles maximazePanel.MouseLeave
-        maximazePanel.BackColor = GlobalVariables.WindowForm_HeaderColor
+        maximazePanel.BackColor = GlobalVariables.WindowHeaderColor
     End Sub
 
     ''' <summary>
@@ -269,7 +269,7 @@ Public Class ZonalLumensTable
     End Sub
 
     Private Sub minimizePanel_MouseLeave(sender As Object, e As EventArgs) Handles minimizePanel.MouseLeave
-        minimizePanel.BackColor = GlobalVariables.WindowForm_HeaderColor
+        minimizePanel.BackColor = GlobalVariables.WindowHeaderColor
     End Sub
 
     ''' <summary>

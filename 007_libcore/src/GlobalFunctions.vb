@@ -1383,6 +1383,11 @@ Public Class GlobalFunctions
     ''' Show.
     ''' </summary>
     Public Class Control_MessagePanel
+        Public Enum MessageType
+            Info = 0
+            Success = 1
+            Failed = -1
+        End Enum
 
         ''' <summary>
         ''' This object handle the messagepanel's behaviors
@@ -1581,3 +1586,9 @@ Public Class GlobalFunctions
     End Class
 
 End Class
+
+Public Enum Status
+    inprocess = 0
+    positive = 1
+    negative = -1
+End Enum
