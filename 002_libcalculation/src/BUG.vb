@@ -23,7 +23,7 @@
 Public Class BUG
     ''' <summary>
     ''' The angle lists and the intensity table are passed by reference to both the classifier in
-    ''' get_BUG and the flux calculation in get_BUG_ZonalLumens. An array set here is the caller's
+    ''' BUG and the flux calculation in BUG_ZonalLumens. An array set here is the caller's
     ''' own array, so later changes to it show up in the next calculation.
     ''' </summary>
     Dim _O_HorizontalAngles() As Double = New Double() {}
@@ -98,8 +98,8 @@ Public Class BUG
     End Property
 
     ''' <summary>
-    ''' Only get_BUG_ZonalLumens fills these zone fluxes, in lumens, and the index functions read
-    ''' them. get_BUG must therefore run after get_BUG_ZonalLumens, or every zone reads 0 and the
+    ''' Only BUG_ZonalLumens fills these zone fluxes, in lumens, and the index functions read
+    ''' them. BUG must therefore run after BUG_ZonalLumens, or every zone reads 0 and the
     ''' rating comes out B0-U0-G0.
     ''' </summary>
     Dim FH As Double    'Front High Candela Zone
@@ -113,7 +113,7 @@ Public Class BUG
     Dim UL As Double = 0    'Uplight Low Candela Zone
     Dim UH As Double = 0    'Uplight High Candela Zone
     ''' <summary>
-    ''' Set by get_BUG from the lateral classifier and read only by get_G_index to pick its
+    ''' Set by BUG from the lateral classifier and read only by get_G_index to pick its
     ''' threshold set for the back high zone.
     ''' </summary>
     Dim IESNA_luminaire_type_class As String
@@ -122,7 +122,8 @@ Public Class BUG
     ''' Builds the rating string from the largest band found in each family; it computes no flux
     ''' itself and relies on the zone fields already being filled.
     ''' </summary>
-    Public Function get_BUG() As String
+    Public ReadOnly Property BUG As String
+        Get
 
         ' A new classifier is made on every call and given the same angles, table and multiplier
         ' as the flux calculation.
@@ -135,11 +136,12 @@ Public Class BUG
 
         ' Must run before the index calls below, since get_G_index chooses its back high
         ' thresholds from this class.
-        IESNA_luminaire_type_class = lateral_intensity_distribution.get_lateral_IntDistr_class()
+        IESNA_luminaire_type_class = lateral_intensity_distribution.lateral_IntDistr_class
         Dim result As String = "B" & get_B_index().ToString & "-U" & get_U_index().ToString & "-G" & get_G_index().ToString
 
         Return result
-    End Function
+        End Get
+    End Property
 
     ''' <summary>
     ''' Each zone flux falls into one band from 0 to 5, and the backlight rating is the worst
@@ -319,11 +321,12 @@ Public Class BUG
     End Function
 
     ''' <summary>
-    ''' Besides returning the array, this method stores every zone flux in the fields that get_BUG
+    ''' Besides returning the array, this method stores every zone flux in the fields that BUG
     ''' reads, so it must be called first.
     ''' </summary>
-    Public Function get_BUG_ZonalLumens() As Double()
-        ' get_BUG_ZonalLumens returns an array with luminous flux in each BUG Zone
+    Public ReadOnly Property BUG_ZonalLumens As Double()
+        Get
+        ' BUG_ZonalLumens returns an array with luminous flux in each BUG Zone
         ' Zone_Order_Array as Double = {FL, FM, FH, FVH, BL, BM, BH, BVH, UL, UH}
         Dim CalculateFlux As New Calculation
         CalculateFlux.O_HType = O_HType
@@ -436,5 +439,6 @@ Public Class BUG
         Dim Zone_Order_Array() As Double = {FL, FM, FH, FVH, BL, BM, BH, BVH, UL, UH}
 
         Return Zone_Order_Array
-    End Function
+        End Get
+    End Property
 End Class

@@ -14,7 +14,7 @@ Public Class LuminaireClassification
         Private _maxInt() As Double = {}
         Private _O_CandelaMultiplier As Double = 1
         ''' <summary>
-        ''' get_cutoff_class_type divides by this. Left at 0, its ratios become infinity or NaN,
+        ''' cutoff_class_type divides by this. Left at 0, its ratios become infinity or NaN,
         ''' every threshold test there fails, and the result stays Noncutoff.
         ''' </summary>
         Private _O_REL_TotalFLux As Double = 0
@@ -98,7 +98,8 @@ Public Class LuminaireClassification
         ''' Returns a lateral type from the widest half-maximum reach. It then lets an even lumen
         ''' spread across eight horizontal sectors replace that type with Type VS or Type V.
         ''' </summary>
-        Function get_lateral_IntDistr_class() As String
+        ReadOnly Property lateral_IntDistr_class As String
+            Get
 
             Dim cal As New Calculation
 
@@ -247,9 +248,11 @@ Public Class LuminaireClassification
 
             Return sResult
 
-        End Function
+            End Get
+        End Property
 
-        Function get_vertical_IntDistr_class() As String
+        ReadOnly Property vertical_IntDistr_class As String
+            Get
 
             'The definition of classes refer to "The IESNA Lighting Handbook Reference & Application", P.99, Table 4-12 & P.100, Figure 4-17
             'and the class has every equivalent non-continuous ranges
@@ -298,14 +301,16 @@ Public Class LuminaireClassification
 
             Return sResult
 
-        End Function
+            End Get
+        End Property
 
         ''' <summary>
         ''' Takes the largest intensity over all slices in the band from 80° up to but not including
         ''' 90°, and the largest at 90° and above. Each is then scaled to candela per 1000 units of
         ''' O_REL_TotalFlux.
         ''' </summary>
-        Function get_cutoff_class_type() As String
+        ReadOnly Property cutoff_class_type As String
+            Get
 
             Dim sResult As String = "Noncutoff"
 
@@ -360,7 +365,8 @@ Public Class LuminaireClassification
 
             Return sResult
 
-        End Function
+            End Get
+        End Property
 
 
 #End Region

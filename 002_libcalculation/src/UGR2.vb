@@ -5,7 +5,7 @@ Imports System.Data.OleDb
 
 
 ''' <summary>
-''' Works as a static pipeline: the caller fills the Shared input properties, then get_UGR_table
+''' Works as a static pipeline: the caller fills the Shared input properties, then UGR_table
 ''' rebuilds two observer-position tables, interpolates intensities into luminance terms, sums them
 ''' per room, derives background luminance from zonal flux and transfer factors, and returns the
 ''' glare values. All working data lives in Shared fields, so each call overwrites the previous
@@ -206,7 +206,7 @@ Public Class UGR2
 #Region "Variable"
 
     ''' <summary>
-    ''' Rebuilt on every get_UGR_table call; rows are added in lockstep, so row i describes the same
+    ''' Rebuilt on every UGR_table call; rows are added in lockstep, so row i describes the same
     ''' grid position in both tables.
     ''' </summary>
     Private Shared dt_crosswise As New DataTable
@@ -314,7 +314,8 @@ Public Class UGR2
     ''' Returns a 19 x 10 array: columns 0-4 hold the crosswise values for the five reflectance
     ''' cases and columns 5-9 the endwise ones, one row per room_indeces entry.
     ''' </summary>
-    Public Shared Function get_UGR_table()
+    Public Shared ReadOnly Property UGR_table
+        Get
 
         dt_crosswise.Clear()
         dt_endwise.Clear()
@@ -384,7 +385,8 @@ Public Class UGR2
         Next
 
         Return array_to_report
-    End Function
+        End Get
+    End Property
 
     ''' <summary>
     ''' Builds one row per observer position and direction; the intensity and luminance columns are
