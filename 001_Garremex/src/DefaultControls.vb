@@ -1,4 +1,5 @@
 Imports libcore.GlobalVariables
+Imports Garremex.LocalVariables
 
 ''' <summary>
 ''' Groups three nested classes that hold no state of their own. LoadProperties copies values from

@@ -3,6 +3,7 @@ Imports System.Security
 Imports System.Security.Cryptography
 Imports System.Text
 Imports libcore
+Imports Garremex.LocalVariables
 Imports System.ComponentModel
 
 

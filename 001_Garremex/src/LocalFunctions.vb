@@ -1,4 +1,4 @@
-Imports libcore.DefaultControls
+Imports Garremex.DefaultControls
 
 ''' <summary>
 ''' Runs one-time setup on first start: while the saved new-install flag is set, default settings
@@ -18,7 +18,7 @@ Public Class LocalFunctions
             My.Settings.Save()
             ' This runs after the cleared flag is saved, so if it fails, setup is not repeated on
             ' the next start.
-            libmanager.LicenseManager.setLicenseTypeAtFirstAppStart()
+            Garremex.LicenseManager.setLicenseTypeAtFirstAppStart()
         End If
     End Sub
     '############################################################################

@@ -16,8 +16,6 @@ Partial Public Class Main
     ''' </summary>
     Private _advancedPolarDiagramHandlersOwner As libevaluation.PolarDiagram
 
-    'for moving(dragging) borderless form
-    Const HTRIGHT As Integer = &HB
 
 
     '------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------------

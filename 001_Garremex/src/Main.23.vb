@@ -48,7 +48,7 @@ Partial Public Class Main
 
     Public IES_LampManager As New LampManager_FORM_IES
     Public LDT_LampManager As New LampManager_FORM_LDT
-    Public Misc_FunctionButtons As New Button
+    Public WithEvents Misc_FunctionButtons As New Button
 
     Public DimensionManagerForm_IES As New DimensionManager_FORM_IES
     Public DimensionManagerForm_LDT As New DimensionManager_FORM_LDT

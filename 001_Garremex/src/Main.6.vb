@@ -225,7 +225,7 @@ Partial Public Class Main
                 ' The ten values come in a fixed order: FL, FM, FH, FVH, BL, BM, BH, BVH, UL, UH.
                 ' The header routine labels them with matching vertical ranges. Only the flag is
                 ' checked, so all ten bug_ columns must exist when it is on.
-                Dim Zonal_Lumens() As Double = get_BUG_ZonalLumens()
+                Dim Zonal_Lumens() As Double = BUG_ZonalLumens
                 dt.Rows(i)("bug_fl") = Math.Round(Zonal_Lumens(0), 0)
                 dt.Rows(i)("bug_fm") = Math.Round(Zonal_Lumens(1), 0)
                 dt.Rows(i)("bug_fh") = Math.Round(Zonal_Lumens(2), 0)
@@ -240,7 +240,7 @@ Partial Public Class Main
 
             ' Unlike the BUG zonal values above, the rating cell needs both its flag and its
             ' column.
-            If GlobalVariables.Comparation_ShowBUG And dt.Columns.Contains("bug") Then dt.Rows(i)("bug") = get_BUG_rating()
+            If GlobalVariables.Comparation_ShowBUG And dt.Columns.Contains("bug") Then dt.Rows(i)("bug") = BUG_rating
 
         Next
 

@@ -132,8 +132,6 @@ Partial Public Class Main
 #End Region
 
 
-            '' FORM - - - SELECTOR - LDT or IES - Miscellanous options (Lamp, Dimension manager)
-    Private WithEvents Misc_FunctionButtons As Button
 
 #Region "Lamp Manager - - - props"
 

@@ -204,7 +204,7 @@ Partial Public Class Main
         tsb_save.Image = CType(My.Resources.ResourceManager.GetObject("__save"), Image)
         tsb_saveAs.Image = CType(My.Resources.ResourceManager.GetObject("__save_as"), Image)
         tsb_saveAll.Image = CType(My.Resources.ResourceManager.GetObject("__save_all"), Image)
-        tsb_new.Image = CType(My.Resources.ResourceManager.GetObject("__new"), Image)
+        tsb_new.Image = CType(My.Resources.ResourceManager.GetObject("__new_file"), Image)
         tsb_3D_polar_plot.Image = CType(My.Resources.ResourceManager.GetObject("__3D_polar_plot"), Image)
         tsb_comparation.Image = CType(My.Resources.ResourceManager.GetObject("__comparation"), Image)
         tsb_2D_polar_diagram.Image = CType(My.Resources.ResourceManager.GetObject("__2D_polar_diagram"), Image)

@@ -3,8 +3,8 @@ Imports libcore.GlobalLanguage
 
 Imports libcore.GlobalFunctions
 Imports libcore.GlobalVariables
-Imports DefaultControls.RestoreProperties
-Imports DefaultControls.SaveProperties
+Imports Garremex.DefaultControls.RestoreProperties
+Imports Garremex.DefaultControls.SaveProperties
 
 
 Partial Public Class PolarDiagram_CTRL
@@ -13,7 +13,7 @@ Partial Public Class PolarDiagram_CTRL
     ''' Holds the localized message texts that Save_BTN, SaveAs_BTN and Restore_BTN copy into
     ''' EventMessageText.
     ''' </summary>
-    Private ReadOnly GlobalLanguage As New GlobalLanguage
+    Private ReadOnly GlobalLanguage As New libcore.GlobalLanguage
 
     ''' <summary>
     ''' EventMessageText and EventMessageIndicator report the outcome of the last public operation:

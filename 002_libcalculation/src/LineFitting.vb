@@ -36,8 +36,8 @@ Public Class LineFitting
         Private Shared m_maxx As Double = 0
         Private Shared m_maxy As Double = 0
         ''' <summary>
-        ''' Updated only in add_observation and read by generate_provisionals for the starting
-        ''' guess.
+        ''' Reset by Compute, updated in add_observation and read by generate_provisionals for the
+        ''' starting guess.
         ''' </summary>
         Private Shared m_minx As Double = 1.0E+18
         Private Shared m_miny As Double = 1.0E+18
@@ -59,6 +59,7 @@ Public Class LineFitting
             m_numUnknowns = 4
 
             resize_matrices()
+            m_minx = 1.0E+18 : m_miny = 1.0E+18 : m_maxx = 0 : m_maxy = 0
 
             Dim xi As Double = 0
             Dim yi As Double = 0
@@ -145,6 +146,8 @@ Public Class LineFitting
             m_observations = New RectangularMatrix(m_numObs + 1, 2)
             m_b = New RectangularMatrix(m_numObs + 1, (m_numObs + 1) * 2)
             m_provisionals = New RectangularMatrix(5, 1)
+            ' A zero correction, so that a failed first inversion leaves the starting guess.
+            m_solution = New RectangularMatrix(5, 1)
         End Sub
 
         Private Shared Sub add_observation(count As Integer, x As Double, y As Double)

@@ -251,6 +251,78 @@ Public Class IsolineDiagram
     End Function
 
     ''' <summary>
+    ''' Entry point of the roadway isolux dialog. MH goes to metres through getConversionFactor, so
+    ''' the grid values and the contourLines levels are in lux. The diagram is recorded into a
+    ''' metafile at saveFilePath the same way PolarDiagram.createPolarDiagram does it.
+    ''' </summary>
+    Public Sub getIsolineDiagram()
+        getConversionFactor()
+        Dim X As Double() = get_X_data()
+        Dim Y As Double() = get_Y_data()
+        Dim Z As Double(,) = get_Z_data(X, Y)
+
+        IO.File.Create(saveFilePath).Dispose()
+        Dim stream As New IO.FileStream(saveFilePath, IO.FileMode.Open, IO.FileAccess.ReadWrite)
+        ' The bitmap supplies the reference device context for the metafile.
+        Dim bitmap As New Bitmap(img_size_width, img_size_height)
+        gr = Graphics.FromImage(bitmap)
+        Dim hdc As IntPtr = gr.GetHdc()
+        Dim bounds As New RectangleF(0, 0, img_size_width, img_size_height)
+        Dim metafile As New Imaging.Metafile(stream, hdc, bounds, Imaging.MetafileFrameUnit.Pixel)
+        gr.ReleaseHdc(hdc)
+        gr.Dispose()
+
+        gr = Graphics.FromImage(metafile)
+        drawIsolineDiagram(X, Y, Z)
+        gr.Dispose()
+        metafile.Dispose()
+
+        ' libgdiplus (Mono) records nothing into a metafile stream and leaves the file empty. Then
+        ' the same drawing goes into the bitmap, written as PNG under the .wmf name; Image.FromFile
+        ' tells the format from the content.
+        If stream.Length = 0 Then
+            gr = Graphics.FromImage(bitmap)
+            drawIsolineDiagram(X, Y, Z)
+            gr.Dispose()
+            bitmap.Save(stream, Imaging.ImageFormat.Png)
+        End If
+        stream.Close()
+        bitmap.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Draws onto gr in order: backgrounds, grid lines every half MH (sub) and every MH (main),
+    ''' the contour lines over all N - 1 cells per axis, the MBCP cross, the frame and the texts.
+    ''' </summary>
+    Private Sub drawIsolineDiagram(ByVal X As Double(), ByVal Y As Double(), ByVal Z As Double(,))
+        gr.PageUnit = GraphicsUnit.Pixel
+        gr.Clear(bgColor)
+        gr.FillRectangle(New SolidBrush(bgDiagramColor), x_shift, y_shift, curveWidth, curveHeight)
+
+        Dim steps As Integer = CInt(2 * (rangeX(1) - rangeX(0)))
+        For Each lineColor As Color In {subLineColor, mainLineColor}
+            For i = 0 To steps
+                ' Odd steps are the half-MH sub lines, even steps the whole-MH main lines, drawn
+                ' second so they lie on top.
+                If (i Mod 2 = 0) <> (lineColor = mainLineColor) Then Continue For
+                Dim xPixel As Single = CSng(x_shift + i / steps * curveWidth)
+                Dim yPixel As Single = CSng(y_shift + i / steps * curveHeight)
+                gr.DrawLine(New Pen(lineColor, 1), xPixel, y_shift, xPixel, y_shift + curveHeight)
+                gr.DrawLine(New Pen(lineColor, 1), x_shift, yPixel, x_shift + curveWidth, yPixel)
+            Next
+        Next
+
+        conrec(Z, X, Y, contourLines.Length, contourLines, 0, N - 1, 0, N - 1)
+
+        If showPositionOfMBCP And anglePositionOfMBCP IsNot Nothing Then
+            drawCrossAtSpecifiedPosition(anglePositionOfMBCP(0), anglePositionOfMBCP(1))
+        End If
+
+        gr.DrawRectangle(New Pen(diagramFrameColor, 1), x_shift, y_shift, curveWidth, curveHeight)
+        drawInformations()
+    End Sub
+
+    ''' <summary>
     ''' Maps one segment from ground units to pixels by taking each end's fraction of the full axis
     ''' span and scaling it to the plot size. With rangeOfMH 5 and MH 10, x = 0 is (0 + 50) / 10 /
     ''' 10 = 0.5 of 800, drawn at 70 + 400 = 470.
@@ -303,8 +375,46 @@ Public Class IsolineDiagram
 
     End Sub
 
+    ''' <summary>
+    ''' Writes the axis values in multiples of MH, the house side above and the street side below
+    ''' the plot (C 180 points up and C 0 down, as in drawCrossAtSpecifiedPosition), and in the
+    ''' right margin the mounting height in unitOfMH and the legend of the levels in lux.
+    ''' </summary>
     Private Sub drawInformations()
+        Dim brush As New SolidBrush(fontColor)
+        Dim text As String
+        Dim textSize As SizeF
+        For value As Integer = CInt(rangeX(0)) To CInt(rangeX(1))
+            text = value.ToString()
+            textSize = gr.MeasureString(text, fontStyle)
+            Dim xPixel As Single = CSng(x_shift + (value - rangeX(0)) / (rangeX(1) - rangeX(0)) * curveWidth)
+            Dim yPixel As Single = CSng(y_shift + curveHeight - (value - rangeY(0)) / (rangeY(1) - rangeY(0)) * curveHeight)
+            gr.DrawString(text, fontStyle, brush, xPixel - textSize.Width / 2, y_shift + curveHeight + 5)
+            gr.DrawString(text, fontStyle, brush, x_shift - textSize.Width - 5, yPixel - textSize.Height / 2)
+        Next
 
+        If showHouseAndStreetSide Then
+            textSize = gr.MeasureString("House side", fontStyle)
+            gr.DrawString("House side", fontStyle, brush, x_shift + (curveWidth - textSize.Width) / 2, y_shift - textSize.Height - 5)
+            textSize = gr.MeasureString("Street side", fontStyle)
+            gr.DrawString("Street side", fontStyle, brush, x_shift + (curveWidth - textSize.Width) / 2, y_shift + curveHeight + textSize.Height + 15)
+        End If
+
+        Dim xLegend As Single = x_shift + curveWidth + 30
+        Dim yLegend As Single = y_shift
+        Dim lineHeight As Single = gr.MeasureString("0", fontStyle).Height + 5
+        If showCalculationBasedOn Then
+            gr.DrawString("Calculation based on", fontStyle, brush, xLegend, yLegend)
+            yLegend += lineHeight
+            gr.DrawString("MH = " & Math.Round(MH * conversionFactor, 2).ToString() & " " & unitOfMH, fontStyle, brush, xLegend, yLegend)
+            yLegend += 2 * lineHeight
+        End If
+        gr.DrawString("Isolines [lx]", fontStyle, brush, xLegend, yLegend)
+        For k = 0 To contourLines.Length - 1
+            yLegend += lineHeight
+            gr.DrawLine(New Pen(contourLineColors(k), 2), xLegend, yLegend + lineHeight / 2, xLegend + 30, yLegend + lineHeight / 2)
+            gr.DrawString(contourLines(k).ToString(), fontStyle, brush, xLegend + 40, yLegend)
+        Next
     End Sub
 
 
