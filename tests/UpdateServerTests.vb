@@ -26,8 +26,7 @@ Public Class UpdateServerTests
 
     ''' <summary>
     ''' A served version code above the program's brings up the update dialog, an equal one does
-    ''' not. The dialog is modal, so a timer on this thread ticks inside its loop, notes it and
-    ''' closes it.
+    ''' not. The dialog is modal; TestSupport notes and closes it.
     ''' </summary>
     <Theory>
     <InlineData(1, True)>
@@ -35,22 +34,12 @@ Public Class UpdateServerTests
     Public Sub UpdateCheck_ShowsDialogOnlyForNewerVersionCode(codeAbove As Integer, expected As Boolean)
         Dim server = startServer("VERSION=9.9.9", "VERSION_CODE=" & (CInt(LocalVariables.AppVersionCode) + codeAbove),
                                  "FILEPATH=download/", "FILENAME=setup" & codeAbove & ".exe")
-        Dim shown As Boolean = False
-        Dim watcher As New Timer With {.Interval = 100}
-        AddHandler watcher.Tick, Sub()
-                                     Dim dialog = Application.OpenForms.OfType(Of UpdateManager_MsgBox)().FirstOrDefault()
-                                     If dialog IsNot Nothing Then
-                                         shown = True
-                                         dialog.Close()
-                                     End If
-                                 End Sub
-        watcher.Start()
+        TestSupport.Setup()
         LocalVariables.update_check_interval_property = 0
         UpdateManager.checkAvailableUpdate()
-        watcher.Stop()
         server.Stop()
 
-        Assert.Equal(expected, shown)
+        Assert.Equal(expected, TestSupport.Answered.Any(Function(a) a.StartsWith("UpdateManager_MsgBox")))
         ' The file name shows that this server's reply was read, version code included.
         Assert.Equal("setup" & codeAbove & ".exe", LocalVariables.update_new_version_filename)
     End Sub
