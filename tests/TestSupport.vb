@@ -28,6 +28,8 @@ Public Module TestSupport
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         libcore.GlobalVariables.AppDataDir = Path.Combine(Path.GetTempPath(), "garremex-test-" & Guid.NewGuid().ToString("N"))
         libcore.GlobalFunctions.createDefaultAppFolders()
+        ' The program's own copy of the folder (temp images, save paths) points at the same place.
+        GetType(Garremex.LocalVariables).GetField("_AppDataDir", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, libcore.GlobalVariables.AppDataDir)
         Answered.Clear()
         AnswerDialogs(DialogResult.OK)
     End Sub
@@ -48,7 +50,9 @@ Public Module TestSupport
     Private Sub CloseModalForms(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal Then
-                Answered.Add(f.GetType().Name & ": " & f.Text & " " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                ' Mono's message box draws its text itself and keeps it in msgbox_text.
+                Dim msg = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)?.GetValue(f)
+                Answered.Add(f.GetType().Name & ": " & f.Text & " " & If(msg Is Nothing, "", msg & " ") & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
                 f.DialogResult = answer
             End If
         Next

@@ -48,7 +48,7 @@ Public Class IntensityTable_CTRL
     Public Sub SaveAs_BTN()
         Try
             Save_IntensityTable_Properties_Into_GlobalVariables()
-            DefaultControls.SaveProperties.Save_AnglesAndLumens_Properties()
+            DefaultControls.SaveProperties.Save_IntensityTable_Properties()
             EventMessageText = OPERATION_MESSAGE_2
             EventMessageIndicator = 1
         Catch ex As Exception

@@ -151,7 +151,8 @@ Module LicenseManager
         Dim licPath As String = licDir & System.IO.Path.GetFileName(filepath)
         If Not Directory.Exists(licDir) Then Directory.CreateDirectory(licDir)
 
-        My.Computer.FileSystem.CopyFile(filepath, licPath, FileIO.UIOption.OnlyErrorDialogs, FileIO.UICancelOption.DoNothing)
+        ' Mono's My.Computer.FileSystem.CopyFile with a UIOption copies a directory and fails on a file.
+        File.Copy(filepath, licPath, True)
 
         My.Settings.System_LicenseFilePath = licPath
         My.Settings.LicenseVersion = "FullOrTrial"
@@ -445,6 +446,8 @@ Module LicenseManager
 
     Sub decodeLicenseFileContent()
 
+        ' A file that is too short or empty to hold a licence leaves LicenseText empty, as a broken one does.
+        Try
         Dim licContentLines() As String = System.IO.File.ReadAllLines(LicenseFilePath)
         Dim _pwd() As Byte = UTF8Encoding.UTF8.GetBytes(LicensePassword)
         Dim licContentTextOriginalCypher As String = GetOriginalCypherText(licContentLines(0))
@@ -465,6 +468,8 @@ Module LicenseManager
 
         Else
         End If
+        Catch ex As Exception
+        End Try
 
     End Sub
 

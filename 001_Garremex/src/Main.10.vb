@@ -304,15 +304,14 @@ Partial Public Class Main
         With form_ScaleTool
             Dim LocalControlMessagePanel As New Control_MessagePanel
             Dim Ok As Boolean = False
-            ' Assigning an array copies only the reference, so outIntDistr holds the same table
-            ' object that Symmetrized_IntDistrTable referred to at this point.
-            Dim outIntDistr(,) As Double = Symmetrized_IntDistrTable
             Dim FileIndex As Integer = CInt(getOpenedFileListIndexFromFileSelector(.cbx_FileSelector))
             If FileIndex = -1 Then Exit Sub
 
             ' The index lookups below search Symmetrized_H and Symmetrized_V, so the selected file
             ' is opened before they run.
             openFileWithoutShowingChanges(FileIndex)
+            ' Taken after the open, so outIntDistr is the selected file's table, not the one loaded before.
+            Dim outIntDistr(,) As Double = Symmetrized_IntDistrTable
 
             Dim OpValue As Double = CDbl(.nud_OpValue.Value)
             ' Each chosen angle goes through Val, CStr and Double.Parse to become a Double, then

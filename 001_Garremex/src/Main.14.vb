@@ -575,8 +575,8 @@ Partial Public Class Main
 
         AddHandler LuminanceTable.tsmi_Refresh.Click, AddressOf Refresh_For_LuminanceTable
         AddHandler LuminanceTable.tsmi_ToClipboard.Click, AddressOf Export_ToClipboard_For_LuminanceTable
-        AddHandler LuminanceTable.tsmi_ToClipboard.Click, AddressOf Export_ToCSV_For_LuminanceTable
-        AddHandler LuminanceTable.tsmi_ToClipboard.Click, AddressOf Export_ToTXT_For_LuminanceTable
+        AddHandler LuminanceTable.tsmi_toCSV.Click, AddressOf Export_ToCSV_For_LuminanceTable
+        AddHandler LuminanceTable.tsmi_toTXT.Click, AddressOf Export_ToTXT_For_LuminanceTable
 
         AddHandler LuminanceTable.tsmi_defaultTable.Click, AddressOf set_default_luminanceTable
         AddHandler LuminanceTable.tsmi_advancedTable.Click, AddressOf set_advanced_luminanceTable

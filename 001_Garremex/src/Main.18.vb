@@ -668,7 +668,7 @@ Partial Public Class Main
             Dim polar_diagram_filepath As String = getAdvancedPolarDiagramFilePath()
 
             If System.IO.File.Exists(polar_diagram_filepath) Then
-                .pbx_PolarDiagram.Image = Image.FromFile(polar_diagram_filepath)
+                .pbx_PolarDiagram.Image = Image.FromFile(polar_diagram_filepath.Replace("\", "/"))
                 .pbx_PolarDiagram.SizeMode = PictureBoxSizeMode.Zoom
                 .Show()
                 .BringToFront()

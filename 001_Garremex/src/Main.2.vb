@@ -213,6 +213,8 @@ Partial Public Class Main
         OpenedFilesDataGridView.Rows(_rowIndex).Cells(6).Value = 0  'Current Temp File version Number
         ' This column holds a prompt text rather than a unit value when the row is created.
         OpenedFilesDataGridView.Rows(_rowIndex).Cells(7).Value = "Double click to edit"  'Current unit
+        ' Mono does not apply AutoSizeRowsMode by itself, and a 15 px row shows no text there.
+        OpenedFilesDataGridView.AutoResizeRow(_rowIndex)
 
         'Create new and empty *.tmp file
         CreateTemporaryFile(OpenFD.FileNames(index).Trim().ToString(), OpenedFilesDataGridView.Rows(_rowIndex).Cells(2).Value, 0)
@@ -311,10 +313,11 @@ Partial Public Class Main
 
             libcore.OpenOperations.OpenFile()
 
-            TablesFillingUpFromIntensityFileContent()
-
-            ' Called only after the tables are filled, so an exception in opening skips it.
+            ' Called after opening, so an exception in opening skips it, and before the tables
+            ' are filled, because FillAutoCorr marks the row at currentLoadedFileIndex.
             updateLoadedFileIndex(index)
+
+            TablesFillingUpFromIntensityFileContent()
 
             messagePanel.Message = OPERATION_MESSAGE_4
             messagePanel.MessageIndicator = 1

@@ -199,7 +199,7 @@ Partial Public Class Main
         With form_IsoluxDiagram
             ' The picture is reloaded from disk, so the box shows exactly what the renderer wrote.
             ' Zoom keeps the aspect ratio inside the box.
-            .pbx_IsoluxDiagram.Image = Image.FromFile(image_filepath)
+            .pbx_IsoluxDiagram.Image = Image.FromFile(image_filepath.Replace("\", "/"))
             .pbx_IsoluxDiagram.SizeMode = PictureBoxSizeMode.Zoom
         End With
     End Sub

@@ -68,7 +68,9 @@ Partial Public Class Main
         Dim intDistrCgCentered(,) As Double
 
         'If the beam is not mirrored
-        If locationOfCBCP(1) = 0 Then
+        ' An on-axis centroid comes back as a residue such as 1.5E-15, so the angle is compared at
+        ' the two decimals the tilt below is rounded to.
+        If Math.Round(locationOfCBCP(1), 2) = 0 Then
 
             'Reload the intensity distribution table in CG
             intDistrCgCentered = intDistrCG

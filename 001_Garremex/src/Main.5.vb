@@ -291,8 +291,8 @@ Partial Public Class Main
         End Using
 
         ' Image.FromFile throws if the file is missing, and it keeps the file locked for as long
-        ' as the image is in use.
-        pbx_PolarDiagram.Image = Image.FromFile(mp_wmf_path)
+        ' as the image is in use. Forward slashes, because Mono maps no backslashes here.
+        pbx_PolarDiagram.Image = Image.FromFile(mp_wmf_path.Replace("\", "/"))
         pbx_PolarDiagram.SizeMode = PictureBoxSizeMode.Zoom
 
     End Sub

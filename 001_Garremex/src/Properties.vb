@@ -474,7 +474,7 @@ Public Class Properties
                 MSGPANEL.Message = PolarDiagram_Control.EventMessageText
                 MSGPANEL.MessageIndicator = PolarDiagram_Control.EventMessageIndicator
             Case "Intensity table"
-                IntensityTable_Control.Save_BTN()
+                IntensityTable_Control.SaveAs_BTN()
                 MSGPANEL.Message = IntensityTable_Control.EventMessageText
                 MSGPANEL.MessageIndicator = IntensityTable_Control.EventMessageIndicator
             Case "License"

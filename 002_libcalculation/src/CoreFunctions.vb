@@ -7,9 +7,11 @@ Public Class CoreFunctions
     Public Class Interpolations
         ''' <summary>
         ''' Straight line through (x1, y1) and (x2, y2) at x; outside the two points it extrapolates.
-        ''' Written as a weighted mean, so x = x1 gives y1 and x = x2 gives y2 exactly.
+        ''' Written as a weighted mean, so x = x1 gives y1 and x = x2 gives y2 exactly. Two points at
+        ''' the same x (XYZ passes such corners) give y1.
         ''' </summary>
         Public Function Linear(x As Double, x1 As Double, y1 As Double, x2 As Double, y2 As Double) As Double
+            If x2 = x1 Then Return y1
             Dim t As Double = (x - x1) / (x2 - x1)
             Return y1 * (1 - t) + y2 * t
         End Function

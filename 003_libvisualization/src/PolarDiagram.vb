@@ -222,8 +222,9 @@ Public Class PolarDiagram
             ' input's bounds, so a second call with differently sized input starts clean.
             ReDim _IntDistr(_O_IntDistr.GetUpperBound(0), _O_IntDistr.GetUpperBound(1))
 
-            Dim scaleX As Single = getScaleX()
-            Dim scaleY As Single = getScaleY()
+            ' Mono has no gdi32 GetDeviceCaps for getScaleX/getScaleY; there the display is not scaled.
+            Dim scaleX As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleX(), 1)
+            Dim scaleY As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleY(), 1)
 
             For MajorPlane = 0 To O_IntDistr.GetUpperBound(0)
                 For MinorPlane = 0 To O_IntDistr.GetUpperBound(1)
@@ -281,6 +282,17 @@ Public Class PolarDiagram
                 ' first would leave an incomplete file.
                 g.Dispose()
                 metafile.Dispose()
+                ' libgdiplus (Mono) records nothing into a metafile stream and leaves the file
+                ' empty. Then the same drawing goes into the bitmap, written as PNG under the .wmf
+                ' name; Image.FromFile tells the format from the content.
+                If stream.Length = 0 Then
+                    g = Graphics.FromImage(bitmap)
+                    g.Clear(Color.White)
+                    drawDiagramBackground(g)
+                    drawPolarCurve(g)
+                    g.Dispose()
+                    bitmap.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
+                End If
                 stream.Close()
                 stream.Dispose()
 
@@ -1100,8 +1112,9 @@ Public Class PolarDiagram
         Public Sub createPolarDiagram()
             'Create Polar Diagram
             ReDim _IntDistr(_O_IntDistr.GetUpperBound(0), _O_IntDistr.GetUpperBound(1))
-            Dim scaleX As Single = getScaleX()
-            Dim scaleY As Single = getScaleY()
+            ' Mono has no gdi32 GetDeviceCaps for getScaleX/getScaleY; there the display is not scaled.
+            Dim scaleX As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleX(), 1)
+            Dim scaleY As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleY(), 1)
 
             For MajorPlane = 0 To O_IntDistr.GetUpperBound(0)
                 For MinorPlane = 0 To O_IntDistr.GetUpperBound(1)
@@ -1155,6 +1168,20 @@ Public Class PolarDiagram
             ' completed, and only then is the stream closed.
             g.Dispose()
             metafile.Dispose()
+            ' On Mono the metafile stays empty (see PolarDiagram.createPolarDiagram): the drawing is
+            ' redone on the bitmap and written as PNG; a drawing error was already shown above.
+            If stream.Length = 0 Then
+                g = Graphics.FromImage(bitmap)
+                g.Clear(Color.White)
+                Try
+                    drawDiagramBackground(g)
+                    If isAnimated Then drawAnimatedPolarCurve(g) Else drawPolarCurve(g)
+                    drawInformations(g)
+                Catch
+                End Try
+                g.Dispose()
+                bitmap.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
+            End If
             stream.Close()
             stream.Dispose()
 

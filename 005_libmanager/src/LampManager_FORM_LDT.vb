@@ -136,6 +136,9 @@ Partial Public Class LampManager_FORM_LDT
             add_lamp_row(page, 4, "Colour rendering index", CRIOfLamp)
             add_lamp_row(page, 5, "Wattage incl. ballast [W]", PowerOfLamp)
 
+            ' The form was scaled from the designer's 9 x 20 font units to the screen font before
+            ' Load, so the rows placed in those units above are scaled the same way.
+            page.Scale(New SizeF(CurrentAutoScaleDimensions.Width / 9.0F, CurrentAutoScaleDimensions.Height / 20.0F))
             TabControl1.TabPages.Add(page)
         Next
     End Sub
@@ -144,8 +147,8 @@ Partial Public Class LampManager_FORM_LDT
     ''' Places a caption label and its input control on line <paramref name="row"/> of a tab page.
     ''' </summary>
     Private Shared Sub add_lamp_row(page As TabPage, row As Integer, caption As String, input As Control)
-        page.Controls.Add(New Label With {.Text = caption, .AutoSize = True, .Location = New Point(20, 22 + row * 36)})
-        input.Location = New Point(300, 18 + row * 36)
+        page.Controls.Add(New Label With {.Text = caption, .AutoSize = True, .Location = New Point(20, 22 + row * 34)})
+        input.Location = New Point(300, 18 + row * 34)
         input.Size = New Size(220, 26)
         page.Controls.Add(input)
     End Sub

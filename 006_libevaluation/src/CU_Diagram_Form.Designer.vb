@@ -239,6 +239,7 @@ Partial Class CU_Diagram_FORM
         Me.dgw_CU_datatable.Location = New System.Drawing.Point(927, 138)
         Me.dgw_CU_datatable.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.dgw_CU_datatable.Name = "dgw_CU_datatable"
+        Me.dgw_CU_datatable.AllowUserToAddRows = False
         Me.dgw_CU_datatable.RowHeadersWidth = 62
         Me.dgw_CU_datatable.RowTemplate.Height = 40
         Me.dgw_CU_datatable.Size = New System.Drawing.Size(633, 922)

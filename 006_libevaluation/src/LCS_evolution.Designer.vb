@@ -219,6 +219,7 @@ Partial Class LCS_evolution
         '
         Me.LCS_DataGridView.Location = New System.Drawing.Point(20, 135)
         Me.LCS_DataGridView.Name = "LCS_DataGridView"
+        Me.LCS_DataGridView.AllowUserToAddRows = False
         Me.LCS_DataGridView.Size = New System.Drawing.Size(512, 262)
         Me.LCS_DataGridView.TabIndex = 4
         '
@@ -266,15 +267,15 @@ Partial Class LCS_evolution
         Me.LCSDiagram_PictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.LCSDiagram_PictureBox.Location = New System.Drawing.Point(560, 84)
         Me.LCSDiagram_PictureBox.Name = "LCSDiagram_PictureBox"
-        Me.LCSDiagram_PictureBox.Size = New System.Drawing.Size(520, 520)
+        Me.LCSDiagram_PictureBox.Size = New System.Drawing.Size(550, 520)
         Me.LCSDiagram_PictureBox.TabIndex = 9
         Me.LCSDiagram_PictureBox.TabStop = False
         '
         'LCS_evolution
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1100, 624)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.ClientSize = New System.Drawing.Size(1130, 624)
         Me.Controls.Add(Me.LCSDiagram_PictureBox)
         Me.Controls.Add(Me.subInf_LBL)
         Me.Controls.Add(Me.lbl_IES_classification)

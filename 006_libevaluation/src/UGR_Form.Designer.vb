@@ -77,6 +77,7 @@ Partial Class UGR_FORM
         Me.dgv_UGR.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgv_UGR.Location = New System.Drawing.Point(12, 106)
         Me.dgv_UGR.Name = "dgv_UGR"
+        Me.dgv_UGR.AllowUserToAddRows = False
         Me.dgv_UGR.RowHeadersWidth = 51
         Me.dgv_UGR.RowTemplate.Height = 24
         Me.dgv_UGR.Size = New System.Drawing.Size(986, 691)

@@ -242,7 +242,7 @@ Public Class GlobalFunctions
         Dim SaveFileDialog As New SaveFileDialog
         ' Image.FromFile keeps filepath locked until the image is disposed at the end of this
         ' method, so the source file stays locked while the dialog is open.
-        Dim diagramImage As Image = Image.FromFile(filepath, True)
+        Dim diagramImage As Image = Image.FromFile(filepath.Replace("\", "/"), True)
         ' The bitmap is a same-size copy of the loaded image, and g draws into it.
         Dim b As New Bitmap(diagramImage)
         Dim g As Graphics = Graphics.FromImage(b)

@@ -1,0 +1,4 @@
+Imports Xunit
+
+Public Class FilesTests
+End Class
