@@ -525,6 +525,13 @@ Partial Public Class Main
             Exit Sub
         End If
 
+        showLuminanceTable()
+    End Sub
+
+    ''' <summary>
+    ''' The part of get_LuminanceTable behind the licence gate.
+    ''' </summary>
+    Private Sub showLuminanceTable()
         If LuminanceTable.IsDisposed Then
             LuminanceTable = New LuminanceTable_FORM
         End If
