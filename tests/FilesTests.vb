@@ -53,6 +53,17 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub AverageIntensityTabResamplesTenDegreeStepsToFive()
+        Dim main = TestSupport.MainWithFiles("test.ldt")
+        Try
+            ' 5° lies between the 0° and 10° rows of test.ldt: (300 + 295.4) / 2 rounds to 298.
+            Assert.Equal({"5 °", "298"}, {main.DataGridView1.Rows(2).Cells(0).Value, main.DataGridView1.Rows(2).Cells(1).Value})
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClickAndArrowKeysSwitchTheShownFile()
         Dim main = TestSupport.MainWithFiles("files_5deg.ldt", "files_5deg.ies")
         Try

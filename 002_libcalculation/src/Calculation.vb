@@ -863,18 +863,15 @@ Public Class Calculation
                             HangleValue = 1
                         Case 180, 180
                             Table(Hanglecount, 36) = O_IntDistr(Hangle, Vangle)
-                        Case > 0, < 180
-                            ' Fills at most one 5° target per source angle, and the target
-                            ' advances only when it is filled. This relies on a source angle
-                            ' existing below each 5° step; Vangle + 1 must also exist, which holds
-                            ' when the table ends at 180°.
-                            If O_VerticalAngles(Vangle) <= (HangleValue * 5) And O_VerticalAngles(Vangle + 1) > (HangleValue * 5) Then
-                                ' Passes the target angle followed by the two bracketing (angle,
-                                ' intensity) pairs.
-                                Table(Hanglecount, HangleValue) = Interpolation.Linear(HangleValue * 5, O_VerticalAngles(Vangle), O_IntDistr(Hangle, Vangle), O_VerticalAngles(Vangle + 1), O_IntDistr(Hangle, Vangle + 1))
-                                HangleValue += 1
-                            End If
                     End Select
+                    ' Fills every 5° target between this source angle and the next one, so
+                    ' coarser tables (10° steps) are resampled too; Vangle + 1 exists below 180°.
+                    While O_VerticalAngles(Vangle) < 180 AndAlso O_VerticalAngles(Vangle) <= (HangleValue * 5) AndAlso O_VerticalAngles(Vangle + 1) > (HangleValue * 5)
+                        ' Passes the target angle followed by the two bracketing (angle,
+                        ' intensity) pairs.
+                        Table(Hanglecount, HangleValue) = Interpolation.Linear(HangleValue * 5, O_VerticalAngles(Vangle), O_IntDistr(Hangle, Vangle), O_VerticalAngles(Vangle + 1), O_IntDistr(Hangle, Vangle + 1))
+                        HangleValue += 1
+                    End While
                 Next
                 Hanglecount += 1
             End If
@@ -904,12 +901,11 @@ Public Class Calculation
                     HangleValue = 1
                 Case 180, 180
                     Table(36) = TempTable(Vangle)
-                Case > 0, < 180
-                    If O_VerticalAngles(Vangle) <= (HangleValue * 5) And O_VerticalAngles(Vangle + 1) > (HangleValue * 5) Then
-                        Table(HangleValue) = Interpolation.Linear(HangleValue * 5, O_VerticalAngles(Vangle), TempTable(Vangle), O_VerticalAngles(Vangle + 1), TempTable(Vangle + 1))
-                        HangleValue += 1
-                    End If
             End Select
+            While O_VerticalAngles(Vangle) < 180 AndAlso O_VerticalAngles(Vangle) <= (HangleValue * 5) AndAlso O_VerticalAngles(Vangle + 1) > (HangleValue * 5)
+                Table(HangleValue) = Interpolation.Linear(HangleValue * 5, O_VerticalAngles(Vangle), TempTable(Vangle), O_VerticalAngles(Vangle + 1), TempTable(Vangle + 1))
+                HangleValue += 1
+            End While
         Next
 
         Return Table
