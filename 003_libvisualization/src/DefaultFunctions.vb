@@ -40,6 +40,8 @@ Friend Class DefaultFunctions
         ''' Determine current screen scale factors
         ''' </summary>
         Public Shared Function getScaleX() As Single
+            ' Mono has no gdi32 GetDeviceCaps; there the display is not scaled.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Return 1
             Dim g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
             Dim desktop As IntPtr = g.GetHdc
             Dim logicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))
@@ -50,6 +52,8 @@ Friend Class DefaultFunctions
         End Function
 
         Public Shared Function getScaleY() As Single
+            ' Mono has no gdi32 GetDeviceCaps; there the display is not scaled.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then Return 1
             Dim g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
             Dim desktop As IntPtr = g.GetHdc
             Dim logicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))

@@ -222,9 +222,8 @@ Public Class PolarDiagram
             ' input's bounds, so a second call with differently sized input starts clean.
             ReDim _IntDistr(_O_IntDistr.GetUpperBound(0), _O_IntDistr.GetUpperBound(1))
 
-            ' Mono has no gdi32 GetDeviceCaps for getScaleX/getScaleY; there the display is not scaled.
-            Dim scaleX As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleX(), 1)
-            Dim scaleY As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleY(), 1)
+            Dim scaleX As Single = getScaleX()
+            Dim scaleY As Single = getScaleY()
 
             For MajorPlane = 0 To O_IntDistr.GetUpperBound(0)
                 For MinorPlane = 0 To O_IntDistr.GetUpperBound(1)
@@ -1112,9 +1111,8 @@ Public Class PolarDiagram
         Public Sub createPolarDiagram()
             'Create Polar Diagram
             ReDim _IntDistr(_O_IntDistr.GetUpperBound(0), _O_IntDistr.GetUpperBound(1))
-            ' Mono has no gdi32 GetDeviceCaps for getScaleX/getScaleY; there the display is not scaled.
-            Dim scaleX As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleX(), 1)
-            Dim scaleY As Single = If(Type.GetType("Mono.Runtime") Is Nothing, getScaleY(), 1)
+            Dim scaleX As Single = getScaleX()
+            Dim scaleY As Single = getScaleY()
 
             For MajorPlane = 0 To O_IntDistr.GetUpperBound(0)
                 For MinorPlane = 0 To O_IntDistr.GetUpperBound(1)
