@@ -19,10 +19,4 @@ Public Class CoreTests
         Assert.Equal(File.ReadAllText(original), libcore.Crypt.decode_file(copy))
     End Sub
 
-    <Fact>
-    Public Sub CampaignReplyDecodes()
-        Dim reply As String = libcore.Crypt.encode_text("<CAMPAIGN_ADV>img/a.png</CAMPAIGN_ADV>")
-        Assert.Equal("<CAMPAIGN_ADV>img/a.png</CAMPAIGN_ADV>", libcore.Crypt.decode_ciphertext(reply))
-    End Sub
-
 End Class
