@@ -29,6 +29,19 @@ Friend Class DefaultFunctions
     Public Class Helpers
 
         ''' <summary>
+        ''' libgdiplus (Mono) records nothing into a metafile stream and leaves the file empty. Then
+        ''' draw runs again on bitmap, which is written as PNG into the stream; Image.FromFile tells
+        ''' the format from the content. A stream that holds the metafile is left as it is.
+        ''' </summary>
+        Public Shared Sub savePngWhereMetafileIsEmpty(stream As IO.Stream, bitmap As Bitmap, draw As Action(Of Graphics))
+            If stream.Length > 0 Then Return
+            Using g As Graphics = Graphics.FromImage(bitmap)
+                draw(g)
+            End Using
+            bitmap.Save(stream, Imaging.ImageFormat.Png)
+        End Sub
+
+        ''' <summary>
         ''' Reads a capability of a device context; the two constants below are the index values
         ''' passed to it.
         ''' </summary>

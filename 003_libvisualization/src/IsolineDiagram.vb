@@ -253,7 +253,8 @@ Public Class IsolineDiagram
     ''' <summary>
     ''' Entry point of the roadway isolux dialog. MH goes to metres through getConversionFactor, so
     ''' the grid values and the contourLines levels are in lux. The diagram is recorded into a
-    ''' metafile at saveFilePath the same way PolarDiagram.createPolarDiagram does it.
+    ''' metafile at saveFilePath the same way PolarDiagram.createPolarDiagram does it, or as PNG
+    ''' where the metafile stays empty (Mono).
     ''' </summary>
     Public Sub getIsolineDiagram()
         getConversionFactor()
@@ -277,15 +278,10 @@ Public Class IsolineDiagram
         gr.Dispose()
         metafile.Dispose()
 
-        ' libgdiplus (Mono) records nothing into a metafile stream and leaves the file empty. Then
-        ' the same drawing goes into the bitmap, written as PNG under the .wmf name; Image.FromFile
-        ' tells the format from the content.
-        If stream.Length = 0 Then
-            gr = Graphics.FromImage(bitmap)
-            drawIsolineDiagram(X, Y, Z)
-            gr.Dispose()
-            bitmap.Save(stream, Imaging.ImageFormat.Png)
-        End If
+        DefaultFunctions.Helpers.savePngWhereMetafileIsEmpty(stream, bitmap, Sub(g)
+                                                                                 gr = g
+                                                                                 drawIsolineDiagram(X, Y, Z)
+                                                                             End Sub)
         stream.Close()
         bitmap.Dispose()
     End Sub

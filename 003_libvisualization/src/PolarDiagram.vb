@@ -281,17 +281,11 @@ Public Class PolarDiagram
                 ' first would leave an incomplete file.
                 g.Dispose()
                 metafile.Dispose()
-                ' libgdiplus (Mono) records nothing into a metafile stream and leaves the file
-                ' empty. Then the same drawing goes into the bitmap, written as PNG under the .wmf
-                ' name; Image.FromFile tells the format from the content.
-                If stream.Length = 0 Then
-                    g = Graphics.FromImage(bitmap)
-                    g.Clear(Color.White)
-                    drawDiagramBackground(g)
-                    drawPolarCurve(g)
-                    g.Dispose()
-                    bitmap.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
-                End If
+                savePngWhereMetafileIsEmpty(stream, bitmap, Sub(bg)
+                                                                bg.Clear(Color.White)
+                                                                drawDiagramBackground(bg)
+                                                                drawPolarCurve(bg)
+                                                            End Sub)
                 stream.Close()
                 stream.Dispose()
 
@@ -1166,20 +1160,16 @@ Public Class PolarDiagram
             ' completed, and only then is the stream closed.
             g.Dispose()
             metafile.Dispose()
-            ' On Mono the metafile stays empty (see PolarDiagram.createPolarDiagram): the drawing is
-            ' redone on the bitmap and written as PNG; a drawing error was already shown above.
-            If stream.Length = 0 Then
-                g = Graphics.FromImage(bitmap)
-                g.Clear(Color.White)
-                Try
-                    drawDiagramBackground(g)
-                    If isAnimated Then drawAnimatedPolarCurve(g) Else drawPolarCurve(g)
-                    drawInformations(g)
-                Catch
-                End Try
-                g.Dispose()
-                bitmap.Save(stream, System.Drawing.Imaging.ImageFormat.Png)
-            End If
+            ' A drawing error was already shown above, so the second drawing shows none.
+            savePngWhereMetafileIsEmpty(stream, bitmap, Sub(bg)
+                                                            bg.Clear(Color.White)
+                                                            Try
+                                                                drawDiagramBackground(bg)
+                                                                If isAnimated Then drawAnimatedPolarCurve(bg) Else drawPolarCurve(bg)
+                                                                drawInformations(bg)
+                                                            Catch
+                                                            End Try
+                                                        End Sub)
             stream.Close()
             stream.Dispose()
 
