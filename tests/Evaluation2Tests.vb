@@ -19,53 +19,20 @@ Public Class Evaluation2Tests
         Return MainWithFiles(files)
     End Function
 
-    ''' <summary>Runs the program's own steps in the order its menu handler joins them.</summary>
-    Private Shared Sub Run(main As Garremex.Main, ParamArray steps As String())
-        For Each s In steps
-            CallPrivate(main, s)
-        Next
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>
     ''' Clicks an export item and answers the Save dialog it opens with a new file of the given
     ''' extension, as a user types the name and presses Save; every other window is answered OK
     ''' and noted in Answered. Returns the file name.
     ''' </summary>
     Private Shared Function SaveAs(item As ToolStripItem, ext As String) As String
-        Dim target = Path.Combine(Path.GetTempPath(), "evalB-" & Guid.NewGuid().ToString("N") & ext)
-        Dim answerTimer As Timer = GetType(TestSupport).GetField("answerTimer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim field = Function(owner As Object, name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                    Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)
-                    If TypeOf owner Is FileDialog Then
-                        CType(field(owner, "fileNameComboBox"), ComboBox).Text = target
-                        CType(field(owner, "openSaveButton"), Button).PerformClick()
-                    Else
-                        Answered.Add(f.GetType().Name & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                        f.DialogResult = DialogResult.OK
-                    End If
-                Next
-            End Sub
-        answerTimer.Stop()
-        t.Start()
-        Try
-            item.PerformClick()
-        Finally
-            t.Dispose()
-            answerTimer.Start()
-        End Try
-        Return target
+        Return AnswerFileDialog(Path.Combine(Path.GetTempPath(), "evalB-" & Guid.NewGuid().ToString("N") & ext), DialogResult.OK, AddressOf item.PerformClick)
     End Function
 
     <Fact>
     Public Sub CoefficientOfUtilizationTableGoesToClipboardCsvAndTxt()
         Dim main = Open("test.ldt")
         Try
-            Run(main, "set_handlers_for_coeffutilization", "set_window_form_design_for_coeffutilization", "set_language_for_coeffutilization",
+            CallSteps(main, "set_handlers_for_coeffutilization", "set_window_form_design_for_coeffutilization", "set_language_for_coeffutilization",
                 "set_default_cu_datatable_for_coeffutilization", "get_cu_for_coeffutilization", "set_datatable_for_coeffutilization", "set_datatable_design_for_coeffutilization")
             Dim form = main.CoeffUtilization_FORM
             form.Show()
@@ -84,7 +51,7 @@ Public Class Evaluation2Tests
     Public Sub WallAndCeilingCavityExitanceTables()
         Dim main = Open("test.ies")
         Try
-            Run(main, "set_handlers_for_WEC", "set_window_form_design_for_WEC", "set_language_for_WEC", "set_default_WEC_datatable", "set_WEC_datatable_design", "get_result_for_WEC", "set_WEC_datatable",
+            CallSteps(main, "set_handlers_for_WEC", "set_window_form_design_for_WEC", "set_language_for_WEC", "set_default_WEC_datatable", "set_WEC_datatable_design", "get_result_for_WEC", "set_WEC_datatable",
                 "set_handlers_for_CCEC", "set_window_form_design_for_CCEC", "set_language_for_CCEC", "set_default_CCEC_datatable", "set_CCEC_datatable_design", "get_result_for_CCEC", "set_CCEC_datatable")
             main.WEC_FORM.Show()
             main.CCEC_FORM.Show()
@@ -103,7 +70,7 @@ Public Class Evaluation2Tests
     Public Sub WallExitanceRefusesUplightOnlyData()
         Dim main = Open("test.ies", "uplight.ies")
         Try
-            Run(main, "set_handlers_for_WEC", "set_window_form_design_for_WEC", "set_language_for_WEC", "set_default_WEC_datatable", "set_WEC_datatable_design", "get_result_for_WEC", "set_WEC_datatable")
+            CallSteps(main, "set_handlers_for_WEC", "set_window_form_design_for_WEC", "set_language_for_WEC", "set_default_WEC_datatable", "set_WEC_datatable_design", "get_result_for_WEC", "set_WEC_datatable")
             main.WEC_FORM.Show()
             CallPrivate(main, "openFileWithShowingChanges", 1)
             main.WEC_FORM.tsmi_Refresh.PerformClick()
@@ -118,7 +85,7 @@ Public Class Evaluation2Tests
         Dim main = Open("test.ldt")
         Try
             Assert.True(CallPrivate(main, "check_dimensions_for_UGR"))
-            Run(main, "set_language_to_UGR", "set_windowstyle_to_UGR", "add_handlers_to_UGR", "set_UGR_datatable", "set_datatable_design_to_UGR", "calc_and_fill_UGR_table_with_data")
+            CallSteps(main, "set_language_to_UGR", "set_windowstyle_to_UGR", "add_handlers_to_UGR", "set_UGR_datatable", "set_datatable_design_to_UGR", "calc_and_fill_UGR_table_with_data")
             Dim ugr = main.eval_UGR
             ugr.Show()
             ' Four header rows and 19 room sizes by ten reflectance columns.
@@ -149,7 +116,7 @@ Public Class Evaluation2Tests
     Public Sub EN13201IntensityClassG6AndGlareClassD6()
         Dim main = Open("test.ldt")
         Try
-            Run(main, "set_handlers_for_EN13201", "set_window_form_design_for_EN13201", "set_language_for_EN13201", "set_default_datatable_for_EN13201", "set_datatable_design_for_EN13201", "get_result_for_EN13201")
+            CallSteps(main, "set_handlers_for_EN13201", "set_window_form_design_for_EN13201", "set_language_for_EN13201", "set_default_datatable_for_EN13201", "set_datatable_design_for_EN13201", "get_result_for_EN13201")
             Dim f = main.EN13201_FORM
             f.Show()
             ' 300 · cos 70° · 1.2 = 123 cd/klm at 70°, 0 at 90° and above: G*6, at its 0 cd limit.
@@ -167,7 +134,7 @@ Public Class Evaluation2Tests
     Public Sub EN13201WithoutLuminousAreaGivesNoGlareIndex()
         Dim main = Open("uplight.ies")
         Try
-            Run(main, "set_handlers_for_EN13201", "set_default_datatable_for_EN13201", "get_result_for_EN13201")
+            CallSteps(main, "set_handlers_for_EN13201", "set_default_datatable_for_EN13201", "get_result_for_EN13201")
             Assert.EndsWith("= n.a", main.EN13201_FORM.lbl_intClass.Text)
             Assert.Contains("= n.a (", main.EN13201_FORM.lbl_glare_index.Text)
         Finally
@@ -179,7 +146,7 @@ Public Class Evaluation2Tests
     Public Sub BugRatingWithLcsDiagramAndItsExport()
         Dim main = Open("test.ies")
         Try
-            Run(main, "set_BUGrating_language", "Add_LCSDiagram_Handlers", "Set_LCSDiagram_Style", "Set_Parameters_For_LCS_DataGridView", "set_LCS_defalt_calc_parameters",
+            CallSteps(main, "set_BUGrating_language", "Add_LCSDiagram_Handlers", "Set_LCSDiagram_Style", "Set_Parameters_For_LCS_DataGridView", "set_LCS_defalt_calc_parameters",
                 "FillLCSDataGridView", "Set_LCSDataGridview_Style", "Set_LCSDiagram_Parameters")
             Dim lcs = main.LCS_Evolution
             lcs.Show()
@@ -201,7 +168,7 @@ Public Class Evaluation2Tests
     Public Sub RoadwayCoefficientOfUtilizationDiagram()
         Dim main = Open("test.ies")
         Try
-            Run(main, "Set_CU_Diagram_WindowStyle", "set_CU_diagram_language", "Set_Default_ClickEvents", "set_fileinformations_for_CU_table",
+            CallSteps(main, "Set_CU_Diagram_WindowStyle", "set_CU_diagram_language", "Set_Default_ClickEvents", "set_fileinformations_for_CU_table",
                 "CU_Diagram_DefaultTable_Click", "Set_CUDiagram_Style", "Set_Parameters_For_CUDiagram")
             Dim cu = main.CU_Diagram
             cu.Show()
@@ -220,7 +187,7 @@ Public Class Evaluation2Tests
     Public Sub RoadwayIsoluxDiagramAndItsExport()
         Dim main = Open("test.ldt", "test.ies")
         Try
-            Run(main, "setIsoluxDiagramFormDesign", "setIsoluxDiagramLanguage", "setIsoluxDiagramLuminaireMountingStd", "setIsoluxDiagramFileSelector",
+            CallSteps(main, "setIsoluxDiagramFormDesign", "setIsoluxDiagramLanguage", "setIsoluxDiagramLuminaireMountingStd", "setIsoluxDiagramFileSelector",
                 "calcRoadwayIsoluxDiagram", "setIsoluxDiagramClickEvents", "showIsoluxDiagramForm")
             Dim iso = main.form_IsoluxDiagram
             Assert.True(iso.tsmi_AccToEU.Checked)
@@ -237,9 +204,9 @@ Public Class Evaluation2Tests
     Public Sub ComparationOfAllOpenedFiles()
         Dim main = Open("test.ldt", "test.ies")
         Try
-            Run(main, "add_comparation_button_event_handlers", "Set_ComparationTable_WindowStyle", "get_comparation_datatable", "set_comparation_datatable_default_style")
+            CallSteps(main, "add_comparation_button_event_handlers", "Set_ComparationTable_WindowStyle", "get_comparation_datatable", "set_comparation_datatable_default_style")
             main.ComparationTable.Show()
-            Run(main, "Reload_Active_File")
+            CallSteps(main, "Reload_Active_File")
             Dim csv = File.ReadAllLines(SaveAs(main.ComparationTable.ExportToCSVFile, ".csv"))
             Assert.Equal("Parameter,Unit \ Filename,test.ldt,test.ies,AVERAGE,STDEV,STDEV%,MAX,MIN,MAX-MIN", csv(0))
             Assert.Contains("Total flux,[lm],942,942,942,0,0,942,942,0", csv)
@@ -253,7 +220,7 @@ Public Class Evaluation2Tests
     Public Sub ZonalLumenCalculator()
         Dim main = Open("test.ldt")
         Try
-            Run(main, "SetZonalLumenCalculatorStartValues", "SetZonalLumenCalculatorEvents", "SetZonalLumenCalculatorWindowStyle", "SetZonalLumenCalculatorLanguage", "ShowZonalLumenCalculatorWindow")
+            CallSteps(main, "SetZonalLumenCalculatorStartValues", "SetZonalLumenCalculatorEvents", "SetZonalLumenCalculatorWindowStyle", "SetZonalLumenCalculatorLanguage", "ShowZonalLumenCalculatorWindow")
             Dim z = main.ZonalLumenCalculatorWindow
             ' 0° to 30°: 300 · π · sin² 30° = 235.6 lm; the rest of the 942.47 lm is 706.86 lm.
             z.cmbVEndPoint.Text = "30"
@@ -275,7 +242,7 @@ Public Class Evaluation2Tests
     Public Sub ConeLumenCalculator()
         Dim main = Open("test.ldt")
         Try
-            Run(main, "SetConeLumenCalculatorStartValues", "ConeLumenCalculatorEventHandlers", "ConeLumenCalculatorWindowStyle", "SetConeLumenCalculatorLanguage", "ShowConeLumenCalculatorWindow")
+            CallSteps(main, "SetConeLumenCalculatorStartValues", "ConeLumenCalculatorEventHandlers", "ConeLumenCalculatorWindowStyle", "SetConeLumenCalculatorLanguage", "ShowConeLumenCalculatorWindow")
             Dim c = main.ConeLumenCalculatorWindow
             ' A 60° cone reaches 30° from the nadir.
             c.ConeAngle.Text = "60"

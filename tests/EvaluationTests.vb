@@ -17,43 +17,12 @@ Public Class EvaluationTests
         Return MainWithFiles(file)
     End Function
 
-    Private Shared Sub Run(main As Garremex.Main, ParamArray steps As String())
-        For Each s In steps
-            CallPrivate(main, s)
-        Next
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>
     ''' Runs an export and answers the Save dialog it opens with a new file of the given extension,
     ''' as a user types the name and presses Save; other windows are answered OK. Returns the path.
     ''' </summary>
     Private Shared Function SaveAs(export As Action, ext As String) As String
-        Dim target = Path.Combine(Path.GetTempPath(), "evalA-" & Guid.NewGuid().ToString("N") & ext)
-        Dim shared_ As Timer = GetType(TestSupport).GetField("answerTimer", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
-        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        shared_.Stop()
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick,
-                Sub()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                        Dim owner = f.GetType().GetField("owner", flags)?.GetValue(f)
-                        If TypeOf owner Is FileDialog Then
-                            CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(owner), ComboBox).Text = target
-                            CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(owner), Button).PerformClick()
-                        Else
-                            f.DialogResult = DialogResult.OK
-                        End If
-                    Next
-                End Sub
-            t.Start()
-            Try
-                export()
-            Finally
-                shared_.Start()
-            End Try
-        End Using
-        Return target
+        Return AnswerFileDialog(Path.Combine(Path.GetTempPath(), "evalA-" & Guid.NewGuid().ToString("N") & ext), DialogResult.OK, export)
     End Function
 
     ''' <summary>True when the image file holds any pixel that is not white.</summary>
@@ -77,7 +46,7 @@ Public Class EvaluationTests
     Public Sub ZonalLumensTableSumsTheSphereAndExportsIt()
         Dim main = Open("cosine.ldt")
         Try
-            Run(main, "Set_Events_For_ZonalLumensTable", "Set_DefaultParameters_For_ZonalLumensTable")
+            CallSteps(main, "Set_Events_For_ZonalLumensTable", "Set_DefaultParameters_For_ZonalLumensTable")
             Dim grid = main.ZonalLumensTableWindow.ZonalLumensTable_DGV
             ' Zone 0°–10° holds 1000·π·sin²10° = 94.7 lm; the running total at 90° is 1000·π.
             Assert.Equal(94.72, CDbl(Row(grid, "10 °").Cells(4).Value), 0.05)
@@ -156,7 +125,7 @@ Public Class EvaluationTests
     Public Sub BeamAndFieldAnglesOfTheCosine()
         Dim main = Open("cosine.ies")
         Try
-            Run(main, "setBeamAndFieldAngleFormDesign", "setBeamAndFieldAngleClickEvents", "setBeamAndFieldAngleLanguage", "showBeamAndFieldAngleForm", "calcBeamAndFieldAngle")
+            CallSteps(main, "setBeamAndFieldAngleFormDesign", "setBeamAndFieldAngleClickEvents", "setBeamAndFieldAngleLanguage", "showBeamAndFieldAngleForm", "calcBeamAndFieldAngle")
             Dim form = main.form_BeamAndFieldAngles
             Dim until = DateTime.Now.AddSeconds(20)
             While Not form.lbl_FieldLumenValue.Text.EndsWith(" lm") AndAlso DateTime.Now < until
@@ -178,7 +147,7 @@ Public Class EvaluationTests
         ' diagram starts from the default colours that Options › Restore sets.
         Garremex.DefaultControls.RestoreProperties.Restore_PolarDiagram_Properties()
         Try
-            Run(main, "SetAdvancedPolarDiagramFormLanguage", "SetAdvancedPolarDiagramFormStyle", "setAdvanvedPolarDiagramFormDefaultValues", "setAdvancedPolarDiagramFormHandlers", "getAdvancedPolarDiagram", "showAdvancedPolarDiagramForm")
+            CallSteps(main, "SetAdvancedPolarDiagramFormLanguage", "SetAdvancedPolarDiagramFormStyle", "setAdvanvedPolarDiagramFormDefaultValues", "setAdvancedPolarDiagramFormHandlers", "getAdvancedPolarDiagram", "showAdvancedPolarDiagramForm")
             Assert.NotNull(main.form_AdvancedPolarDiagram.pbx_PolarDiagram.Image)
             Dim png = SaveAs(AddressOf main.form_AdvancedPolarDiagram.tsmi_Export.PerformClick, ".png")
             Assert.True(HasDrawing(png))
@@ -191,7 +160,7 @@ Public Class EvaluationTests
     Public Sub PolarPlot3DIsRenderedAndExportedAsImage()
         Dim main = Open("cosine.ldt")
         Try
-            Run(main, "setPolarPlotFormLanguage", "addPolarPlotEventHandlers", "addPolatPlotFormStyle", "setPolarPlotDefaultProperties", "addIntDistrTo3DPolarPlot", "showPolarPlotForm")
+            CallSteps(main, "setPolarPlotFormLanguage", "addPolarPlotEventHandlers", "addPolatPlotFormStyle", "setPolarPlotDefaultProperties", "addIntDistrTo3DPolarPlot", "showPolarPlotForm")
             Dim until = DateTime.Now.AddSeconds(1)
             While DateTime.Now < until
                 Application.DoEvents()

@@ -19,6 +19,7 @@ Public Module TestSupport
 
     Private answerTimer As Timer
     Private answer As DialogResult = DialogResult.OK
+    Private dialogFile As String
 
     ''' <summary>
     ''' Points the working folder at the test output (img/, licenses/) and the app data folder at
@@ -49,7 +50,13 @@ Public Module TestSupport
 
     Private Sub CloseModalForms(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal Then
+            ' Mono's file dialog window keeps its FileDialog in owner: the name is typed and the
+            ' Save/Open button pressed, as a user does.
+            Dim owner = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic)?.GetValue(f)
+            If f.Modal AndAlso dialogFile IsNot Nothing AndAlso TypeOf owner Is FileDialog Then
+                CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner), ComboBox).Text = dialogFile
+                CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(owner), Button).PerformClick()
+            ElseIf f.Modal Then
                 ' Mono's message box draws its text itself and keeps it in msgbox_text.
                 Dim msg = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)?.GetValue(f)
                 Answered.Add(f.GetType().Name & ": " & f.Text & " " & If(msg Is Nothing, "", msg & " ") & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
@@ -57,6 +64,23 @@ Public Module TestSupport
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' Runs action while the file dialog it opens is answered with fileName and every other modal
+    ''' window with result; afterwards the earlier answer holds again. Returns fileName.
+    ''' </summary>
+    Public Function AnswerFileDialog(fileName As String, result As DialogResult, action As Action) As String
+        Dim before As DialogResult = answer
+        dialogFile = fileName
+        answer = result
+        Try
+            action()
+        Finally
+            dialogFile = Nothing
+            answer = before
+        End Try
+        Return fileName
+    End Function
 
     ''' <summary>Calls a method of the program's own code that is not public.</summary>
     Public Function CallPrivate(target As Object, name As String, ParamArray args As Object()) As Object
@@ -69,6 +93,14 @@ Public Module TestSupport
             Throw ex.InnerException
         End Try
     End Function
+
+    ''' <summary>Runs the program's own steps in the order its menu handler joins them.</summary>
+    Public Sub CallSteps(main As Garremex.Main, ParamArray steps As String())
+        For Each s In steps
+            CallPrivate(main, s)
+        Next
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>Reads a field of the program's own code that is not public.</summary>
     Public Function GetPrivate(target As Object, name As String) As Object

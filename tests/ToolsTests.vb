@@ -14,9 +14,7 @@ Public Class ToolsTests
     ''' </summary>
     Private Shared Function OpenTool(formField As String, setups As String, ByRef main As Garremex.Main) As Object
         main = TestSupport.MainWithFiles("tools.ldt", "test.ies")
-        For Each name In setups.Split(" "c)
-            TestSupport.CallPrivate(main, name)
-        Next
+        TestSupport.CallSteps(main, setups.Split(" "c))
         Dim form As Object = TestSupport.GetPrivate(main, formField)
         form.Show()
         Return form
@@ -188,34 +186,18 @@ Public Class ToolsTests
         Dim main As Garremex.Main = Nothing
         Dim form = OpenTool("form_FluxConverterTool", "setLanguageForFluxConverterTool setFormStyleForFluxConverterTool setDefaultValuesForFluxCovnerterTool setHandlersForFluxConverterTool showFluxConverter", main)
         Dim target = IO.Path.Combine(IO.Path.GetTempPath(), "tools-" & Guid.NewGuid().ToString("N") & ".ldt")
-        ' The Save dialog gets the new name typed and Save pressed; every message box is answered No.
-        Dim answerTimer As Timer = GetType(TestSupport).GetField("answerTimer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-        Dim field = Function(owner As Object, name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(owner)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   Dim owner = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
-                                   If TypeOf owner Is FileDialog Then
-                                       CType(field(owner, "fileNameComboBox"), ComboBox).Text = target
-                                       CType(field(owner, "openSaveButton"), Button).PerformClick()
-                                   Else
-                                       f.DialogResult = DialogResult.No
-                                   End If
-                               Next
-                           End Sub
-        answerTimer.Stop()
-        t.Start()
         Try
-            form.nud_NormalizeTo.Value = CDec(Math.Round(ABS_TotalFlux * 2, 2))
-            form.btn_Apply.PerformClick()
-            t.Stop()
+            ' The Save dialog gets the new name typed and Save pressed; every message box is answered No.
+            TestSupport.AnswerFileDialog(target, DialogResult.No,
+                                         Sub()
+                                             form.nud_NormalizeTo.Value = CDec(Math.Round(ABS_TotalFlux * 2, 2))
+                                             form.btn_Apply.PerformClick()
+                                         End Sub)
             Assert.Equal(0, CInt(main.OpenedFilesDataGridView.Rows(0).Cells(4).Value))
             TestSupport.DropFiles(main, {target})
             TestSupport.CallPrivate(main, "openFileWithoutShowingChanges", 2)
             Assert.Equal({180.0, 160, 140, 120}, AtGamma(Symmetrized_IntDistrTable, 1))
         Finally
-            t.Dispose()
-            answerTimer.Start()
             form.Close()
             main.Close()
         End Try
