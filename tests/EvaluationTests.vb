@@ -109,6 +109,28 @@ Public Class EvaluationTests
     End Sub
 
     <Fact>
+    Public Sub AdvancedLuminanceTableFillsTheSymmetrizedGrid()
+        ' Quadrant symmetric, C 0 to 90 by 22.5 and γ 0 to 90 by 5: I = 1000·cos γ·(1 + C / 180)
+        ' on a 0.6 m × 1.2 m luminous area.
+        Dim main = Open("quadrant.ies")
+        Try
+            CallPrivate(main, "showLuminanceTable")
+            main.LuminanceTable.tsmi_valueIn_cdm2_LuminanceTable.PerformClick()
+            main.LuminanceTable.tsmi_advancedTable.PerformClick()
+            Dim grid = main.LuminanceTable.dgv_LuminanceTable
+            Assert.Equal({38, 18}, {grid.RowCount, grid.ColumnCount})
+            For Each r In Enumerable.Range(1, 19)
+                Assert.All(Enumerable.Range(1, 17), Sub(c) Assert.NotNull(grid.Rows(r).Cells(c).Value))
+            Next
+            ' C292.5 mirrors C67.5: 1053.3 cd / (0.72 m² · cos 40°) = 1910 cd/m².
+            Dim col = Enumerable.Range(1, 17).First(Function(c) CStr(grid.Rows(0).Cells(c).Value) = "C292.5")
+            Assert.Equal("1910", Row(grid, "40 °").Cells(col).Value.ToString)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LuminanceTableIsRefusedWithoutLuminousArea()
         Dim main = Open("noarea.ldt")
         Try
@@ -165,6 +187,8 @@ Public Class EvaluationTests
             While DateTime.Now < until
                 Application.DoEvents()
             End While
+            ' The label texture loads without a message box.
+            Assert.Empty(Answered)
             Dim png = SaveAs(AddressOf main.PolarPlot3DWindow.tsmi_ExportDiagram.PerformClick, ".png")
             Assert.True(HasDrawing(png))
         Finally

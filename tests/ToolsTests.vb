@@ -33,6 +33,8 @@ Public Class ToolsTests
             form.btn_Apply.PerformClick()
             Application.DoEvents()
             Assert.Equal(1, CInt(main.OpenedFilesDataGridView.Rows(row).Cells(4).Value))
+            ' The other file keeps its version.
+            Assert.Equal(0, CInt(main.OpenedFilesDataGridView.Rows(1 - row).Cells(4).Value))
             TestSupport.CallPrivate(main, "openFileWithoutShowingChanges", row)
             Return Symmetrized_IntDistrTable
         Finally
@@ -121,6 +123,16 @@ Public Class ToolsTests
         Assert.Equal({145, 181}, {Symmetrized_H.Length, Symmetrized_V.Length})
         Assert.Equal(t.Cast(Of Double).Max(), t(0, 30))
         Assert.InRange(ABS_TotalFlux, flux * 0.99, flux * 1.01)
+    End Sub
+
+    <Fact>
+    Public Sub Tilt_WorksOnTheFileChosenInTheSelector()
+        RunTool("form_TiltTool", "setTiltToolFormDesign setTiltToolFormEvents setTiltToolFormLanguage setTiltToolDefaultValues showTiltForm",
+                Sub(f)
+                    f.cbx_FileSelector.SelectedItem = "test.ies"
+                    f.nud_TiltingAngle.Value = 90
+                End Sub, 1)
+        Assert.Equal({145, 181}, {Symmetrized_H.Length, Symmetrized_V.Length})
     End Sub
 
     <Fact>

@@ -657,8 +657,7 @@ Partial Public Class Main
     Private Sub setTiltToolFormEvents()
         With form_TiltTool
 
-            ' Apply runs getTiltedIntDistr, which ignores the file selector and works on the
-            ' currently loaded file.
+            ' Apply runs getTiltedIntDistr on the file chosen in the file selector.
             AddHandler .btn_Apply.Click, Sub() getTiltedIntDistr()
             AddHandler .btn_Close.Click, Sub() closeTiltToolForm()
 
@@ -711,12 +710,15 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Tilts the currently loaded distribution, not the file chosen in the selector. The table is
-    ''' resampled onto a fixed grid, the pole intensities of the tilted result are looked up in the
-    ''' original table, the XYZ table is tilted and converted back, and the result is scaled to
-    ''' ABS_TotalFlux and saved with its new grid.
+    ''' Tilts the distribution of the file chosen in the selector. The table is resampled onto a
+    ''' fixed grid, the pole intensities of the tilted result are looked up in the original table,
+    ''' the XYZ table is tilted and converted back, and the result is scaled to ABS_TotalFlux and
+    ''' saved with its new grid. The main window's file is reloaded at the end.
     ''' </summary>
     Private Sub getTiltedIntDistr()
+
+        Dim selectedIndex As Integer = getOpenedFileListIndexFromFileSelector(form_TiltTool.cbx_FileSelector)
+        If selectedIndex = -1 Then Exit Sub
 
         Dim mobjXYZ As New libcalculation.XYZ()
         Dim mobjTilt As New libcalculation.Tilt()
@@ -733,6 +735,8 @@ Partial Public Class Main
         messagepanel.Show()
 
         Try
+            openFileWithoutShowingChanges(selectedIndex)
+
             Dim TiltAngle As Double = Convert.ToDouble(form_TiltTool.nud_TiltingAngle.Value)
 
             '"""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""""
@@ -829,8 +833,8 @@ Partial Public Class Main
                     Symmetrized_V = V
                     Symmetrized_IntDistrTable = newI
 
-                    ' Saved into the currently loaded file, the one the tilt was calculated from.
-                    saveModificationIntoTempFile(currentLoadedFileIndex)
+                    ' Saved into the chosen file, the one the tilt was calculated from.
+                    saveModificationIntoTempFile(selectedIndex)
                     IsModificationSave = True
 
                 Case MsgBoxResult.No

@@ -204,7 +204,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Same computation as the default table, but the grid size and labels follow Symmetrized_V and
     ''' Symmetrized_H, and get_A receives the symmetrized angles. Intensities are read from
-    ''' GlobalVariables.IntensityTable at the same index pair.
+    ''' Symmetrized_IntDistrTable at the same index pair.
     ''' </summary>
     Private Sub get_advanced_luminance_table()
 
@@ -259,7 +259,7 @@ Partial Public Class Main
                 If Luminance = 0 Then LuminanceTable.dgv_LuminanceTable.Rows(VerticalAngleIndex + 1).Cells(HorizontalAngleIndex + 1).Value = 0
 
                 If Luminance > 0 Then
-                    LuminanceTable.dgv_LuminanceTable.Rows(VerticalAngleIndex + 1).Cells(HorizontalAngleIndex + 1).Value = Math.Round(((GlobalVariables.IntensityTable(HorizontalAngleIndex, VerticalAngleIndex) * CandellaMultiplier) / Luminance), 0)
+                    LuminanceTable.dgv_LuminanceTable.Rows(VerticalAngleIndex + 1).Cells(HorizontalAngleIndex + 1).Value = Math.Round(((Symmetrized_IntDistrTable(HorizontalAngleIndex, VerticalAngleIndex) * CandellaMultiplier) / Luminance), 0)
                 End If
             Next VerticalAngleIndex
         Next HorizontalAngleIndex

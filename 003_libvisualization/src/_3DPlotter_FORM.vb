@@ -838,7 +838,7 @@ Public Class _3DPlotter_FORM
     ''' </summary>
     Private Sub GlControl1_Load(sender As Object, e As EventArgs) Handles GlControl1.Load
         GL.ClearColor(Me.diagram_color)
-        Dim texturePath As String = "img\3d_polar_planes.png"
+        Dim texturePath As String = "img/3d_polar_planes.png"
 
         texture = LoadTexture(texturePath)
 
