@@ -59,4 +59,23 @@ Public Class FormsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PressingACaptionLeavesTheProgramRunning()
+        Dim main = TestSupport.MainWithFiles("tools.ldt")
+        TestSupport.CallSteps(main, "setTiltToolFormDesign", "setTiltToolFormEvents", "setTiltToolFormLanguage", "setTiltToolDefaultValues", "showTiltForm")
+        Dim tool As libtools.Tilting_FORM = TestSupport.GetPrivate(main, "form_TiltTool")
+        Try
+            main.WindowState = FormWindowState.Normal
+            ' A left press on each caption, through the handler that the form wires to it.
+            For Each caption As Control In {main.pnlCaption, tool.pnlCaption}
+                TestSupport.CallPrivate(caption, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0))
+            Next
+            Application.DoEvents()
+            Assert.True(main.Visible AndAlso tool.Visible)
+        Finally
+            tool.Close()
+            main.Close()
+        End Try
+    End Sub
+
 End Class
