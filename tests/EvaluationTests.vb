@@ -110,7 +110,7 @@ Public Class EvaluationTests
 
     <Fact>
     Public Sub AdvancedLuminanceTableFillsTheSymmetrizedGrid()
-        ' Quadrant symmetric, C 0 to 90 by 22.5 and γ 0 to 90 by 5: I = 1000·cos γ·(1 + C / 180)
+        ' Quadrant symmetric, C 0 to 90 by 22.5 and γ 0 to 90 by 5: I = 1000·cos γ·(1 + sin γ·C / 180)
         ' on a 0.6 m × 1.2 m luminous area.
         Dim main = Open("quadrant.ies")
         Try
@@ -122,9 +122,9 @@ Public Class EvaluationTests
             For Each r In Enumerable.Range(1, 19)
                 Assert.All(Enumerable.Range(1, 17), Sub(c) Assert.NotNull(grid.Rows(r).Cells(c).Value))
             Next
-            ' C292.5 mirrors C67.5: 1053.3 cd / (0.72 m² · cos 40°) = 1910 cd/m².
+            ' C292.5 mirrors C67.5: 950.7 cd / (0.72 m² · cos 40°) = 1724 cd/m².
             Dim col = Enumerable.Range(1, 17).First(Function(c) CStr(grid.Rows(0).Cells(c).Value) = "C292.5")
-            Assert.Equal("1910", Row(grid, "40 °").Cells(col).Value.ToString)
+            Assert.Equal("1724", Row(grid, "40 °").Cells(col).Value.ToString)
         Finally
             main.Close()
         End Try

@@ -30,9 +30,16 @@ Public Class OptionsTests
         Return If(GetType(libcore.GlobalVariables).GetProperty(name), GetType(LocalVariables).GetProperty(name))
     End Function
 
-    ''' <summary>Reads My.Settings into the session as the splash screen does at every start.</summary>
+    ''' <summary>Reads My.Settings into the session as the splash screen does at every start; a new
+    ''' install first saves the factory values, as is_it_a_first_app_start does.</summary>
     Private Shared Sub loadSettingsAsAtStart()
         Garremex.My.MySettings.Default.Reload()
+        If Garremex.My.MySettings.Default.System_NewInstall Then
+            DefaultControls.RestoreProperties.RestoreAppAllProperties()
+            DefaultControls.SaveProperties.SaveAppAllProperties()
+            Garremex.My.MySettings.Default.System_NewInstall = False
+            Garremex.My.MySettings.Default.Save()
+        End If
         DefaultControls.LoadProperties.LoadAppStartProperties()
         DefaultControls.LoadProperties.LoadAppAllProperties()
     End Sub
