@@ -156,6 +156,7 @@ Public Class About
     End Sub
     Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Dim message As String = String.Format("mailto:{0}", "contact@photometry-tools.example")
+        Process.Start(message)
     End Sub
     ''' <summary>
     ''' Draws four one-pixel panels along the form's edges in WindowBorderColor. For a 925 by 623
