@@ -155,9 +155,10 @@ Public Class Comparation_CTRL
             RestoreProperties.Restore_Comparation_Properties()
             'UPDATE USER INTERFACE
             Load_Comparation_Properties_From_GlobalVariables()
-            ' SaveAs_BTN handles its own exceptions and sets its own message. The lines below then
-            ' replace that message with this method's result.
+            ' SaveAs_BTN handles its own exceptions and sets its own message. If it failed, that
+            ' message is kept; otherwise the lines below replace it with this method's result.
             SaveAs_BTN()
+            If EventMessageIndicator = -1 Then Exit Sub
             'ASSIGN MESSAGE
             EventMessageText = GlobalLanguage.OPERATION_MESSAGE_2
             EventMessageIndicator = 1
