@@ -905,6 +905,8 @@ Public Class DefaultControls
             ' GetUpperBound(0) is the last row index. An empty table gives -1, so the loop does
             ' not run and "" is saved, which loads back as a table with no rows.
             For i As Integer = 0 To KeywordsManager_DefaultKeywords.GetUpperBound(0)
+                ' A row without a keyword is left out, as the keyword page leaves it out.
+                If KeywordsManager_DefaultKeywords(i, 0) = "" Then Continue For
                 ' A non-empty value is written unchanged between separators.
                 If KeywordsManager_DefaultKeywords(i, 1) <> "" Then
                     _defaultKeywords = _defaultKeywords & KeywordsManager_DefaultKeywords(i, 0) & "//---+++---//" & KeywordsManager_DefaultKeywords(i, 1) & "//---+++---//"
