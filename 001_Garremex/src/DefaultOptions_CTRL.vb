@@ -107,7 +107,7 @@ Public Class DefaultOptions_CTRL
             Case 1
                 AutoCorr_NegativeIntensity_ToValue.SelectedItem = "ABS"
             Case Else
-                AutoCorr_NegativeIntensity_ToValue.SelectedItem = 0
+                AutoCorr_NegativeIntensity_ToValue.SelectedItem = "0"
         End Select
 
         ' Rounding digit counts must lie between 0 and 5, the Maximum set on these spin boxes; a
