@@ -188,7 +188,7 @@ Public Class KeywordsManager_CTRL
             value2 = KeywordsDataTable.Rows(row).Cells(1).Value
 
             If value IsNot Nothing And value <> "" Then
-                If value IsNot Nothing Then
+                If value2 IsNot Nothing Then
                     Arr = Arrays.addElementToArray(Arr, {value, value2})
                 Else
                     Arr = Arrays.addElementToArray(Arr, {value, String.Empty})
