@@ -337,9 +337,10 @@ Public Class LCS_Diagram_CTRL
         Try
             DefaultControls.RestoreProperties.Restore_LCSDiagram_Properties()
             Load_LCS_Propetries_From_GlobalVariables()
-            ' SaveAs_BTN handles its own exceptions and sets its own message and indicator. The
-            ' lines below then replace both with OPERATION_MESSAGE_3 and 1.
+            ' SaveAs_BTN handles its own exceptions and sets its own message and indicator. Only
+            ' when it succeeds do the lines below replace both with OPERATION_MESSAGE_3 and 1.
             SaveAs_BTN()
+            If EventMessageIndicator <> 1 Then Return
             EventMessageText =
                 GlobalLanguage.OPERATION_MESSAGE_3
             EventMessageIndicator =
