@@ -85,7 +85,7 @@ Public Class LicenseManager_MessageBox
             MoveForm()
         End If
     End Sub
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, Label2.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, Label2.MouseMove
         resizeDir = ResizeDirection.None
 
     End Sub
