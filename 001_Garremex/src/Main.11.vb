@@ -454,7 +454,10 @@ Partial Public Class Main
     ''' <summary>
     ''' Same routing to parameterless subs as the rounding tool.
     ''' </summary>
+    Private mirrorToolHandlersForm As Mirroring_FORM
     Private Sub setHandlersForMirrorTool()
+        If mirrorToolHandlersForm Is form_MirrorTool Then Exit Sub
+        mirrorToolHandlersForm = form_MirrorTool
         With form_MirrorTool
             AddHandler .btn_Apply.Click, AddressOf getMirroredIntdistr
             AddHandler .btn_Close.Click, AddressOf closeMirrorForm
@@ -573,10 +576,10 @@ Partial Public Class Main
             ' back.
             Msg_ShowingResult = MsgBox(GlobalLanguage.MIRROR_TOOL_QUESTIONS1.Trim, MsgBoxStyle.YesNoCancel)
             Select Case Msg_ShowingResult
-                ' Cancel returns at once, skipping the notifier and the final reopen of the
-                ' current file.
+                ' Cancel reopens the current file and returns at once, skipping the notifier.
                 Case MsgBoxResult.Cancel
                     operationDone = False
+                    openFileWithShowingChanges(currentLoadedFileIndex)
                     Exit Sub
                 Case MsgBoxResult.Yes
                     ' Both Yes and No replace the loaded table with the mirrored one before
