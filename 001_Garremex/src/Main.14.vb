@@ -13,6 +13,9 @@ Partial Public Class Main
 
 #Region "Var"
 
+    ' The table windows whose buttons have already been wired to the handlers in this file.
+    Private IntensityTable_HandlersSetFor As Object = Nothing
+    Private LuminanceTable_HandlersSetFor As Object = Nothing
 
 #End Region 'Variables in main.vb file
 
@@ -205,6 +208,10 @@ Partial Public Class Main
     ''' ends by rebuilding the grid.
     ''' </summary>
     Private Sub Set_EventHandler_For_IntensityTable()
+        If IntensityTable_HandlersSetFor Is IntensityTable Then
+            Exit Sub
+        End If
+        IntensityTable_HandlersSetFor = IntensityTable
         AddHandler IntensityTable.AdvancedTable_For_IntensityTable_BTN.Click, AddressOf GetAdvancedIntensityTable
         AddHandler IntensityTable.DefaultTable_For_IntensityTable_BTN.Click, AddressOf GetDefaultIntensityTable
         AddHandler IntensityTable.Refresh_For_IntensityTable.Click, AddressOf Refresh_IntensityTable
@@ -575,6 +582,10 @@ Partial Public Class Main
     ''' follow the new selection.
     ''' </summary>
     Private Sub Set_EventHandler_For_LuminanceTable()
+        If LuminanceTable_HandlersSetFor Is LuminanceTable Then
+            Exit Sub
+        End If
+        LuminanceTable_HandlersSetFor = LuminanceTable
         AddHandler LuminanceTable.tsmi_valueIn_cdft2_LuminanceTable.Click, AddressOf Set_Value_cdft2_For_LuminanceTable
         AddHandler LuminanceTable.tsmi_valueIn_cdm2_LuminanceTable.Click, AddressOf Set_Value_cdm2_For_LuminanceTable
         AddHandler LuminanceTable.tsmi_valueIn_cdklmft2_LuminanceTable.Click, AddressOf Set_Value_cdklmft2_For_LuminanceTable
