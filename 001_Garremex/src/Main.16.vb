@@ -8,6 +8,9 @@ Partial Public Class Main
 #Region "  ************************* GLOBAL DECLARATIONS Sub & Functions *************************************"
 
     'STARTING GLOBAL DECLARATIONS SUB AND FUNCTION
+    Private handlers_form_for_coeffutilization As Object
+    Private handlers_form_for_WEC As Object
+    Private handlers_form_for_CCEC As Object
 
 
 #End Region
@@ -96,6 +99,8 @@ Partial Public Class Main
     ''' CoeffUtilization_FORM holds when the item is clicked.
     ''' </summary>
     Private Sub set_handlers_for_coeffutilization()
+        If handlers_form_for_coeffutilization Is CoeffUtilization_FORM Then Exit Sub
+        handlers_form_for_coeffutilization = CoeffUtilization_FORM
         AddHandler CoeffUtilization_FORM.tsmi_Refresh.Click, AddressOf refresh_handler_for_coeffutilization
         AddHandler CoeffUtilization_FORM.tsmi_clipboard_export.Click, AddressOf clipboard_export_handler_for_coeffutilization
         AddHandler CoeffUtilization_FORM.tsmi_csv_export.Click, AddressOf csv_export_handler_for_coeffutilization
@@ -316,6 +321,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub set_handlers_for_WEC()
+        If handlers_form_for_WEC Is WEC_FORM Then Exit Sub
+        handlers_form_for_WEC = WEC_FORM
         AddHandler WEC_FORM.tsmi_Refresh.Click, AddressOf refresh_handler_for_WEC
         AddHandler WEC_FORM.tsmi_clipboard_export.Click, AddressOf clipboard_export_handler_for_WEC
         AddHandler WEC_FORM.tsmi_csv_export.Click, AddressOf csv_export_handler_for_WEC
@@ -516,6 +523,8 @@ Partial Public Class Main
     End Sub
 
     Private Sub set_handlers_for_CCEC()
+        If handlers_form_for_CCEC Is CCEC_FORM Then Exit Sub
+        handlers_form_for_CCEC = CCEC_FORM
         AddHandler CCEC_FORM.tsmi_Refresh.Click, AddressOf refresh_handler_for_CCEC
         AddHandler CCEC_FORM.tsmi_clipboard_export.Click, AddressOf clipboard_export_handler_for_CCEC
         AddHandler CCEC_FORM.tsmi_csv_export.Click, AddressOf csv_export_handler_for_CCEC
