@@ -285,9 +285,9 @@ Partial Public Class Main
             .lbl_FileName.Text = GlobalLanguage.BEAMANDFIELD_FILENAME_TITLE.Trim() & ": " & GlobalVariables.Filename
             .lbl_FileName.Refresh()
             ' Title texts end with " =" so that the value placed beside them reads as an equation.
-            .lbl_CentroidAzimuthValue.Text = GlobalLanguage.BEAMANDFIELD_CENTROID_AZIMUTH_TITLE.Trim() & " ="
-            .lbl_CentroidElevationValue.Text = GlobalLanguage.BEAMANDFIELD_CENTROID_ELEVATION_TITLE.Trim() & " ="
-            .lbl_CentreBeamIntensityValue.Text = GlobalLanguage.BEAMANDFIELD_CENTRE_BEAM_INTENSITY_TITLE.Trim() & " ="
+            .lbl_CentroidAzimuthTitle.Text = GlobalLanguage.BEAMANDFIELD_CENTROID_AZIMUTH_TITLE.Trim() & " ="
+            .lbl_CentroidElevationTitle.Text = GlobalLanguage.BEAMANDFIELD_CENTROID_ELEVATION_TITLE.Trim() & " ="
+            .lbl_CentreBeamIntensityTitle.Text = GlobalLanguage.BEAMANDFIELD_CENTRE_BEAM_INTENSITY_TITLE.Trim() & " ="
             .lbl_CentroidAzimuthValue.Text = GlobalLanguage.BEAMANDFIELD_PROGRESS_LABEL.Trim
             .lbl_CentroidElevationValue.Text = GlobalLanguage.BEAMANDFIELD_PROGRESS_LABEL.Trim
             .lbl_CentreBeamIntensityValue.Text = GlobalLanguage.BEAMANDFIELD_PROGRESS_LABEL.Trim
@@ -416,6 +416,8 @@ Partial Public Class Main
     ''' so DrawLCSDiagramValue runs before DrawLCSDiagram on every paint.
     ''' </summary>
     Private Sub Add_LCSDiagram_Handlers()
+        If lcsHandlersOwner Is LCS_Evolution Then Exit Sub
+        lcsHandlersOwner = LCS_Evolution
         AddHandler LCS_Evolution.LCSDiagram_PictureBox.Paint, AddressOf LCS_Diagram.DrawLCSDiagramValue
         AddHandler LCS_Evolution.LCSDiagram_PictureBox.Paint, AddressOf LCS_Diagram.DrawLCSDiagram
         ' The remaining items are routed through lambdas to handlers in this class: refresh,
@@ -434,6 +436,9 @@ Partial Public Class Main
         AddHandler LCS_Evolution.tsmi_calc_acc_US_mounting.Click, Sub() set_LCS_calc_US_mounting()
 
     End Sub
+
+    ' The rating window instance that already has its handlers attached.
+    Private lcsHandlersOwner As Object
 
     ''' <summary>
     ''' Passes the chrome settings to the form, then copies the stored diagram preferences into
