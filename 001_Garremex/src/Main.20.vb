@@ -308,7 +308,7 @@ Partial Public Class Main : Inherits Form
 
     ''' <summary>
     ''' Switches the LCS view to EU mounting. It checks only the EU menu item, rewrites the labels,
-    ''' reloads the BUG calculator's inputs with converted angles and intensities, and then rebuilds
+    ''' reloads the BUG and IESNA calculators' inputs with converted angles and intensities, and then rebuilds
     ''' the whole table and diagram through the refresh routine.
     ''' </summary>
     Private Sub set_LCS_calc_EU_mounting()
@@ -335,6 +335,11 @@ Partial Public Class Main : Inherits Form
         ' angles.
         BUG_calculator.O_HorizontalAngles = tmpCalc.convert_H_EU_to_US_mounting(Symmetrized_H)
         BUG_calculator.O_IntDistr = tmpCalc.convert_intDistr_EU_to_US_mounting(Symmetrized_H, Symmetrized_IntDistrTable)
+        IESNA_calculator.O_HorizontalAngles = BUG_calculator.O_HorizontalAngles
+        IESNA_calculator.O_VerticalAngles = Symmetrized_V
+        IESNA_calculator.O_CandelaMultiplier = CandellaMultiplier
+        IESNA_calculator.O_IntDistr = BUG_calculator.O_IntDistr
+        IESNA_calculator.O_REL_TotalFlux = REL_TotalFlux
 
         ' Refreshing here makes the grid and diagram read the calculator's results after the new
         ' inputs are in place.
@@ -342,7 +347,7 @@ Partial Public Class Main : Inherits Form
 
     End Sub
     ''' <summary>
-    ''' Counterpart of the EU handler. It reloads the BUG calculator with the symmetrized angles and
+    ''' Counterpart of the EU handler. It reloads the BUG and IESNA calculators with the symmetrized angles and
     ''' intensity table unconverted, then refreshes, so the two menu items stay mutually exclusive.
     ''' </summary>
     Private Sub set_LCS_calc_US_mounting()
@@ -362,6 +367,11 @@ Partial Public Class Main : Inherits Form
         BUG_calculator.O_CandelaMultiplier = CandellaMultiplier
         BUG_calculator.O_HorizontalAngles = Symmetrized_H
         BUG_calculator.O_IntDistr = Symmetrized_IntDistrTable
+        IESNA_calculator.O_HorizontalAngles = Symmetrized_H
+        IESNA_calculator.O_VerticalAngles = Symmetrized_V
+        IESNA_calculator.O_CandelaMultiplier = CandellaMultiplier
+        IESNA_calculator.O_IntDistr = Symmetrized_IntDistrTable
+        IESNA_calculator.O_REL_TotalFlux = REL_TotalFlux
 
         LCS_Evolution_Refresh_ClickEvent()
 
@@ -499,6 +509,10 @@ Partial Public Class Main : Inherits Form
     ''' fields and the loaded file's data.
     ''' </summary>
     Private Sub Set_Default_ClickEvents()
+
+        Static wiredForm As libevaluation.CU_Diagram_FORM = Nothing
+        If wiredForm Is CU_Diagram Then Exit Sub
+        wiredForm = CU_Diagram
 
         AddHandler CU_Diagram.CU_Diagram_DefaultTable.Click, AddressOf CU_Diagram_DefaultTable_Click
         AddHandler CU_Diagram.CU_Diagram_AdvancedTable.Click, AddressOf CU_Diagram_AdvancedTable_Click
