@@ -472,11 +472,17 @@ Partial Public Class Main
         End With
     End Sub
 
+    Private isoluxDiagramEventsForm As IsoluxDiagram_FORM
+
     ''' <summary>
     ''' Wires the mounting items, refresh, export, properties and the file selector to the routines
-    ''' below; this runs on every opening of the diagram.
+    ''' below; this runs on every opening of the diagram, wiring each form instance only once.
     ''' </summary>
     Private Sub setIsoluxDiagramClickEvents()
+        If isoluxDiagramEventsForm Is form_IsoluxDiagram Then
+            Return
+        End If
+        isoluxDiagramEventsForm = form_IsoluxDiagram
         With form_IsoluxDiagram
             AddHandler .tsmi_AccToUS.Click, AddressOf changeIsoluxDiagramLuminaireMountingUSStd
             AddHandler .tsmi_AccToEU.Click, AddressOf changeIsoluxDiagramLuminaireMountingEUStd
