@@ -277,12 +277,18 @@ Partial Public Class Main
     ''' </summary>
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+            setMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             Normalize_WindowForm()
         Else
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+            setMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
+    End Sub
+
+    Private Sub setMaximazePanelIcon(iconPath As String)
+        Dim oldImage As Image = maximazePanel.BackgroundImage
+        maximazePanel.BackgroundImage = Image.FromFile(iconPath)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Function set_mainWindowSize_height()
@@ -419,11 +425,10 @@ Partial Public Class Main
             '--->Else - the simple use case - change the icon of the maximize button to the maximize icon.
 
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                setMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                setMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             End If
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
     End Sub
@@ -432,7 +437,7 @@ Partial Public Class Main
     ''' Clears the resize direction while the pointer is over the caption. Any resize cursor set
     ''' near the top edge reverts, and a press there moves the window rather than resizing it.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, pnl_AppIcon.MouseDown, lbl_AppTitle.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, pnl_AppIcon.MouseMove, lbl_AppTitle.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
@@ -444,9 +449,9 @@ Partial Public Class Main
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                setMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                setMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If
