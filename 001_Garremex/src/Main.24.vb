@@ -245,8 +245,8 @@ Partial Public Class Main
             ' The centroid labels show the stored, uncentred peak location, not the ellipse
             ' centroids computed above.
             .lbl_CentroidElevationValue.Text = Math.Round(GlobalVariables.LocationOfCBCP(1), 1).ToString() + "°"
-            ' This label shows the stored CBCP without the candela multiplier or flux scaling.
-            .lbl_CentreBeamIntensityValue.Text = Math.Round(GlobalVariables.CBCP, 0).ToString() + " cd"
+            ' This label shows the stored CBCP with the candela multiplier but without flux scaling.
+            .lbl_CentreBeamIntensityValue.Text = Math.Round(GlobalVariables.CBCP * GlobalVariables.CandellaMultiplier, 0).ToString() + " cd"
             ' The larger half-axis and its doubled value go to the long-axis label, and the
             ' smaller ones go to the short-axis label.
             .lbl_BeamEllipseLongAxisValue.Text = Math.Round(beamShortAxis, 1).ToString() + "° (Full: " + Math.Round(beamEllipseFullRadiusHorizontal, 1).ToString() + "°)"
