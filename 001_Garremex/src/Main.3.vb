@@ -29,7 +29,7 @@ Partial Public Class Main
         ' Names of up to 50 characters are shown whole; longer ones keep their first 51 characters
         ' and get "..." appended, so a 60-character name shows as 51 characters plus "...".
         If GlobalVariables.Filename.Length <= 50 Then Filename_temp = GlobalVariables.Filename
-        If GlobalVariables.Filename.Length > 50 Then Filename_temp = GlobalVariables.Filename.Remove("51").Insert(51, "...")
+        If GlobalVariables.Filename.Length > 50 Then Filename_temp = GlobalVariables.Filename.Substring(0, 51).Insert(51, "...")
         Me.lbl_FileFormat_value.Text = GlobalVariables.IESNA_TYPE
         Me.lbl_Filename_value.AutoEllipsis = True
         Me.lbl_Filename_value.Text = Filename_temp
@@ -311,6 +311,8 @@ Partial Public Class Main
                 ' IES_Dimension_Selection receives the shape name and the unit chosen above.
                 IES_Dimension_Selection(Me.DimensionManagerForm_IES.IES_LuminousShape, measureUnit)
 
+                Dim oldLumShape As Image = Me.IES_Dimensions_Control.pbxLumShape.Image
+
                 Select Case Me.DimensionManagerForm_IES.IES_LuminousShape
 
                     ' The image for each shape is loaded from a path relative to the working
@@ -430,6 +432,7 @@ Partial Public Class Main
                         GlobalVariables.Aend = l / 2 * h / 2 * Math.PI
                         GlobalVariables.Aside = 0
                 End Select
+                If oldLumShape IsNot Nothing AndAlso oldLumShape IsNot Me.IES_Dimensions_Control.pbxLumShape.Image Then oldLumShape.Dispose()
                 ' Stretching is set after any image change so each shape image fills the picture
                 ' box.
                 Me.IES_Dimensions_Control.pbxLumShape.SizeMode = PictureBoxSizeMode.StretchImage
