@@ -241,11 +241,16 @@ Partial Public Class Main
 
 
     '' IES Lamp manager FORM
+    Private IES_LampManager_Wired As LampManager_FORM_IES
+
     Private Sub Misc_FunctionButtons_Click() Handles Misc_FunctionButtons.Click
         ' The IES dialog's Apply and Close buttons are wired to this form's methods, so saving
-        ' runs here against the shared global variables. This runs on each opening of the dialog.
-        AddHandler IES_LampManager.ApplyBtn.Click, AddressOf Apply_MiscellanousForm
-        AddHandler IES_LampManager.CloseBtn.Click, AddressOf Close_MiscellanousForm
+        ' runs here against the shared global variables. They are wired once for each dialog instance.
+        If IES_LampManager_Wired IsNot IES_LampManager Then
+            AddHandler IES_LampManager.ApplyBtn.Click, AddressOf Apply_MiscellanousForm
+            AddHandler IES_LampManager.CloseBtn.Click, AddressOf Close_MiscellanousForm
+            IES_LampManager_Wired = IES_LampManager
+        End If
     End Sub
 
     ''' <summary>
@@ -347,9 +352,14 @@ Partial Public Class Main
 
 
     '' LDT Lamp manager FORM
+    Private LDT_LampManager_Wired As LampManager_FORM_LDT
+
     Private Sub LDT_LampManager_ADD_HANDLERS()
         ' Only the Save button is wired here; closing is left to the dialog itself.
-        AddHandler LDT_LampManager.Save_BTN.Click, AddressOf Save_LDT_LampManager_PROPERTIES
+        If LDT_LampManager_Wired IsNot LDT_LampManager Then
+            AddHandler LDT_LampManager.Save_BTN.Click, AddressOf Save_LDT_LampManager_PROPERTIES
+            LDT_LampManager_Wired = LDT_LampManager
+        End If
     End Sub
 
     ''' <summary>
@@ -520,11 +530,16 @@ Partial Public Class Main
 
 
     '' IES DIMENSIONMANAGER FORM - ADD HANDLERS
+    Private DimensionManagerForm_IES_Wired As DimensionManager_FORM_IES
+
     Private Sub AddHandlers_For_IES_DimensionManager()
         ' Apply saves through save_IES_dimension_manager, and Close only closes the dialog; these
-        ' are added on each opening.
-        AddHandler DimensionManagerForm_IES.btnClose.Click, AddressOf close_IES_dimension_manager
-        AddHandler DimensionManagerForm_IES.btnApply.Click, AddressOf save_IES_dimension_manager
+        ' are added once for each dialog instance.
+        If DimensionManagerForm_IES_Wired IsNot DimensionManagerForm_IES Then
+            AddHandler DimensionManagerForm_IES.btnClose.Click, AddressOf close_IES_dimension_manager
+            AddHandler DimensionManagerForm_IES.btnApply.Click, AddressOf save_IES_dimension_manager
+            DimensionManagerForm_IES_Wired = DimensionManagerForm_IES
+        End If
     End Sub
 
     Private Sub IES_DimensionManager_WindowForm_Settings()
@@ -590,11 +605,16 @@ Partial Public Class Main
 
 
     '' LDT DIMENSIONMANAGER FORM - ADD HANDLERS
+    Private DimensionManagerForm_LDT_Wired As DimensionManager_FORM_LDT
+
     Private Sub AddHandlers_For_LDT_DimensionManager()
         ' Save writes the dimensions back through save_LDT_dimension_manager, and Close only
         ' closes the dialog.
-        AddHandler DimensionManagerForm_LDT.Close_BTN.Click, AddressOf close_LDT_dimension_manager
-        AddHandler DimensionManagerForm_LDT.Save_BTN.Click, AddressOf save_LDT_dimension_manager
+        If DimensionManagerForm_LDT_Wired IsNot DimensionManagerForm_LDT Then
+            AddHandler DimensionManagerForm_LDT.Close_BTN.Click, AddressOf close_LDT_dimension_manager
+            AddHandler DimensionManagerForm_LDT.Save_BTN.Click, AddressOf save_LDT_dimension_manager
+            DimensionManagerForm_LDT_Wired = DimensionManagerForm_LDT
+        End If
     End Sub
 
     Private Sub LDT_DimensionManager_WindowForm_Settings()
