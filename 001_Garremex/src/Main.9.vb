@@ -82,6 +82,9 @@ Partial Public Class Main
     ''' properties item opens the shared properties form.
     ''' </summary>
     Private Sub AddHandlersKeywordsManagerIESWindow()
+        Static handlersTarget As Object
+        If handlersTarget Is KeywordsManagerIESWindow Then Exit Sub
+        handlersTarget = KeywordsManagerIESWindow
         With KeywordsManagerIESWindow
             AddHandler .tsmiProperties.Click, Sub() SetKeywordsManagerViewProperties()
             AddHandler .btnSave.Click, Sub() SaveChangedIESKeywords()
@@ -174,6 +177,9 @@ Partial Public Class Main
     ''' save routine.
     ''' </summary>
     Private Sub AddHandlersKeywordsManagerLDTWindow()
+        Static handlersTarget As Object
+        If handlersTarget Is KeywordsManagerLDTWindow Then Exit Sub
+        handlersTarget = KeywordsManagerLDTWindow
         With KeywordsManagerLDTWindow
             AddHandler .btnSave.Click, Sub() SaveChangedLDTKeywords()
             AddHandler .tsmiSave.Click, Sub() SaveChangedLDTKeywords()
@@ -294,6 +300,9 @@ Partial Public Class Main
     ''' temporary copy.
     ''' </summary>
     Private Sub add_handlers_for_direct_ratios_form()
+        Static handlersTarget As Object
+        If handlersTarget Is DirectRatios_FORM Then Exit Sub
+        handlersTarget = DirectRatios_FORM
         AddHandler DirectRatios_FORM.btn_Calculate.Click, Sub() calculate_direct_ratios()
         AddHandler DirectRatios_FORM.btn_Save.Click, Sub() save_direct_ratios()
     End Sub
@@ -446,6 +455,9 @@ Partial Public Class Main
         End With
     End Sub
     Private Sub setSymmetryManagerHandlers()
+        Static handlersTarget As Object
+        If handlersTarget Is SymmetryManagerWindow Then Exit Sub
+        handlersTarget = SymmetryManagerWindow
         AddHandler SymmetryManagerWindow.btn_Apply.Click, Sub() changeSymmetryManagerIntDist()
         AddHandler SymmetryManagerWindow.btn_Close.Click, Sub() closeSymmetryManagerWindow()
     End Sub
@@ -590,6 +602,9 @@ Partial Public Class Main
     ''' Apply calls getAveragedIntDistr and Close calls closeAverageToolForm.
     ''' </summary>
     Private Sub setHandlersForAveragingTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_AverageTool Then Exit Sub
+        handlersTarget = form_AverageTool
         With form_AverageTool
             AddHandler .btn_Apply.Click, Sub() getAveragedIntDistr()
             AddHandler .btn_Close.Click, Sub() closeAverageToolForm()
