@@ -63,7 +63,7 @@ Partial Public Class Main
         ' The Down and Up arrows step the file list one row at a time and open the new row with
         ' its changes shown. With 3 rows and row 2 current, Down computes 3, which is not below
         ' RowCount, so nothing happens.
-        If e.KeyCode = Keys.Down Then
+        If e.KeyCode = Keys.Down AndAlso OpenedFilesDataGridView.CurrentRow IsNot Nothing Then
             Threading.Thread.Sleep(100)
             Dim maxRowCount As Integer = OpenedFilesDataGridView.RowCount
             Dim currentRowIndex As Integer = OpenedFilesDataGridView.CurrentRow.Index
@@ -73,7 +73,7 @@ Partial Public Class Main
             End If
         End If
 
-        If e.KeyCode = Keys.Up Then
+        If e.KeyCode = Keys.Up AndAlso OpenedFilesDataGridView.CurrentRow IsNot Nothing Then
             Threading.Thread.Sleep(100)
             Dim maxRowCount As Integer = OpenedFilesDataGridView.RowCount
             Dim currentRowIndex As Integer = OpenedFilesDataGridView.CurrentRow.Index
