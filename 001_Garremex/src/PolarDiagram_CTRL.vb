@@ -195,12 +195,16 @@ Partial Public Class PolarDiagram_CTRL
             ' SaveAs_BTN reads the controls, so the controls must be refreshed first. Calling it
             ' before the reload would write the controls' previous values back over the restored
             ' ones. SaveAs_BTN catches its own exceptions and sets its own message, and the lines
-            ' below then replace that message.
+            ' below then replace that message with the matching restore message.
             SaveAs_BTN()
 
 
-            EventMessageText = GlobalLanguage.OPERATION_MESSAGE_3
-            EventMessageIndicator = 1
+            If EventMessageIndicator = -1 Then
+                EventMessageText = GlobalLanguage.ERROR_MESSAGE_3
+            Else
+                EventMessageText = GlobalLanguage.OPERATION_MESSAGE_3
+                EventMessageIndicator = 1
+            End If
         Catch ex As Exception
             EventMessageText = GlobalLanguage.ERROR_MESSAGE_3
             EventMessageIndicator = -1
