@@ -268,6 +268,7 @@ Public Class RoadwayIsoluxDiagram_CTRL
 
             'save new config:
             Me.SaveAs_BTN()
+            If EventMessageIndicator = -1 Then Throw New Exception(EventMessageText)
 
             EventMessageText = GlobalLanguage.OPERATION_MESSAGE_3
             EventMessageIndicator = 1
@@ -473,6 +474,9 @@ Public Class RoadwayIsoluxDiagram_CTRL
         grpIsolines.Controls.Remove(valControl_COLORBTN)
         grpIsolines.Controls.Remove(valControl_NUD)
         grpIsolines.Controls.Remove(valControl_REMOVEBTN)
+        valControl_COLORBTN.Dispose()
+        valControl_NUD.Dispose()
+        Me.BeginInvoke(New MethodInvoker(AddressOf valControl_REMOVEBTN.Dispose))
 
 
         ' Removing the highest ID just lowers the next ID, so that ID is reused. Otherwise IDs are
