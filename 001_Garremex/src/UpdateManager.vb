@@ -100,9 +100,12 @@ Public Module UpdateManager
         'get the version data
         Try
             Dim request As HttpWebRequest = WebRequest.Create(version_file)
-            Dim resp As HttpWebResponse = request.GetResponse()
-            Dim reader As System.IO.StreamReader = New System.IO.StreamReader(resp.GetResponseStream())
-            Dim text As String = reader.ReadToEnd()
+            Dim text As String
+            Using resp As HttpWebResponse = request.GetResponse()
+                Using reader As System.IO.StreamReader = New System.IO.StreamReader(resp.GetResponseStream())
+                    text = reader.ReadToEnd()
+                End Using
+            End Using
 
             'get the data
             Dim content() As String = text.Split(New String() {vbCr, vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
