@@ -123,9 +123,10 @@ Public Class UpdateManager_CTRL
             ' Reloads so the combo box and label show the restored defaults before they are saved
             ' back.
             Load_UpdateManager_Properties_From_GlobalVariables()
-            ' SaveAs_BTN catches its own errors, and its message and indicator are then
-            ' overwritten by the restore result.
+            ' SaveAs_BTN catches its own errors, so its indicator is checked and a failure is
+            ' reported as the restore error.
             SaveAs_BTN()
+            If EventMessageIndicator = -1 Then Throw New Exception(EventMessageText)
             EventMessageText = libcore.GlobalLanguage.OPERATION_MESSAGE_3
             EventMessageIndicator = 1
 
