@@ -123,7 +123,9 @@ Public Class UpdateManager_MsgBox
         pnlCaption.BackColor = GlobalVariables.WindowHeaderColor
 
         ' The image is read from the file path each time the form loads.
-        minimizePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_MinimizePanel_Icon)
+        Using fileImage As Image = Image.FromFile(GlobalVariables.ControlPanel_MinimizePanel_Icon)
+            minimizePanel.BackgroundImage = New Bitmap(fileImage)
+        End Using
 
         BottomBorder.BackColor = GlobalVariables.WindowBorderColor
         RightBorder.BackColor = GlobalVariables.WindowBorderColor
@@ -134,6 +136,10 @@ Public Class UpdateManager_MsgBox
 
         'set appication's form icon
         Me.Icon = LocalVariables.AppIcon
+    End Sub
+
+    Private Sub UpdateManager_MsgBox_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
     End Sub
 
     'language
