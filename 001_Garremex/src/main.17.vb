@@ -19,6 +19,8 @@ Partial Public Class Main
 
 #Region "Declarations"
 
+    Private UGR_handlers_attached_to As UGR_FORM = Nothing
+
 #End Region ' Declarations
 
 #Region "Subs"
@@ -339,7 +341,7 @@ Partial Public Class Main
             If glareClass >= 0 Then
                 EN13201_FORM.lbl_glareClass.Text = GlobalLanguage.EN13201_GLARECLASS_NAME.Trim & " = D" & glareClass.ToString
             Else
-                EN13201_FORM.lbl_glareClass.Text = GlobalLanguage.EN13201_GLARE_INDEX.Trim & " = n.a"
+                EN13201_FORM.lbl_glareClass.Text = GlobalLanguage.EN13201_GLARECLASS_NAME.Trim & " = n.a"
             End If
         Else
             EN13201_FORM.lbl_maxInt_at_V85.Text = GlobalLanguage.EN13201_MAXINT_V85.Trim & " = " & Round(EN13201_maxInt_at_V85, 0).ToString & " cd"
@@ -380,9 +382,12 @@ Partial Public Class Main
             If check_dimensions_for_UGR() Then
                 set_language_to_UGR()
                 set_windowstyle_to_UGR()
-                ' Runs on every successful opening; the subs are attached with AddHandler rather
+                ' Runs once per form instance; the subs are attached with AddHandler rather
                 ' than Handles because the form instance can be replaced above.
-                add_handlers_to_UGR()
+                If UGR_handlers_attached_to IsNot eval_UGR Then
+                    add_handlers_to_UGR()
+                    UGR_handlers_attached_to = eval_UGR
+                End If
                 ' The table must exist before set_datatable_design_to_UGR indexes rows 0 to 2, and
                 ' before the values are calculated into it.
                 set_UGR_datatable()
