@@ -502,6 +502,7 @@ Partial Public Class Main
             If start_h >= end_h Then
                 MsgBox(GlobalLanguage.INFORMATION_MESSAGE_1, MsgBoxStyle.Information)
                 .lblCalculatedZonalLumen.Visible = False
+                Me.openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             Else
                 h_valid = "VALID"
@@ -510,6 +511,7 @@ Partial Public Class Main
             If start_v >= end_v Then
                 MsgBox(GlobalLanguage.INFORMATION_MESSAGE_2, MsgBoxStyle.Information)
                 .lblCalculatedZonalLumen.Visible = False
+                Me.openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             Else
                 v_valid = "VALID"
