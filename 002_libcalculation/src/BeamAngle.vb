@@ -840,8 +840,8 @@ Public Class BeamAngle
                     ' Part 1 grid: the two planes horizontally and, vertically, the lower
                     ' bracketing grid angle up to the smaller outline angle.
                     LumenCalculator.O_VerticalAngles = {left_side_angle_surr_pts_table(0, 1), angle_left_lower}
-                    LumenCalculator.O_IntDistr = {{BeamAngle.O_IntDistr(row, CType(left_side_angle_surr_pts_table(0, 0), Integer)), left_lower_intensity},
-                                                {BeamAngle.O_IntDistr(row, CType(left_side_angle_surr_pts_table(1, 0), Integer)), left_higher_intensity}}
+                    LumenCalculator.O_IntDistr = {{BeamAngle.O_IntDistr(row - 1, CType(left_side_angle_surr_pts_table(0, 0), Integer)), left_lower_intensity},
+                                                {BeamAngle.O_IntDistr(row, CType(left_side_angle_surr_pts_table(0, 0), Integer)), left_higher_intensity}}
                     partial_flux = LumenCalculator.getFlux()
                     flux_part1 = flux_part1 + partial_flux
 
@@ -875,8 +875,8 @@ Public Class BeamAngle
                     'INPUT flux data
                     LumenCalculator.O_HorizontalAngles = {BeamAngle.O_HorizontalAngles(row - 1), BeamAngle.O_HorizontalAngles(row)}
                     LumenCalculator.O_VerticalAngles = {right_side_angle_surr_pts_table(0, 1), angle_left_higher}
-                    LumenCalculator.O_IntDistr = {{BeamAngle.O_IntDistr(row, CType(right_side_angle_surr_pts_table(0, 0), Integer)), left_higher_intensity},
-                                                {BeamAngle.O_IntDistr(row, CType(right_side_angle_surr_pts_table(1, 0), Integer)), left_higher_intensity}}
+                    LumenCalculator.O_IntDistr = {{BeamAngle.O_IntDistr(row - 1, CType(right_side_angle_surr_pts_table(0, 0), Integer)), left_lower_intensity},
+                                                {BeamAngle.O_IntDistr(row, CType(right_side_angle_surr_pts_table(0, 0), Integer)), left_higher_intensity}}
 
                     partial_flux = LumenCalculator.getFlux
                     flux_part1 = flux_part1 + partial_flux
