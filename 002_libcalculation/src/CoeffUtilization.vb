@@ -240,7 +240,11 @@ Public Class CoeffUtilization
         ' Krcr_n(i)*ZonalLumens(i) over the first nine zones divided by the downward lumens. At
         ' RCR 0 every multiplier is 1, so Drcr is just those nine zones' lumens over
         ' DownlightFlux.
-        Drcr = (1 / (DownlightFlux_Ratio * TotalFlux)) * value
+        If DownlightFlux_Ratio * TotalFlux = 0 Then
+            Drcr = 0
+        Else
+            Drcr = (1 / (DownlightFlux_Ratio * TotalFlux)) * value
+        End If
 
     End Sub
 
