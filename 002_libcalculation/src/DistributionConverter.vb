@@ -169,9 +169,10 @@ Public Class DistributionConverter
                 Next
             Next
         Catch ex As Exception
-            ' An exception ends this pass early and is only shown in a message box; unfilled cells
-            ' stay zero and the method carries on.
+            ' An exception ends this pass early, is shown in a message box and is then passed on to
+            ' the caller, so no partly filled table is returned.
             MsgBox(ex.Message)
+            Throw
         End Try
         'Interpolation
         Dim v As Double = 0
@@ -203,6 +204,7 @@ Public Class DistributionConverter
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
+            Throw
         End Try
 
         ' Returns the same array held by T_IntDistr, not a copy.
