@@ -83,11 +83,15 @@ Public Class Flip
             Select Case index
                 Case centure
                     symmetryIndexes(index) = centure
-                ' Indices below the centre are never wrapped, so 2·centre − index must stay within
-                ' the row count. With five angles and centre 3, index 0 maps to 6 and the copy
-                ' throws IndexOutOfRangeException.
+                ' Indices below the centre wrap around the end of the angle list when
+                ' 2·centre − index passes the last row. With five angles and centre 3, index 0
+                ' maps to 6 and wraps to 2.
                 Case Is < centure
-                    symmetryIndexes(index) = repeatedPointIndex
+                    If repeatedPointIndex <= verticalLengh Then
+                        symmetryIndexes(index) = repeatedPointIndex
+                    Else
+                        symmetryIndexes(index) = repeatedPointIndex - verticalLengh
+                    End If
                 Case Is > centure
                     If repeatedPointIndex >= 0 Then
                         symmetryIndexes(index) = repeatedPointIndex
