@@ -155,6 +155,13 @@ Public Class LineFitting
             m_observations(count, 0) = x
             m_observations(count, 1) = y
 
+            If count = 0 Then
+                m_minx = x
+                m_maxx = x
+                m_miny = y
+                m_maxy = y
+            End If
+
             m_minx = Math.Min(m_minx, x)
             m_maxx = Math.Max(m_maxx, x)
             m_miny = Math.Min(m_miny, y)
@@ -220,7 +227,7 @@ Public Class LineFitting
                 m_design(i, 3) = 2.0 * b * ((ybar * ybar) - a2)
                 m_design(i, 4) = 2.0 * xbar * ybar * (b2 - a2)
 
-                partial_adacent = 2.0 * ((a2 * xbar * sin_theta) + (b2 * ybar * cos_theta))
+                partial_adacent = 2.0 * ((a2 * xbar * sin_theta) - (b2 * ybar * cos_theta))
                 partial_opposite = -2.0 * ((b2 * ybar * sin_theta) + (a2 * xbar * cos_theta))
                 denom = partial_adacent * partial_adacent + partial_opposite * partial_opposite
 
@@ -461,8 +468,8 @@ Public Class LineFitting
     Public Class PointFinder
 
         Public Shared Function get_m_max_x(a As Double(,))
-            ' The maximum starts at 0, so all-negative coordinates, or an empty array, give 0.
-            Dim l_m_max_x As Double = 0
+            ' The maximum starts from the first row, so an empty array gives 0.
+            Dim l_m_max_x As Double = If(a.GetUpperBound(0) >= 0, a(0, 0), 0)
 
             For index As Integer = 0 To a.GetUpperBound(0)
                 l_m_max_x = Math.Max(l_m_max_x, a(index, 0))
@@ -472,7 +479,7 @@ Public Class LineFitting
         End Function
 
         Public Shared Function get_m_max_y(a As Double(,))
-            Dim l_m_max_y As Double = 0
+            Dim l_m_max_y As Double = If(a.GetUpperBound(0) >= 0, a(0, 1), 0)
 
             For index As Integer = 0 To a.GetUpperBound(0)
                 l_m_max_y = Math.Max(l_m_max_y, a(index, 1))
