@@ -1,3 +1,4 @@
+Imports System.Linq
 Imports System.Windows.Forms
 
 ''' <summary>
@@ -47,10 +48,8 @@ Public Class LumenCalculator
         End Get
         Set(value As Double())
             _O_VerticalAngles = value
-            ' Array.Sort sorts the assigned array in place, so the caller's array is sorted too.
-            ' The columns of O_IntDistr are not reordered with it, so table and angles line up
-            ' only when the angles already arrive in ascending order.
-            Array.Sort(_O_VerticalAngles)
+            ' The angles are kept in the order given; getPartialFlux sorts a copy and follows
+            ' each angle back to its own column of O_IntDistr.
         End Set
     End Property
 
@@ -150,8 +149,12 @@ Public Class LumenCalculator
         ' index, the loops run zero times and the flux is 0.
         Dim horizontalIndexEnd As Integer = Array.IndexOf(O_HorizontalAngles, endHorizontalAngle)
 
-        Dim verticalIndexStart As Integer = Array.IndexOf(O_VerticalAngles, startVerticalAngle)
-        Dim verticalIndexEnd As Integer = Array.IndexOf(O_VerticalAngles, endVerticalAngle)
+        Dim sortedVerticalAngles As Double() = CType(O_VerticalAngles.Clone(), Double())
+        Dim verticalColumns As Integer() = Enumerable.Range(0, sortedVerticalAngles.Length).ToArray()
+        Array.Sort(sortedVerticalAngles, verticalColumns)
+
+        Dim verticalIndexStart As Integer = Array.IndexOf(sortedVerticalAngles, startVerticalAngle)
+        Dim verticalIndexEnd As Integer = Array.IndexOf(sortedVerticalAngles, endVerticalAngle)
 
         Dim fluxFth As Double = 0
 
@@ -168,8 +171,8 @@ Public Class LumenCalculator
             ' range only ever serves as an upper corner.
             For vIndex As Integer = verticalIndexStart To verticalIndexEnd - 1
 
-                startOfDegreeA = toRadians(O_VerticalAngles(vIndex))
-                endOfDegreeA = toRadians(O_VerticalAngles(vIndex + 1))
+                startOfDegreeA = toRadians(sortedVerticalAngles(vIndex))
+                endOfDegreeA = toRadians(sortedVerticalAngles(vIndex + 1))
                 ' The integral of sin over the vertical step equals cos(start) − cos(end), which
                 ' stays positive while angles rise within 0–180.
                 diffOfSinOfdegreeA = Math.Cos(startOfDegreeA) - Math.Cos(endOfDegreeA)
@@ -177,7 +180,7 @@ Public Class LumenCalculator
                 diffOfDegreeB = toRadians(O_HorizontalAngles(hIndex + 1) - O_HorizontalAngles(hIndex))
 
                 ' Use the avarage of values of four point to get the light distribution in the small part of integral
-                Dim intensities As Double = (O_IntDistr(hIndex, vIndex) + O_IntDistr(hIndex + 1, vIndex) + O_IntDistr(hIndex, vIndex + 1) + O_IntDistr(hIndex + 1, vIndex + 1)) / 4 * O_CandelaMultiplier
+                Dim intensities As Double = (O_IntDistr(hIndex, verticalColumns(vIndex)) + O_IntDistr(hIndex + 1, verticalColumns(vIndex)) + O_IntDistr(hIndex, verticalColumns(vIndex + 1)) + O_IntDistr(hIndex + 1, verticalColumns(vIndex + 1))) / 4 * O_CandelaMultiplier
 
                 ' Example: one cell from 0 to 90 vertically and 0 to 360 horizontally at 100 cd
                 ' gives 100 × 2π × (1 − 0) ≈ 628.3 lm.
