@@ -345,8 +345,8 @@ Public Class LuminaireClassification
 
             ' Example: a flux of 10000 with max_80 = 900 and max_90 = 200 gives ratios of 90 and
             ' 20, which is Cutoff.
-            Dim ratio_80 As Double = Math.Round(max_80 * 1000 / O_REL_TotalFlux, 0)
-            Dim ratio_90 As Double = Math.Round(max_90 * 1000 / O_REL_TotalFlux, 0)
+            Dim ratio_80 As Double = Math.Round(max_80 * Me.O_CandelaMultiplier * 1000 / O_REL_TotalFlux, 0)
+            Dim ratio_90 As Double = Math.Round(max_90 * Me.O_CandelaMultiplier * 1000 / O_REL_TotalFlux, 0)
 
             ' The tests run from loosest to strictest, and each later match overwrites the earlier
             ' one, so the strictest class met is returned. Full cutoff needs ratio_90 to round to
