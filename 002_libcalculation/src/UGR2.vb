@@ -292,7 +292,7 @@ Public Class UGR2
                                                         {1.5, 0.485, 0.215, 0.222, -0.012},
                                                         {1.6, 0.466, 0.207, 0.249, -0.006},
                                                         {1.71, 0.448, 0.198, 0.272, 0.005},
-                                                        {1.33, 0.428, 0.218, 0.17, -0.017},
+                                                        {1.33, 0.528, 0.218, 0.17, -0.017},
                                                         {1.71, 0.394, 0.275, 0.268, -0.02},
                                                         {2, 0.338, 0.257, 0.351, -0.018},
                                                         {2.4, 0.296, 0.203, 0.449, -0.006},
@@ -302,7 +302,7 @@ Public Class UGR2
                                                         {3.43, 0.248, 0.058, 0.628, 0.032},
                                                         {4, 0.239, -0.012, 0.69, 0.058},
                                                         {4.8, 0.232, -0.084, 0.74, 0.098},
-                                                        {3, 0.234, 0.125, 0.541, 0.027},
+                                                        {3, 0.264, 0.125, 0.541, 0.027},
                                                         {4, 0.238, -0.003, 0.677, 0.063},
                                                         {4.8, 0.232, -0.084, 0.74, 0.098}
                                                         }
@@ -458,7 +458,7 @@ Public Class UGR2
                 zomm_factor_C = (Math.Atan(horizontal_distance / mounting_height) * 180) / Math.PI
                 zoom_factor_G = (Math.Acos(vertical_distance / zoom_factor_p) * 180) / Math.PI
                 ' Azimuth of the position in the first quadrant (45 degrees in the example); the
-                ' rows below mirror it to 180 or 360 minus this value.
+                ' rows below mirror it to 180 minus, 180 plus or 360 minus this value.
                 room_position_function = (Math.Atan(horizontal_distance / vertical_distance) * 180) / Math.PI
                 ' Angle from the vertical to the position, about 19.47 degrees in the example.
                 alfa = (Math.Atan(Math.Sqrt((horizontal_distance ^ 2) + (vertical_distance ^ 2)) / mounting_height) * 180) / Math.PI
@@ -474,7 +474,7 @@ Public Class UGR2
                 ' This first endwise row uses 180 minus the azimuth and coarser rounding (2
                 ' decimals for the angles, 3 for T/R and H/R, 5 for A and w) than the second row.
                 dt_endwise.Rows.Add(0, 0, horizontal_distance, vertical_distance, mounting_height, Round(zoom_factor_p, 3), Round(horizontal_distance / vertical_distance, 3), Round(mounting_height / vertical_distance, 3), Round(zomm_factor_C, 2), Round(zoom_factor_G, 2), get_position_index(zomm_factor_C, zoom_factor_G), Round(180 - room_position_function, 1), Round(alfa, 1), 0, Round(beta, 5), 0, Round(beta / (zoom_factor_p ^ 2), 5), 0)
-                dt_endwise.Rows.Add(0, 0, horizontal_distance, vertical_distance, mounting_height, Round(zoom_factor_p, 3), Round(horizontal_distance / vertical_distance, 3), Round(mounting_height / vertical_distance, 3), Round(zomm_factor_C, 5), Round(zoom_factor_G, 5), get_position_index(zomm_factor_C, zoom_factor_G), Round(360 - room_position_function, 1), Round(alfa, 1), 0, Round(beta, 8), 0, Round(beta / (zoom_factor_p ^ 2), 8), 0)
+                dt_endwise.Rows.Add(0, 0, horizontal_distance, vertical_distance, mounting_height, Round(zoom_factor_p, 3), Round(horizontal_distance / vertical_distance, 3), Round(mounting_height / vertical_distance, 3), Round(zomm_factor_C, 5), Round(zoom_factor_G, 5), get_position_index(zomm_factor_C, zoom_factor_G), Round(180 + room_position_function, 1), Round(alfa, 1), 0, Round(beta, 8), 0, Round(beta / (zoom_factor_p ^ 2), 8), 0)
 
             Next
         Next
