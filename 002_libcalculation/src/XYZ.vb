@@ -227,7 +227,7 @@ Public Class XYZ
             ' it is NaN, which the X=0 branches overwrite.
             C = Math.Round(Math.Atan((Z / X)) / PI * 180, 1)
             ' Example with multiplier 1: Y=-100 and cd=100 give asin(-1) = -90°, so g = 0.
-            g = Math.Round(Math.Asin(Y / cd) / PI * 180, 1) + 90
+            g = Math.Round(Math.Asin(Y / total_intensity) / PI * 180, 1) + 90
             corrected_angles = CG_Correction(X, Y, Z, C, g)
             ' C and gamma are kept to 0.1° and intensity to 0.01.
             T_IntDistr_DataTable.Rows.Add(Math.Round(corrected_angles(0), 1), Math.Round(corrected_angles(1), 1), Math.Round(cd, 2))
