@@ -174,9 +174,9 @@ Public Class Symmetrization
 
             Select Case i
 
-                ' The first two cases use the same formula; only results below zero are wrapped.
+                ' The first two cases use the same formula; results above ub or below zero are wrapped.
                 Case Is < idx_symmetryPlane * 2
-                    symmetryAngles(i) = idx_symmetryPlane * 2 - i
+                    symmetryAngles(i) = (idx_symmetryPlane * 2 - i) Mod (ub + 1)
 
                 Case Is = idx_symmetryPlane * 2
                     symmetryAngles(i) = idx_symmetryPlane * 2 - i
