@@ -338,7 +338,9 @@ Public Class IsolineDiagram
         ' larger ground y is drawn higher.
         yLocalStart = y_shift + curveHeight - ((y1 - minY) / (rangeY(1) - rangeY(0)) / MH) * curveHeight
         yLocalEnd = y_shift + curveHeight - ((y2 - minY) / (rangeY(1) - rangeY(0)) / MH) * curveHeight
-        gr.DrawLine(New Pen(k, 1), CSng(xLocalStart), CSng(yLocalStart), CSng(xLocalEnd), CSng(yLocalEnd))
+        Using linePen As New Pen(k, 1)
+            gr.DrawLine(linePen, CSng(xLocalStart), CSng(yLocalStart), CSng(xLocalEnd), CSng(yLocalEnd))
+        End Using
 
     End Sub
 
@@ -366,8 +368,10 @@ Public Class IsolineDiagram
         Dim yLocal As Object = y_shift + curveHeight - ((yp - minY) / (rangeY(1) - rangeY(0)) / MH) * curveHeight
 
         ' Two 20-pixel strokes centred on the point form the cross.
-        gr.DrawLine(New Pen(MBCPColor, 1), CSng(xLocal), CSng(yLocal - 10), CSng(xLocal), CSng(yLocal + 10))
-        gr.DrawLine(New Pen(MBCPColor, 1), CSng(xLocal - 10), CSng(yLocal), CSng(xLocal + 10), CSng(yLocal))
+        Using crossPen As New Pen(MBCPColor, 1)
+            gr.DrawLine(crossPen, CSng(xLocal), CSng(yLocal - 10), CSng(xLocal), CSng(yLocal + 10))
+            gr.DrawLine(crossPen, CSng(xLocal - 10), CSng(yLocal), CSng(xLocal + 10), CSng(yLocal))
+        End Using
 
     End Sub
 
@@ -663,7 +667,7 @@ Public Class IsolineDiagram
         If (x < 0 And y < 0) Then c = 360 - Math.Atan(x / y) * 180 / Math.PI
         If (x = 0 And y > 0) Then c = 180
         If (x = 0 And y = 0) Then c = 0
-        If (x = 0 And y < 0) Then c = 90
+        If (x = 0 And y < 0) Then c = 0
         If (x > 0 And y > 0) Then c = 180 - Math.Atan(x / y) * 180 / Math.PI
         If (x > 0 And y = 0) Then c = 90
         If (x > 0 And y < 0) Then c = -1 * Math.Atan(x / y) * 180 / Math.PI
