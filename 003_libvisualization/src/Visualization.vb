@@ -137,8 +137,8 @@ Public Class Visualization
         ''' </summary>
         Private _Diagram_SubLines_Color As Color
         ''' <summary>
-        ''' Font of the scale labels. It also measures the unit text in DrawPolarDiagram_Paint and
-        ''' the bottom-right plane tag in the rotating view.
+        ''' Font of the scale labels. The unit text and the plane tags are measured with the font
+        ''' they are drawn in.
         ''' </summary>
         Private _ValuesFontFamily As Font
         ''' <summary>
@@ -555,8 +555,10 @@ Public Class Visualization
             Dim r3 As New Region(region3)
 
             Dim r5 As New Region(New System.Drawing.Rectangle(50, 50, Diagram_WidthSize - 100, Diagram_HeightSize - 100))
+            Dim DiagramBackBrush As New SolidBrush(Set_Diagram_BackgroundColor)
+            Dim MarginBrush As New SolidBrush(Set_BackgroundColor)
 
-            myGraphics.FillRegion(New SolidBrush(Set_Diagram_BackgroundColor), r5)
+            myGraphics.FillRegion(DiagramBackBrush, r5)
 
             For i = 0 To Angles.Length - 1
                 ' End point on the bottom frame line: the ray drops 250 px and shifts 250 ×
@@ -606,50 +608,54 @@ Public Class Visualization
 
             ' The margin fill has to stay after all grid drawing, since painting it earlier would
             ' leave rays and circles spilling into the margins.
-            myGraphics.FillRegion(New SolidBrush(Set_BackgroundColor), r1)
-            myGraphics.FillRegion(New SolidBrush(Set_BackgroundColor), r2)
-            myGraphics.FillRegion(New SolidBrush(Set_BackgroundColor), r4)
-            myGraphics.FillRegion(New SolidBrush(Set_BackgroundColor), r3)
+            myGraphics.FillRegion(MarginBrush, r1)
+            myGraphics.FillRegion(MarginBrush, r2)
+            myGraphics.FillRegion(MarginBrush, r4)
+            myGraphics.FillRegion(MarginBrush, r3)
 
             ' Fixed pixel positions for the 600 × 600 layout: 0° below, 180° above, 90° at both
-            ' sides, and the other angles along the top, bottom and side margins. Each call builds
-            ' a new Font from only the family and size of Set_AnglesFontFamily, so its style is
-            ' not carried over.
+            ' sides, and the other angles along the top, bottom and side margins. The labels share
+            ' one Font built from only the family and size of Set_AnglesFontFamily, so its style
+            ' is not carried over.
             If Set_ShowAngles = True Then
-                myGraphics.DrawString("180 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(288, 30))
-                myGraphics.DrawString("0 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(292, 555))
-                myGraphics.DrawString("90 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(20, 295))
-                myGraphics.DrawString("90 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(560, 295))
+                Dim AnglesFont As New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size)
+                Dim AnglesBrush As New SolidBrush(Set_AnglesColor)
+                myGraphics.DrawString("180 °", AnglesFont, AnglesBrush, New PointF(288, 30))
+                myGraphics.DrawString("0 °", AnglesFont, AnglesBrush, New PointF(292, 555))
+                myGraphics.DrawString("90 °", AnglesFont, AnglesBrush, New PointF(20, 295))
+                myGraphics.DrawString("90 °", AnglesFont, AnglesBrush, New PointF(560, 295))
 
-                myGraphics.DrawString("15 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(220, 555))
-                myGraphics.DrawString("15 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(360, 555))
+                myGraphics.DrawString("15 °", AnglesFont, AnglesBrush, New PointF(220, 555))
+                myGraphics.DrawString("15 °", AnglesFont, AnglesBrush, New PointF(360, 555))
 
-                myGraphics.DrawString("30 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(142, 555))
-                myGraphics.DrawString("30 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(438, 555))
+                myGraphics.DrawString("30 °", AnglesFont, AnglesBrush, New PointF(142, 555))
+                myGraphics.DrawString("30 °", AnglesFont, AnglesBrush, New PointF(438, 555))
 
-                myGraphics.DrawString("45 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(20, 555))
-                myGraphics.DrawString("45 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(555, 555))
+                myGraphics.DrawString("45 °", AnglesFont, AnglesBrush, New PointF(20, 555))
+                myGraphics.DrawString("45 °", AnglesFont, AnglesBrush, New PointF(555, 555))
 
-                myGraphics.DrawString("165 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(220, 30))
-                myGraphics.DrawString("165 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(360, 30))
+                myGraphics.DrawString("165 °", AnglesFont, AnglesBrush, New PointF(220, 30))
+                myGraphics.DrawString("165 °", AnglesFont, AnglesBrush, New PointF(360, 30))
 
-                myGraphics.DrawString("150 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(142, 30))
-                myGraphics.DrawString("150 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(438, 30))
+                myGraphics.DrawString("150 °", AnglesFont, AnglesBrush, New PointF(142, 30))
+                myGraphics.DrawString("150 °", AnglesFont, AnglesBrush, New PointF(438, 30))
 
-                myGraphics.DrawString("135 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(14, 30))
-                myGraphics.DrawString("135 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(555, 30))
+                myGraphics.DrawString("135 °", AnglesFont, AnglesBrush, New PointF(14, 30))
+                myGraphics.DrawString("135 °", AnglesFont, AnglesBrush, New PointF(555, 30))
 
-                myGraphics.DrawString("120 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(14, 145))
-                myGraphics.DrawString("120 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(560, 145))
+                myGraphics.DrawString("120 °", AnglesFont, AnglesBrush, New PointF(14, 145))
+                myGraphics.DrawString("120 °", AnglesFont, AnglesBrush, New PointF(560, 145))
 
-                myGraphics.DrawString("105 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(14, 225))
-                myGraphics.DrawString("105 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(560, 236))
+                myGraphics.DrawString("105 °", AnglesFont, AnglesBrush, New PointF(14, 225))
+                myGraphics.DrawString("105 °", AnglesFont, AnglesBrush, New PointF(560, 236))
 
-                myGraphics.DrawString("75 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(20, 365))
-                myGraphics.DrawString("75 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(560, 365))
+                myGraphics.DrawString("75 °", AnglesFont, AnglesBrush, New PointF(20, 365))
+                myGraphics.DrawString("75 °", AnglesFont, AnglesBrush, New PointF(560, 365))
 
-                myGraphics.DrawString("60 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(20, 445))
-                myGraphics.DrawString("60 °", New Font(Set_AnglesFontFamily.FontFamily, Set_AnglesFontFamily.Size), New SolidBrush(Set_AnglesColor), New PointF(560, 445))
+                myGraphics.DrawString("60 °", AnglesFont, AnglesBrush, New PointF(20, 445))
+                myGraphics.DrawString("60 °", AnglesFont, AnglesBrush, New PointF(560, 445))
+                AnglesFont.Dispose()
+                AnglesBrush.Dispose()
             End If
 
             ' Frame lines for the left, top, right and bottom edges of the square. They are drawn
@@ -661,7 +667,17 @@ Public Class Visualization
 
             ' Fills the innermost 37.5-px disc with the diagram background, clearing the rays and
             ' fine circles there.
-            myGraphics.FillEllipse(New SolidBrush(Set_Diagram_BackgroundColor), DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 1 * MaxRadius / 8))
+            myGraphics.FillEllipse(DiagramBackBrush, DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 1 * MaxRadius / 8))
+            DiagramBackBrush.Dispose()
+            MarginBrush.Dispose()
+            pen.Dispose()
+            CircleBorderPen.Dispose()
+            LinesPen.Dispose()
+            r1.Dispose()
+            r2.Dispose()
+            r3.Dispose()
+            r4.Dispose()
+            r5.Dispose()
 
 
             ' Scale labels on the vertical axis at k × 37.5 px above and below the centre, for k =
@@ -934,7 +950,7 @@ Public Class Visualization
                 Dim Shift_X_For_Information_Rectangle As Integer = -3
                 Dim Shift_Y_For_Information_Rectangle As Integer = -3
 
-                ValueOnDiagram_MeasureText = TextRenderer.MeasureText(Trim(Speciality), Set_ValuesFontFamily)
+                ValueOnDiagram_MeasureText = TextRenderer.MeasureText(Trim(Speciality), Set_UnitInformationFontFamily)
 
                 ' Example: text measuring 120 × 15 starts at (420, 60), and with the 3-px padding
                 ' its box spans 417 to 543 by 57 to 78.
@@ -964,6 +980,8 @@ Public Class Visualization
                 myGraphics.DrawString("C90-270", New Font(Set_InformationsFontFamily.FontFamily, Set_InformationsFontFamily.Size, Set_InformationsFontFamily.Style), New SolidBrush(Set_InformationsColor), New PointF(100, Diagram_HeightSize + 15))
                 myGraphics.DrawLine(myPen2, 170, Diagram_HeightSize + 25, 275, Diagram_HeightSize + 25)
             End If
+            myPen.Dispose()
+            myPen2.Dispose()
 
         End Sub
 
@@ -1096,7 +1114,7 @@ Public Class Visualization
                 ' Bottom-right tag naming the right-hand (HalfPlane1) plane, with its right edge
                 ' at 540 px.
                 Text = "C" & Set_HorizontalAngles(HalfPlaneValue1).ToString()
-                MeasureText = TextRenderer.MeasureText(Trim(Text), Set_ValuesFontFamily)
+                MeasureText = TextRenderer.MeasureText(Trim(Text), Set_UnitInformationFontFamily)
                 LocationX = X_CenterPoint + (Diagram_WidthSize / 2) - MeasureText.Width - 60
                 LocationY = Y_CenterPoint + (Diagram_HeightSize / 2) - MeasureText.Height - 60
                 myGraphics.FillRectangle(New SolidBrush(Set_UnitInformation_BackgroundColor), LocationX + ShiftX, LocationY + ShiftY, MeasureText.Width + (2 * Math.Abs(ShiftX)), MeasureText.Height + (2 * Math.Abs(ShiftY)))
@@ -1422,53 +1440,55 @@ Public Class Visualization
             Dim UnitsOnTheLCSDiagram As Integer = 10
 
 
-            Graphic.DrawEllipse(New Pen(Set_LinesColor), DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 1 * MaxLengthOfTheDiagram / 5))
-            Graphic.DrawEllipse(New Pen(Set_LinesColor), DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 2 * MaxLengthOfTheDiagram / 5))
-            Graphic.DrawEllipse(New Pen(Set_LinesColor), DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 3 * MaxLengthOfTheDiagram / 5))
-            Graphic.DrawEllipse(New Pen(Set_LinesColor), DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 4 * MaxLengthOfTheDiagram / 5))
-            Graphic.DrawEllipse(New Pen(Set_LinesColor), DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 5 * MaxLengthOfTheDiagram / 5))
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, X_CenterPoint, Y_CenterPoint - MaxLengthOfTheDiagram)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, X_CenterPoint, Y_CenterPoint + MaxLengthOfTheDiagram)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, X_CenterPoint - MaxLengthOfTheDiagram, Y_CenterPoint)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, X_CenterPoint + MaxLengthOfTheDiagram, Y_CenterPoint)
+            Dim LinesPen As New Pen(Set_LinesColor)
+            Graphic.DrawEllipse(LinesPen, DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 1 * MaxLengthOfTheDiagram / 5))
+            Graphic.DrawEllipse(LinesPen, DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 2 * MaxLengthOfTheDiagram / 5))
+            Graphic.DrawEllipse(LinesPen, DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 3 * MaxLengthOfTheDiagram / 5))
+            Graphic.DrawEllipse(LinesPen, DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 4 * MaxLengthOfTheDiagram / 5))
+            Graphic.DrawEllipse(LinesPen, DefaultFunctions.Draws.DrawCircle(New Point(X_CenterPoint, Y_CenterPoint), 5 * MaxLengthOfTheDiagram / 5))
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, X_CenterPoint, Y_CenterPoint - MaxLengthOfTheDiagram)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, X_CenterPoint, Y_CenterPoint + MaxLengthOfTheDiagram)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, X_CenterPoint - MaxLengthOfTheDiagram, Y_CenterPoint)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, X_CenterPoint + MaxLengthOfTheDiagram, Y_CenterPoint)
 
             ' FirstHouseSideValue and SecondHouseSideValue carry the x and y of each ray's end
             ' point. For 30°: x = 275 + 225 × 0.5 = 387.5, rounded to even as 388, and y = 275 +
             ' 225 × 0.866 = 469.9, stored as 470.
             FirstHouseSideValue = X_CenterPoint + MaxLengthOfTheDiagram * Sin(LineCounter(0) / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint + MaxLengthOfTheDiagram * Cos(LineCounter(0) / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
             FirstHouseSideValue = X_CenterPoint + MaxLengthOfTheDiagram * Sin(LineCounter(1) / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint + MaxLengthOfTheDiagram * Cos(LineCounter(1) / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
             FirstHouseSideValue = X_CenterPoint + MaxLengthOfTheDiagram * Sin(LineCounter(2) / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint + MaxLengthOfTheDiagram * Cos(LineCounter(2) / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
             ' The same three rays mirrored to the left by subtracting the horizontal offset.
             FirstHouseSideValue = X_CenterPoint - MaxLengthOfTheDiagram * Sin(LineCounter(0) / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint + MaxLengthOfTheDiagram * Cos(LineCounter(0) / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
             FirstHouseSideValue = X_CenterPoint - MaxLengthOfTheDiagram * Sin(LineCounter(1) / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint + MaxLengthOfTheDiagram * Cos(LineCounter(1) / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
             FirstHouseSideValue = X_CenterPoint - MaxLengthOfTheDiagram * Sin(LineCounter(2) / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint + MaxLengthOfTheDiagram * Cos(LineCounter(2) / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
 
             ' Left-hand rays 10° above and below the horizontal. Above gives x = 275 - 225 × cos
             ' 10° ≈ 53 and y = 275 - 39 ≈ 236; the -10° ray ends at y ≈ 314.
             FirstHouseSideValue = X_CenterPoint - MaxLengthOfTheDiagram * Cos(10 / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint - MaxLengthOfTheDiagram * Sin(10 / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
             FirstHouseSideValue = X_CenterPoint - MaxLengthOfTheDiagram * Cos(-10 / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint - MaxLengthOfTheDiagram * Sin(-10 / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
 
             ' cos 170° is negative, so this end point lands on the right at about (497, 236), 10°
             ' above the horizontal.
             FirstHouseSideValue = X_CenterPoint - MaxLengthOfTheDiagram * Cos(170 / 180 * PI)
             SecondHouseSideValue = Y_CenterPoint - MaxLengthOfTheDiagram * Sin(170 / 180 * PI)
-            Graphic.DrawLine(New Pen(Set_LinesColor), X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            Graphic.DrawLine(LinesPen, X_CenterPoint, Y_CenterPoint, FirstHouseSideValue, SecondHouseSideValue)
+            LinesPen.Dispose()
 
             ' Captions at fixed corners: house side at (10, 10), left, and street side at (480,
             ' 10), right.
@@ -1599,7 +1619,7 @@ Public Class Visualization
         ''' scratch.
         ''' </summary>
         Public Sub DrawLCSDiagramValue(ByVal sender As Object, ByVal e As PaintEventArgs)
-            ' Each zone below builds its own brush from its configured colour.
+            ' Each zone below sets this brush to its configured colour.
             Dim Brush As New SolidBrush(Drawing.Color.FromArgb(138, 255, 141))
             Dim Angle As Single = 90
             Dim HouseSide2 As Single = -30
@@ -1608,10 +1628,13 @@ Public Class Visualization
             Dim Graphic As System.Drawing.Graphics = e.Graphics
 
             '<---------------- Half-Planes    -----------------> '
-            Graphic.FillRegion(New SolidBrush(Set_BackGroundColor), New Region(New Rectangle(0, 0, Set_Diagram_Width, Set_Diagram_Height)))
+            Dim BackRegion As New Region(New Rectangle(0, 0, Set_Diagram_Width, Set_Diagram_Height))
+            Brush.Color = Set_BackGroundColor
+            Graphic.FillRegion(Brush, BackRegion)
+            BackRegion.Dispose()
             ' FL: from 90° down to 60°, covering 0° to 30° from straight down on the right, from
             ' row 1.
-            Brush = New SolidBrush(Set_FL_BackGroundColor)
+            Brush.Color = Set_FL_BackGroundColor
             Angle = 90
             HouseSide2 = -30
             ' Example: a value of 300 with a maximum of 1000 gives 300 / 1000 × 225 = 67.5, which
@@ -1624,7 +1647,7 @@ Public Class Visualization
 
             ' FM covers 60° to 30°, which is 30° to 60° from straight down on the right, from row
             ' 2.
-            Brush = New SolidBrush(Set_FM_BackGroundColor)
+            Brush.Color = Set_FM_BackGroundColor
             Angle = 60
             HouseSide2 = -30
             Length = (LCSParameters_DataGridView.Rows(2).Cells(2).Value / Max * 225)
@@ -1632,14 +1655,14 @@ Public Class Visualization
 
             ' FH covers 30° to 10°, which is 60° to 80° from straight down on the right, from row
             ' 3.
-            Brush = New SolidBrush(Set_FH_BackGroundColor)
+            Brush.Color = Set_FH_BackGroundColor
             Angle = 30
             HouseSide2 = -20
             Length = (LCSParameters_DataGridView.Rows(3).Cells(2).Value / Max * 225)
             If Length = 0 Then : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), 1), Angle, HouseSide2) : Else : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), Length), Angle, HouseSide2) : End If
 
             ' FVH covers 10° to 0°, the last 10° below the right horizontal, from row 4.
-            Brush = New SolidBrush(Set_FVH_BackGroundColor)
+            Brush.Color = Set_FVH_BackGroundColor
             Angle = 10
             HouseSide2 = -10
             Length = (LCSParameters_DataGridView.Rows(4).Cells(2).Value / Max * 225)
@@ -1647,35 +1670,35 @@ Public Class Visualization
 
             ' BL turns positive, from 90° to 120°: 0° to 30° from straight down on the left, from
             ' row 5.
-            Brush = New SolidBrush(Set_BL_BackGroundColor)
+            Brush.Color = Set_BL_BackGroundColor
             Angle = 90
             HouseSide2 = 30
             Length = (LCSParameters_DataGridView.Rows(5).Cells(2).Value / Max * 225)
             If Length = 0 Then : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), 1), Angle, HouseSide2) : Else : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), Length), Angle, HouseSide2) : End If
 
             ' BM covers 120° to 150° on the left, from row 6.
-            Brush = New SolidBrush(Set_BM_BackGroundColor)
+            Brush.Color = Set_BM_BackGroundColor
             Angle = 120
             HouseSide2 = 30
             Length = (LCSParameters_DataGridView.Rows(6).Cells(2).Value / Max * 225)
             If Length = 0 Then : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), 1), Angle, HouseSide2) : Else : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), Length), Angle, HouseSide2) : End If
 
             ' BH covers 150° to 170° on the left, from row 7.
-            Brush = New SolidBrush(Set_BH_BackGroundColor)
+            Brush.Color = Set_BH_BackGroundColor
             Angle = 150
             HouseSide2 = 20
             Length = (LCSParameters_DataGridView.Rows(7).Cells(2).Value / Max * 225)
             If Length = 0 Then : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), 1), Angle, HouseSide2) : Else : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), Length), Angle, HouseSide2) : End If
 
             ' BVH covers 170° to 180°, the last 10° below the left horizontal, from row 8.
-            Brush = New SolidBrush(Set_BVH_BackGroundColor)
+            Brush.Color = Set_BVH_BackGroundColor
             Angle = 170
             HouseSide2 = 10
             Length = (LCSParameters_DataGridView.Rows(8).Cells(2).Value / Max * 225)
             If Length = 0 Then : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), 1), Angle, HouseSide2) : Else : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), Length), Angle, HouseSide2) : End If
 
             ' UL on the left, from 180° to 190°: the first 10° above the horizontal, from row 9.
-            Brush = New SolidBrush(Set_UL_BackGroundColor)
+            Brush.Color = Set_UL_BackGroundColor
             Angle = 180
             HouseSide2 = 10
             Length = (LCSParameters_DataGridView.Rows(9).Cells(2).Value / Max * 225)
@@ -1683,7 +1706,7 @@ Public Class Visualization
 
             ' UL again on the right, from 350° to 360°, sized by the same row 9 value, so the two
             ' UL strips always match.
-            Brush = New SolidBrush(Set_UL_BackGroundColor)
+            Brush.Color = Set_UL_BackGroundColor
             Angle = 350
             HouseSide2 = 10
             Length = (LCSParameters_DataGridView.Rows(9).Cells(2).Value / Max * 225)
@@ -1691,11 +1714,12 @@ Public Class Visualization
 
             ' UH sweeps 160° from 190° to 350°: the whole upper half except the two UL strips,
             ' from row 10.
-            Brush = New SolidBrush(Set_UH_BackGroundColor)
+            Brush.Color = Set_UH_BackGroundColor
             Angle = 190
             HouseSide2 = 160
             Length = (LCSParameters_DataGridView.Rows(10).Cells(2).Value / Max * 225)
             If Length = 0 Then : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), 1), Angle, HouseSide2) : Else : Graphic.FillPie(Brush, DrawFilledPie(New Point(X_CenterPoint, Y_CenterPoint), Length), Angle, HouseSide2) : End If
+            Brush.Dispose()
         End Sub
 
         ''' <summary>
@@ -1989,16 +2013,20 @@ Public Class Visualization
             Graphic.FillRectangle(New SolidBrush(Set_CUDiagram_DiagramBackGroundColor), New Rectangle(X_StartPoint, Y_StartPoint, X_StartPoint + 450, Y_StartPoint + 470))
 
             ' 51 fine lines each way, every 10 px, including both edges of the 500-px area.
+            Dim SubLinesPen As New Pen(Set_CUDiagram_SubLinesColor, 1)
             For i = 0 To 50
-                Graphic.DrawLine(New Pen(Set_CUDiagram_SubLinesColor, 1), X_StartPoint + 10 * i, Y_StartPoint, X_StartPoint + 10 * i, Y_StartPoint + 500)
-                Graphic.DrawLine(New Pen(Set_CUDiagram_SubLinesColor, 1), X_StartPoint, Y_StartPoint + 10 * i, X_StartPoint + 500, Y_StartPoint + 10 * i)
+                Graphic.DrawLine(SubLinesPen, X_StartPoint + 10 * i, Y_StartPoint, X_StartPoint + 10 * i, Y_StartPoint + 500)
+                Graphic.DrawLine(SubLinesPen, X_StartPoint, Y_StartPoint + 10 * i, X_StartPoint + 500, Y_StartPoint + 10 * i)
             Next
+            SubLinesPen.Dispose()
 
             ' 11 main lines every 50 px, drawn after the fine ones so they lie on top.
+            Dim MainLinesPen As New Pen(Set_CUDiagram_MainLinesColor, 1)
             For i = 0 To 10
-                Graphic.DrawLine(New Pen(Set_CUDiagram_MainLinesColor, 1), X_StartPoint + 50 * i, Y_StartPoint, X_StartPoint + 50 * i, Y_StartPoint + 500)
-                Graphic.DrawLine(New Pen(Set_CUDiagram_MainLinesColor, 1), X_StartPoint, Y_StartPoint + 50 * i, X_StartPoint + 500, Y_StartPoint + 50 * i)
+                Graphic.DrawLine(MainLinesPen, X_StartPoint + 50 * i, Y_StartPoint, X_StartPoint + 50 * i, Y_StartPoint + 500)
+                Graphic.DrawLine(MainLinesPen, X_StartPoint, Y_StartPoint + 50 * i, X_StartPoint + 500, Y_StartPoint + 50 * i)
             Next
+            MainLinesPen.Dispose()
             ' Axes 2 px wide: the vertical one at x = 300 between the two sides, the horizontal
             ' one at y = 530 as the 0% baseline.
             Graphic.DrawLine(New Pen(Set_CUDiagram_AxisLineColor, 2), X_StartPoint + 250, Y_StartPoint, X_StartPoint + 250, Y_StartPoint + 500)
