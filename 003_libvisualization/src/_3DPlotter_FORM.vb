@@ -663,11 +663,10 @@ Public Class _3DPlotter_FORM
     Private Sub pnlCaption_MouseDown(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseDown, lbl_Title.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_NormalizePanel_Icon)
+                set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_MaximazePanel_Icon)
+                set_maximazePanel_Image(_ControlPanel_MaximazePanel_Icon)
             End If
-            maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
 
@@ -677,7 +676,13 @@ Public Class _3DPlotter_FORM
     ''' Resets the resize direction so the cursor returns to the default whenever the pointer is
     ''' over the caption.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub set_maximazePanel_Image(ByVal path As String)
+        Dim oldImage As Image = maximazePanel.BackgroundImage
+        maximazePanel.BackgroundImage = Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+    End Sub
+
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
 
     End Sub
@@ -690,9 +695,9 @@ Public Class _3DPlotter_FORM
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_NormalizePanel_Icon)
+                set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_MaximazePanel_Icon)
+                set_maximazePanel_Image(_ControlPanel_MaximazePanel_Icon)
             End If
 
             ResizeForm(resizeDir)
@@ -1172,6 +1177,7 @@ Public Class _3DPlotter_FORM
         GL.TexImage2D(TextureTarget.Texture2D, 0, PixelInternalFormat.Rgba, data.Width, data.Height, 0, OpenTK.Graphics.OpenGL.PixelFormat.Bgra, PixelType.UnsignedByte, data.Scan0)
 
         bmp.UnlockBits(data)
+        bmp.Dispose()
 
         ' With Repeat wrapping, texture coordinates outside 0..1 wrap around rather than clamp.
         GL.TexParameter(TextureTarget.Texture2D, TextureParameterName.TextureWrapS, Convert.ToInt16(TextureWrapMode.Repeat))
@@ -1547,8 +1553,8 @@ Public Class _3DPlotter_FORM
 
         GL.Begin(PrimitiveType.Points)
 
-        For Hor_Angle_Cnt As Integer = 0 To O_HorizontalAngles.Length - 2
-            For Vert_Angle_Cnt As Integer = 0 To O_VerticalAngles.Length - 2
+        For Hor_Angle_Cnt As Integer = 0 To O_HorizontalAngles.Length - 1
+            For Vert_Angle_Cnt As Integer = 0 To O_VerticalAngles.Length - 1
                 If O_VerticalAngles(Vert_Angle_Cnt) >= 0 And O_VerticalAngles(Vert_Angle_Cnt) <= 90 Then
                     Hor_Angle_rad = O_HorizontalAngles(Hor_Angle_Cnt) / 180 * Math.PI
                     Ver_Angle_rad = O_VerticalAngles(Vert_Angle_Cnt) / 180 * Math.PI
@@ -1621,7 +1627,7 @@ Public Class _3DPlotter_FORM
             delta_Y = current_Y - e.Y
 
             NumericUpDown2.Value += delta_X
-            NumericUpDown1.Value -= delta_Y
+            NumericUpDown1.Value = Math.Max(NumericUpDown1.Minimum, Math.Min(NumericUpDown1.Maximum, NumericUpDown1.Value - delta_Y))
         End If
 
         ' Updated on every move, with or without a button held, so a drag's first delta is
@@ -1925,12 +1931,12 @@ Public Class _3DPlotter_FORM
     ''' 0.01 rad.
     ''' </summary>
     Private Sub btn_ZoomIn_Click(sender As Object, e As EventArgs) Handles btn_ZoomIn.Click
-        nud_fov.Value -= +0.01
+        If nud_fov.Value > 0.01D Then nud_fov.Value -= +0.01
         GlControl1.Invalidate()
     End Sub
 
     Private Sub btn_ZoomOut_Click(sender As Object, e As EventArgs) Handles btn_ZoomOut.Click
-        nud_fov.Value += +0.01
+        If nud_fov.Value + 0.01D <= CDec(Math.PI) Then nud_fov.Value += +0.01
         GlControl1.Invalidate()
     End Sub
 
