@@ -194,7 +194,7 @@ Public Class AngleConverter_FORM
         End If
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles lbl_Title.MouseDown, pnlCaption.MouseMove
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles lbl_Title.MouseMove, pnlCaption.MouseMove
         ' The caption area covers the top edge, so resetting the direction here keeps a move over
         ' the caption from being reported as a top resize.
         resizeDir = ResizeDirection.None 'Prevent from going throught 'Form1_MouseMove'
