@@ -121,7 +121,7 @@ Public Class Averaging_FORM
         End If
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
 
 
         ' Over the caption, the resize state is cleared.
