@@ -164,7 +164,7 @@ Public Class Elimination_FORM
         End If
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         ' This clears any edge direction once the pointer is over the caption.
         resizeDir = ResizeDirection.None
     End Sub
