@@ -143,7 +143,7 @@ Public Class Flipping_FORM
         End If
     End Sub
 
-    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         ' The pointer over the caption strip is never at a resize edge, so the direction is
         ' cleared.
         resizeDir = ResizeDirection.None
