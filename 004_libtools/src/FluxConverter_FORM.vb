@@ -164,7 +164,7 @@ Public Class FluxConverter_FORM
         End If
     End Sub
 
-    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
