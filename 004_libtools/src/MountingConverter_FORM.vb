@@ -137,7 +137,7 @@ Public Class MountingConverter_FORM
     ' The cursor icon must be set back to default when the mouse leaves the border area.
     '
     ' The best way to handle this is give the cursor to it's default state when only outside the title bar area
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None ' just to be sure, when the mouse enters the client area, return to none
     End Sub
 
@@ -171,9 +171,13 @@ Public Class MountingConverter_FORM
 
         ' ... icons
         ' ... close panel
-        Me.closePanel.BackgroundImage = Image.FromFile(ControlPanel_ClosePanel_Icon)
+        Using img As Image = Image.FromFile(ControlPanel_ClosePanel_Icon)
+            Me.closePanel.BackgroundImage = New Bitmap(img)
+        End Using
         ' ... minimize panel
-        Me.minimizePanel.BackgroundImage = Image.FromFile(ControlPanel_MinimizePanel_Icon)
+        Using img As Image = Image.FromFile(ControlPanel_MinimizePanel_Icon)
+            Me.minimizePanel.BackgroundImage = New Bitmap(img)
+        End Using
 
         ' Set the window borders
         set_window_borders()
@@ -239,6 +243,11 @@ Public Class MountingConverter_FORM
 
     Private Sub tsmi_Close_Click(sender As Object, e As EventArgs)
         Me.Close()
+    End Sub
+
+    Private Sub MountingConverter_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If Me.closePanel.BackgroundImage IsNot Nothing Then Me.closePanel.BackgroundImage.Dispose()
+        If Me.minimizePanel.BackgroundImage IsNot Nothing Then Me.minimizePanel.BackgroundImage.Dispose()
     End Sub
 
     Private Sub lbl_FileSelector_Click(sender As Object, e As EventArgs) Handles lbl_FileSelector.Click
