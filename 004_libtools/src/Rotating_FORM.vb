@@ -90,7 +90,7 @@ Public Class Rotating_FORM
         End Set
     End Property
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         Me.resizeDir = ResizeDirection.None
     End Sub
     ''' <summary>
