@@ -247,6 +247,14 @@ Public Class Rounding_FORM
         Me.Icon = Form_Icon
 
     End Sub
+
+    Private Sub Rounding_FORM_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        closePanel.BackgroundImage = Nothing
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+        minimizePanel.BackgroundImage = Nothing
+
+    End Sub
     ''' <summary>
     ''' Builds four 1-pixel panels along the edges from the form's size at load time. Their anchors
     ''' stretch them as the form resizes, giving a visible outline to the borderless window.
