@@ -159,7 +159,7 @@ Public Class Scaling_FORM
         If e.Button = MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then MoveForm()
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles lbl_Title.MouseDown, pnlCaption.MouseMove
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles lbl_Title.MouseMove, pnlCaption.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
@@ -195,6 +195,11 @@ Public Class Scaling_FORM
         '
         InformationLabel.Visible = False
         Me.Icon = Form_Icon
+    End Sub
+
+    Private Sub Scaling_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
     End Sub
     '----------------------- Form Events -----------------------
 
