@@ -129,7 +129,7 @@ Public Class Split_FORM
 
     End Sub
 
-    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
 
         ' The caption area never counts as a resize edge.
         resizeDir = ResizeDirection.None
