@@ -177,11 +177,20 @@ Public Class Symmetrization_FORM
     ''' </summary>
     Private Sub Symmetization_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.pnlCaption.BackColor = Me.WindowForm_HeaderColor
-        closePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_ClosePanel_Icon)
-        minimizePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_MinimizePanel_Icon)
+        Using closeIcon As Image = System.Drawing.Image.FromFile(Me.ControlPanel_ClosePanel_Icon)
+            closePanel.BackgroundImage = New Bitmap(closeIcon)
+        End Using
+        Using minimizeIcon As Image = System.Drawing.Image.FromFile(Me.ControlPanel_MinimizePanel_Icon)
+            minimizePanel.BackgroundImage = New Bitmap(minimizeIcon)
+        End Using
         Call Me.set_window_borders()
         InformationLabel.Visible = False
         Me.Icon = Form_Icon
+    End Sub
+
+    Private Sub Symmetrization_FORM_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
     End Sub
 
 End Class
