@@ -120,7 +120,7 @@ Public Class DimensionManager_FORM_IES
     ''' Mouse moves over the caption panel do not reach the form's own MouseMove handler. This
     ''' handler therefore resets the direction to None there.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
@@ -534,6 +534,7 @@ Public Class DimensionManager_FORM_IES
     ''' </summary>
     Private Sub cmbLuminousShape_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbLuminousShape.SelectedIndexChanged
 
+        Dim oldImage As System.Drawing.Image = pbxLumShape.Image
         Select Case cmbLuminousShape.SelectedItem.ToString.Trim
             Case "Point"
                 Point()
@@ -580,6 +581,7 @@ Public Class DimensionManager_FORM_IES
             Case "Vertical Ellipse Facing Photometric Horizontal"
                 Vertical_Ellipse_Facing_Photometric_Horizontal()
         End Select
+        If oldImage IsNot Nothing AndAlso oldImage IsNot pbxLumShape.Image Then oldImage.Dispose()
     End Sub
 
 
