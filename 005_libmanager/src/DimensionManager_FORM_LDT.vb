@@ -45,6 +45,11 @@ Public Class DimensionManager_FORM_LDT
 
     End Sub
 
+    Private Sub DimensionManager_FORM_LDT_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 
     ''' <summary>
     ''' Builds four 1-pixel panels along the form's edges from Me.Size at call time. On a 626x512
