@@ -136,7 +136,7 @@ Public Class Dimensions
                 p(0) = width
                 p(1) = lenght * (-1.0)
                 p(2) = height * (-1.0)
-            Case "Vertical Circle Facing Photometirc Horizontal"
+            Case "Vertical Circle Facing Photometric Horizontal", "Vertical Circle Facing Photometirc Horizontal"
                 p(0) = radius * (-1.0)
                 p(1) = 0.0
                 p(2) = radius * (-1.0)
