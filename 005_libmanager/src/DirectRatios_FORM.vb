@@ -202,7 +202,7 @@ Public Class DirectRatios_FORM
     ''' The form's own MouseMove does not fire over child controls, so moving from an edge onto the
     ''' caption would keep a stale direction without this reset.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         'reset resize borders
         resizeDir = DirectRatios_FORM.ResizeDirection.None
     End Sub
