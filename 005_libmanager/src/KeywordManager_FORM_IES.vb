@@ -319,6 +319,7 @@ Public Class KeywordManager_FORM_IES
         RemoveHandler e.Control.PreviewKeyDown, AddressOf AppliedKeyWordsTable_PreviewKeyDown
         AddHandler e.Control.PreviewKeyDown, AddressOf AppliedKeyWordsTable_PreviewKeyDown
 
+        RemoveHandler e.Control.KeyDown, AddressOf AppliedKeyWordsTable_KeyDown
         AddHandler e.Control.KeyDown, AddressOf AppliedKeyWordsTable_KeyDown
 
     End Sub
