@@ -14,6 +14,15 @@ Public Class KeywordManager_FORM_LDT
         SetValues()
 
     End Sub
+
+    Private Sub KeywordManager_FORM_LDT_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        Dim closeImage As Drawing.Image = ClosePanel.BackgroundImage
+        Dim minimizeImage As Drawing.Image = minimizePanel.BackgroundImage
+        ClosePanel.BackgroundImage = Nothing
+        minimizePanel.BackgroundImage = Nothing
+        If closeImage IsNot Nothing Then closeImage.Dispose()
+        If minimizeImage IsNot Nothing Then minimizeImage.Dispose()
+    End Sub
     ''' <summary>
     ''' The form has no border of its own, so four 1-pixel panels in
     ''' GlobalVariables.WindowBorderColor are drawn along its edges. Their anchors keep each one on
@@ -237,7 +246,7 @@ Public Class KeywordManager_FORM_LDT
     ''' <summary>
     ''' Moving over the caption always clears the resize direction.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
