@@ -224,7 +224,7 @@ Partial Public Class LampManager_FORM_IES
 
 
     Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) _
-            Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+            Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
