@@ -253,7 +253,7 @@ Public Class BeamAnglesForm
         ' comparing the form size with the primary working area.
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
             'If window form use all the screen
-            If Me.Top <> 0 And Me.Left <> 0 Then
+            If Me.Top <> 0 Or Me.Left <> 0 Then
                 maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
@@ -366,20 +366,26 @@ Public Class BeamAnglesForm
 
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             End If
 
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+            SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
+    End Sub
+
+    Private Sub SetMaximazePanelIcon(ByVal iconPath As String)
+        Dim oldImage As Image = maximazePanel.BackgroundImage
+        maximazePanel.BackgroundImage = Image.FromFile(iconPath)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     ''' <summary>
     ''' Moving over the caption clears any edge direction left over from the form surface, and that
     ''' also resets the cursor to the default arrow.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
