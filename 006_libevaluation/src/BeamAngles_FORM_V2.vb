@@ -214,7 +214,7 @@ Public Class BeamAngles_FORM_V2
         End If
     End Sub
     '====================================================================================================
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         ' The form's own MouseMove stops firing once the pointer is over a child control, so the
         ' caption clears the edge state itself.
         resizeDir = ResizeDirection.None
@@ -324,6 +324,12 @@ Public Class BeamAngles_FORM_V2
     Private Sub tsmi_Close_Click(sender As Object, e As EventArgs) Handles tsmi_Close.Click
         ' Same outcome as clicking closePanel.
         Me.Close()
+    End Sub
+    '====================================================================================================
+    Private Sub BeamAngles_FORM2_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        ' Libérer les images chargées depuis les fichiers.
+        If Me.closePanel.BackgroundImage IsNot Nothing Then Me.closePanel.BackgroundImage.Dispose()
+        If Me.minimizePanel.BackgroundImage IsNot Nothing Then Me.minimizePanel.BackgroundImage.Dispose()
     End Sub
     '====================================================================================================
 
