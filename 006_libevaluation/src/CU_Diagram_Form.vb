@@ -154,6 +154,11 @@ Public Class CU_Diagram_FORM
         Me.Icon = Form_Icon
     End Sub
 
+    Private Sub CU_Diagram_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Adds four 1-pixel panels sized from the form's size at this moment; the anchors keep them on
     ''' the edges when the form is resized.
