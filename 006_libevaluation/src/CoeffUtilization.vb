@@ -226,7 +226,7 @@ Public Class CoeffUtilization
     ''' <summary>
     ''' Clears any edge direction while the cursor is over the caption.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lbl_Title.MouseDown, pnlCaption.MouseMove
+    Private Sub pnlCaption_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lbl_Title.MouseMove, pnlCaption.MouseMove
         'RESIZE - Direction
         resizeDir = ResizeDirection.None
     End Sub
