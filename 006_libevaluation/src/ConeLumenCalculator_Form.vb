@@ -110,7 +110,7 @@ Public Class ConeLumenCalculator_Form
 
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseMove
         ' A move over the caption always clears the edge direction, which also resets the cursor.
         resizeDir = ResizeDirection.None
     End Sub
