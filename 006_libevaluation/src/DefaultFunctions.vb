@@ -6,12 +6,13 @@ Public Class DefaultFunctions
     ''' <summary>
     ''' Builds the text cell by cell, adding each cell's value and then the delimiter chosen by
     ''' ExportType: "csv" adds a comma, "txt" adds a space, and any other value adds nothing. Both
-    ''' loops start at 1, so row 0 and column 0 are never exported.
+    ''' loops start at 0, and the grid's new-row placeholder is not exported.
     ''' </summary>
     Public Shared Function GetExportedDataTableInString(DataGridView_Table As DataGridView, ExportType As String)
         Dim Content As String = ""
-        For x As Integer = 1 To DataGridView_Table.Rows.Count - 1
-            For y As Integer = 1 To DataGridView_Table.Columns.Count - 1
+        For x As Integer = 0 To DataGridView_Table.Rows.Count - 1
+            If DataGridView_Table.Rows(x).IsNewRow Then Continue For
+            For y As Integer = 0 To DataGridView_Table.Columns.Count - 1
                 ' Every cell gets a delimiter after it, the last one in the row included, so a csv
                 ' row with cells a and b becomes "a,b," and then a line break.
                 Content = Content & DataGridView_Table.Rows(x).Cells(y).Value.ToString
@@ -44,6 +45,8 @@ Public Class DefaultFunctions
                     MsgBox("Succesfully export.")
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                Finally
+                    objwriter.Dispose()
                 End Try
 
             Case "txt"
@@ -53,6 +56,8 @@ Public Class DefaultFunctions
                     MsgBox("Succesfully export.")
                 Catch ex As Exception
                     MsgBox(ex.Message)
+                Finally
+                    objwriter.Dispose()
                 End Try
         End Select
     End Sub
