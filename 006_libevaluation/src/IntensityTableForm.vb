@@ -236,18 +236,23 @@ Public Class IntensityTableForm
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
             ' Full size but not at the origin: Maximize_WindowForm runs again to move the window
             ' to 0,0. Only full size placed at the origin leads to Normalize_WindowForm.
-            If Me.Top <> 0 And Me.Left <> 0 Then
-                maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_NormalizePanel_Icon)
+            If Me.Top <> 0 Or Me.Left <> 0 Then
+                SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_MaximazePanel_Icon)
+                SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
             ' Any other size, including a size set by dragging, goes straight to full screen.
-            maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_NormalizePanel_Icon)
+            SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
+    End Sub
+    Private Sub SetMaximazeIcon(path As String)
+        Dim oldImage As System.Drawing.Image = maximazePanel.BackgroundImage
+        maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     Private Sub Normalize_WindowForm()
 
@@ -354,18 +359,18 @@ Public Class IntensityTableForm
         If e.Button = MouseButtons.Left And WindowState <> FormWindowState.Maximized Then
             'Wenn das Fenster maximiert ist
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_NormalizePanel_Icon)
+                SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_MaximazePanel_Icon)
+                SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
             End If
             ' Whichever branch ran above, this line leaves the maximise icon shown before the drag
             ' starts.
-            maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_MaximazePanel_Icon)
+            SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         ' Puts the cursor back to default when the pointer moves over the caption, because the
         ' form's own MouseMove does not fire over child controls.
         resizeDir = ResizeDirection.None
@@ -378,9 +383,9 @@ Public Class IntensityTableForm
         If e.Button = MouseButtons.Left And WindowState <> FormWindowState.Maximized Then
 
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_NormalizePanel_Icon)
+                SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(Me.ControlPanel_MaximazePanel_Icon)
+                SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
             End If
             ' Uses the direction last stored by Form1_MouseMove. With None, ResizeForm sends
             ' nothing.
@@ -441,9 +446,10 @@ Public Class IntensityTableForm
 
     Private Sub ShowMininum_In_IntensityTable_Click(sender As Object, e As EventArgs) Handles ShowMininum_In_IntensityTable.Click
         Dim int_Min As Double
-        ' Seeds the minimum from cell (1,1), so that cell is never itself selected, and a grid
+        ' Seeds the minimum from cell (1,1) and selects that cell first, and a grid
         ' with fewer than two rows or columns throws here.
         int_Min = Me.IntensityTable_DGV.Rows(1).Cells(1).Value
+        Me.IntensityTable_DGV.Rows(1).Cells(1).Selected = True
 
         For Row_Counter = 1 To Me.IntensityTable_DGV.Rows.Count() - 1
             For Column_Counter = 1 To Me.IntensityTable_DGV.Columns.Count() - 1
