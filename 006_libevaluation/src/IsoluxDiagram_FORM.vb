@@ -166,13 +166,13 @@ Public Class IsoluxDiagram_FORM
     ''' <summary>
     ''' Maximising here means resizing to the primary working area, so WindowState stays Normal. The
     ''' current state is therefore judged by size. At working-area size and placed at (0,0), the
-    ''' window is normalised. If both Top and Left are non-zero, for example after dragging a
+    ''' window is normalised. If either Top or Left is non-zero, for example after dragging a
     ''' full-size window to (100, 50), it is maximised again so it snaps back.
     ''' </summary>
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
             Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-            If Me.Top <> 0 And Me.Left <> 0 Then
+            If Me.Top <> 0 Or Me.Left <> 0 Then
                 ' The icon is swapped before the resize so that it shows the action the next click
                 ' will take.
                 maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
@@ -288,7 +288,6 @@ Public Class IsoluxDiagram_FORM
             Else
                 maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
             End If
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
     End Sub
@@ -297,7 +296,7 @@ Public Class IsoluxDiagram_FORM
     ''' Sets the direction back to None, which restores the default cursor when the pointer is over
     ''' the caption.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         Me.resizeDir = ResizeDirection.None
     End Sub
 
