@@ -234,18 +234,18 @@ Public Class LuminanceTable_FORM
             ' The window is full size but not at the origin, for example after it was dragged.
             ' Maximize_WindowForm moves it back to (0,0). Otherwise the click restores the normal
             ' size.
-            If Me.Top <> 0 And Me.Left <> 0 Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+            If Me.Top <> 0 Or Me.Left <> 0 Then
+                Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
                 Call Maximize_WindowForm()
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
                 Call Normalize_WindowForm()
 
             End If
         Else
             ' Any other size, including a user-resized window, is treated as normal, so the click
             ' maximises.
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+            Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
             Call Maximize_WindowForm()
         End If
       
@@ -353,18 +353,24 @@ Public Class LuminanceTable_FORM
         ' state is still Normal, so the caption can still be dragged.
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
             End If
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+            Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
             Call MoveForm()
         End If
     End Sub
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         ' 0 is ResizeDirection.None. Moving over the caption restores the default cursor and stops
         ' a later press from starting a resize.
         resizeDir = 0
+    End Sub
+
+    Private Sub Set_MaximazePanel_Image(path As String)
+        Dim oldImage As Image = maximazePanel.BackgroundImage
+        maximazePanel.BackgroundImage = Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
 
@@ -375,9 +381,9 @@ Public Class LuminanceTable_FORM
         ' caption.
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
             End If
 
             ' Uses the zone set by the last MouseMove. If the pointer is not near an edge, the
