@@ -286,25 +286,31 @@ Public Class PolarDiagram
         If e.Button = MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
            Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
 
             Else
-                pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
             End If
 
             ' Whatever the branch above chose, the Maximaze image is the one showing when the drag
             ' starts.
-            pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+            SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
 
             MoveForm()
         End If
+    End Sub
+
+    Private Sub SetMaximazeImage(path As String)
+        Dim oldImage As Image = pnl_MaximazeWindow.BackgroundImage
+        pnl_MaximazeWindow.BackgroundImage = Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
     ''' The caption covers the form's top edge strip, so moves over it never reach Form1_MouseMove.
     ''' Clearing the direction here keeps a stale edge cursor and direction from staying active.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
