@@ -118,7 +118,7 @@ Public Class WEC_FORM
         End If
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         ' Clearing the direction here keeps the caption area from ever counting as a border.
         resizeDir = ResizeDirection.None
     End Sub
@@ -144,6 +144,11 @@ Public Class WEC_FORM
 
     Private Sub tsmi_close_Click(sender As Object, e As EventArgs) Handles tsmi_close.Click
         Me.Close()
+    End Sub
+
+    Private Sub WEC_Disposed(sender As Object, e As EventArgs) Handles MyBase.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
     End Sub
 
     Private Sub WEC_Load(sender As Object, e As EventArgs) Handles MyBase.Load
