@@ -212,16 +212,22 @@ Public Class ZonalLumensTable
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
             If Me.Top <> 0 And Me.Left <> 0 Then
-                maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
-            maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+            SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
+    End Sub
+
+    Private Sub SetMaximazeImage(ByVal path As String)
+        Dim oldImage As Image = maximazePanel.BackgroundImage
+        maximazePanel.BackgroundImage = Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -320,13 +326,13 @@ Public Class ZonalLumensTable
     Private Sub pnlCaption_MouseDown(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseDown, lblTitle.MouseDown
         If e.Button() = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
             End If
             ' Sets the maximize icon whichever branch ran above, so after a caption press the
             ' button always shows maximize.
-            maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_MaximazePanel_Icon)
+            SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
     End Sub
@@ -335,7 +341,7 @@ Public Class ZonalLumensTable
     ''' The form's own MouseMove does not fire over child controls, and the caption inherits the
     ''' form cursor. Resetting here clears an edge cursor left over from the top border.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
     ''' <summary>
@@ -345,9 +351,9 @@ Public Class ZonalLumensTable
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
         If e.Button() = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(GlobalVariables.ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If
