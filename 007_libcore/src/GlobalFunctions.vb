@@ -337,7 +337,7 @@ Public Class GlobalFunctions
 
                 Dim extension As String = System.IO.Path.GetExtension(SaveFileDialog.FileName)
                 ' Only .jpg, .bmp, .png and .gif lead to a Save call.
-                Select Case extension
+                Select Case extension.ToLowerInvariant()
                     Case ".jpg"
                         B.Save(picturebox_filename, ImageFormat.Jpeg)
                     Case ".bmp"
@@ -356,6 +356,8 @@ Public Class GlobalFunctions
             End Try
         End If
 
+        B.Dispose()
+        SaveFileDialog.Dispose()
     End Sub
 
     ''' <summary>
@@ -417,6 +419,8 @@ Public Class GlobalFunctions
             End Try
         End If
 
+        B_.Dispose()
+        SaveFileDialog.Dispose()
     End Sub
 
     ''' <summary>
@@ -647,7 +651,7 @@ Public Class GlobalFunctions
         ' is logged.
         log_line &= "  <CurrentFile>" & currentFile.ToString & "</CurrentFile>"
         log_line &= "  <Module>" & m.ToString & "</Module>"
-        log_line &= "  <Fucntion>" & f.ToString & "</Function>"
+        log_line &= "  <Function>" & f.ToString & "</Function>"
         ' e is used as both the opening and the closing tag name, so it must be a single word
         ' without spaces or angle brackets for the element to stay well formed.
         log_line &= "  <" & e.ToString & ">" & l.ToString & "</" & e.ToString & ">"
@@ -883,7 +887,7 @@ Public Class GlobalFunctions
             source_DGV.SelectionMode = DataGridViewSelectionMode.CellSelect
             destination_DGV.SelectionMode = DataGridViewSelectionMode.CellSelect
             If source_DGV.RowCount > 0 Then
-                source_DGV.Rows(row_source).Cells(col_source).Selected = True
+                source_DGV.Rows(Math.Min(row_source, source_DGV.RowCount - 1)).Cells(col_source).Selected = True
             End If
             If destination_DGV.RowCount > 0 Then
                 destination_DGV.Rows(row_destination).Cells(col_destination).Selected = True
@@ -904,14 +908,16 @@ Public Class GlobalFunctions
         ''' <summary>
         ''' Paints a linear gradient from color1 to color2, at an angle given in degrees, over the
         ''' client rectangle of a bitmap the size of p. The bitmap becomes p's BackgroundImage and
-        ''' stays with the control, so only the Graphics is disposed here. Because the bitmap has a
+        ''' stays with the control, so it is not disposed here. Because the bitmap has a
         ''' fixed size, a resized control needs another call.
         ''' </summary>
         Public Shared Sub drawLinearGradientBg(ByRef p As Control, color1 As Color, color2 As Color, angle As Single)
             Dim B As New Bitmap(p.Width, p.Height)
             Dim g As Graphics = Graphics.FromImage(B)
 
-            g.FillRectangle(New System.Drawing.Drawing2D.LinearGradientBrush(p.ClientRectangle, color1, color2, angle), p.ClientRectangle)
+            Using brush As New System.Drawing.Drawing2D.LinearGradientBrush(p.ClientRectangle, color1, color2, angle)
+                g.FillRectangle(brush, p.ClientRectangle)
+            End Using
 
 
             p.BackgroundImage = B
