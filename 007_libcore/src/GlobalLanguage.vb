@@ -1300,7 +1300,7 @@ Public Class GlobalLanguage
     Public Shared ZONALLUMENCALCULATOR_FILESELECTOR_LABEL As String = "File selector"
     Public Shared ZONALLUMENCALCULATOR_PROPERTIES_GROUPBOX As String = "Properties"
     Public Shared ZONALLUMENCALCULATOR_HSTARTPOINT_LABEL As String = "Horizontal plane start point"
-    Public Shared ZONALLUMENCALCULATOR_HENDPOINT_LABEL As String = "Horizontal end start point"
+    Public Shared ZONALLUMENCALCULATOR_HENDPOINT_LABEL As String = "Horizontal plane end point"
     Public Shared ZONALLUMENCALCULATOR_VSTARTPOINT_LABEL As String = "Vertical plane start point"
     Public Shared ZONALLUMENCALCULATOR_VENDPOINT_LABEL As String = "Vertical plane end point"
     Public Shared ZONALLUMENCALCULATOR_RESULT_GROUPBOX As String = "Result"
@@ -1328,13 +1328,13 @@ Public Class GlobalLanguage
     ''' "Original value:" and no placeholder, so any value shown must be joined after the colon.
     ''' </summary>
     Public Shared AUTO_CORR_NUMBEROFLAMPS_1 As String = "Auto-correction has been applied in Number of Lamps because the value had been equal or less than zero. Original value:"
-    Public Shared AUTO_CORR_NUMBEROFLAMPS_2 As String = "Auto-correction should be apply in Number of Lamps because the value is equal or less than."
+    Public Shared AUTO_CORR_NUMBEROFLAMPS_2 As String = "Auto-correction should be apply in Number of Lamps because the value is equal or less than zero."
     Public Shared AUTO_CORR_CANDELAMULTIPLIER_1 As String = "Auto-correction has been applied in Candela Multiplier because the value had been equal or less than zero. Original value:"
-    Public Shared AUTO_CORR_CANDELAMULTIPLIER_2 As String = "Auto-correction should be apply in Candela Multiplier because the value is equal or less than."
+    Public Shared AUTO_CORR_CANDELAMULTIPLIER_2 As String = "Auto-correction should be apply in Candela Multiplier because the value is equal or less than zero."
     Public Shared AUTO_CORR_BALLASTFACTOR_1 As String = "Auto-correction has been applied in Ballast Factor because the value had been equal or less than zero. Original value:"
-    Public Shared AUTO_CORR_BALLASTFACTOR_2 As String = "Auto-correction should be apply in Ballast Factor because the value is equal or less than."
+    Public Shared AUTO_CORR_BALLASTFACTOR_2 As String = "Auto-correction should be apply in Ballast Factor because the value is equal or less than zero."
     Public Shared AUTO_CORR_BALLASTLAMPFACTOR_1 As String = "Auto-correction has been applied in Ballast Lamp Factor because the value had been equal or less than zero. Original value:"
-    Public Shared AUTO_CORR_BALLASTLAMPFACTOR_2 As String = "Auto-correction should be apply in Ballast Lamp Factor because the value is equal or less than."
+    Public Shared AUTO_CORR_BALLASTLAMPFACTOR_2 As String = "Auto-correction should be apply in Ballast Lamp Factor because the value is equal or less than zero."
     Public Shared AUTO_CORR_INPUTWATTS_1 As String = "Auto-correction has been applied in Input Watts because the value had been equal or less than zero. Original value:"
     Public Shared AUTO_CORR_INPUTWATTS_2 As String = "Auto-correction should be apply in Input Watts because the value is equal or less than zero."
     ''' <summary>
