@@ -1892,8 +1892,8 @@ Public Class OpenOperations
 
     ''' <summary>
     ''' Zenith counterpart of the nadir correction: it averages at gamma 180 and compares with
-    ''' the last column of every plane. The guard compares the element count, so it passes only
-    ''' when VerticalAngles has exactly 181 entries, for example 0 to 180 in 1 degree steps.
+    ''' the last column of every plane. The guard checks the last vertical angle, so it passes
+    ''' whenever VerticalAngles ends at 180, for example 0 to 180 in 5 degree steps.
     ''' </summary>
     Private Shared Sub Apply_ZenithCandela_Correction()
 
@@ -1911,7 +1911,7 @@ Public Class OpenOperations
         RecalculateNadirIntensity.O_HorizontalAngles = GlobalVariables.Symmetrized_H
         RecalculateNadirIntensity.O_IntDistr = GlobalVariables.Symmetrized_IntDistrTable
 
-        If GlobalVariables.VerticalAngles.Length - 1 = 180 Then
+        If GlobalVariables.VerticalAngles.Length > 0 AndAlso GlobalVariables.VerticalAngles(GlobalVariables.VerticalAngles.Length - 1) = 180 Then
 
             nadirValue = RecalculateNadirIntensity.GetAverageIntensityAtSpecialVerticalAngle(180)
 
@@ -1953,8 +1953,8 @@ Public Class OpenOperations
 
     ''' <summary>
     ''' Walks every cell of the symmetrized table. A negative value is set to 0 (option 0) or to
-    ''' its absolute value (option 1), and the same (i, j) position is changed in
-    ''' IntensityTable. Each cell logs one line naming its angles, for example "C90 G45"; any
+    ''' its absolute value (option 1), and the cell with the same C and gamma angles, if present,
+    ''' is changed in IntensityTable. Each cell logs one line naming its angles, for example "C90 G45"; any
     ''' other option value leaves the cell unchanged but still logs it.
     ''' </summary>
     Private Shared Sub NegativeIntensity_Correction()
@@ -1965,13 +1965,15 @@ Public Class OpenOperations
                     GlobalVariables.AutoCorr = True
 
                     If GlobalVariables.AutoCorr_NegativeIntensity Then
+                        Dim oi As Integer = Array.IndexOf(GlobalVariables.HorizontalAngles, GlobalVariables.Symmetrized_H(i))
+                        Dim oj As Integer = Array.IndexOf(GlobalVariables.VerticalAngles, GlobalVariables.Symmetrized_V(j))
                         Select Case GlobalVariables.AutoCorr_NegativeIntensity_ToValue
                             Case 0
                                 GlobalVariables.Symmetrized_IntDistrTable(i, j) = 0
-                                GlobalVariables.IntensityTable(i, j) = 0
+                                If oi >= 0 AndAlso oj >= 0 Then GlobalVariables.IntensityTable(oi, oj) = 0
                             Case 1
                                 GlobalVariables.Symmetrized_IntDistrTable(i, j) = Math.Abs(GlobalVariables.Symmetrized_IntDistrTable(i, j))
-                                GlobalVariables.IntensityTable(i, j) = Math.Abs(GlobalVariables.IntensityTable(i, j))
+                                If oi >= 0 AndAlso oj >= 0 Then GlobalVariables.IntensityTable(oi, oj) = Math.Abs(GlobalVariables.IntensityTable(oi, oj))
                         End Select
 
                         GlobalVariables.AutoCorr_Info = GlobalVariables.AutoCorr_Info & Replace(GlobalLanguage.AUTO_CORR_NEGATIVE_INT_VALUES1.Trim, "{0}", "C" & GlobalVariables.Symmetrized_H(i).ToString.Trim & " G" & GlobalVariables.Symmetrized_V(j).ToString.Trim) & vbNewLine
@@ -2178,6 +2180,7 @@ Public Class OpenOperations
 
         Dim tempVerticalAngles() As Double
         Dim tempIntDistr(,) As Double
+        Dim tempHorizontalAngles() As Double = GlobalVariables.Symmetrized_H
 
         If GlobalFunctions.ArrayOperations.isArrayContainElements(GlobalVariables.Symmetrized_V, standardVerticalAngles) Then
 
@@ -2224,6 +2227,7 @@ Public Class OpenOperations
 
             'update the zonal lumens variables
             tempVerticalAngles = v
+            tempHorizontalAngles = H
             ' tempIntDistr now holds the resampled table scaled to ABS_TotalFlux, which keeps
             ' the zonal sums consistent with the total computed from the original table.
             tempIntDistr = i
@@ -2234,7 +2238,7 @@ Public Class OpenOperations
         End If
 
         'calculate the zonal lumens using the selected distribution table
-        zonalLumenCalculator.O_HorizontalAngles = GlobalVariables.Symmetrized_H
+        zonalLumenCalculator.O_HorizontalAngles = tempHorizontalAngles
         zonalLumenCalculator.startHorizontalAngle = 0
         zonalLumenCalculator.endHorizontalAngle = 360
         zonalLumenCalculator.O_CandelaMultiplier = GlobalVariables.CandellaMultiplier
