@@ -395,9 +395,9 @@ Public Class SaveOperations
     End Function
 
     ''' <summary>
-    ''' Compares each later gap with the first gap and overwrites ret on every pass, so the
-    ''' value after the loop comes from the last gap: the first step when that gap matches,
-    ''' otherwise 0. With 0, 15, 30, 45 it returns 15. Index 1 is read unconditionally, so at
+    ''' Compares each later gap with the first gap and stops at the first gap that differs, so
+    ''' the result is the first step when every gap matches it, otherwise 0. With 0, 15, 30, 45
+    ''' it returns 15. Index 1 is read unconditionally, so at
     ''' least two angles are required; with exactly two the loop body never runs and the result
     ''' stays 1.
     ''' </summary>
@@ -409,6 +409,7 @@ Public Class SaveOperations
                 ret = first_step_value
             Else
                 ret = 0
+                Exit For
             End If
         Next
         Return Replace(ret, ",", ".").Trim
@@ -425,6 +426,7 @@ Public Class SaveOperations
                 ret = first_step_value
             Else
                 ret = 0
+                Exit For
             End If
         Next
         Return Replace(ret, ",", ".").Trim
@@ -566,9 +568,9 @@ Public Class SaveOperations
 
     ''' <summary>
     ''' Sets the plane range and step for the LDT writer. The IES and LDT branches agree except
-    ''' for types 3 and 4: LDT data walks 270 down to 90 with step -1 and stops one short of the
-    ''' last angle, while IES data walks 90 up to 270 and includes the last angle. With 0 to 360
-    ''' by 15, type 3 gives indices 18 to 6 or 6 to 18, and type 4 gives 0 to 23 or 0 to 24.
+    ''' for type 3: LDT data walks 270 down to 90 with step -1, while IES data walks 90 up to
+    ''' 270. Type 4 stops one short of the last angle for both. With 0 to 360 by 15, type 3
+    ''' gives indices 18 to 6 or 6 to 18, and type 4 gives 0 to 23.
     ''' </summary>
     Private Shared Sub set_horizontal_start_end_indexes()
         Select Case Original_HType
@@ -652,7 +654,7 @@ Public Class SaveOperations
                 Horizontal_Step = 1
                 Select Case FileFormat
                     Case ".ies", ".IES"
-                        Horizontal_EndIndex = Symmetrized_H.Length - 1
+                        Horizontal_EndIndex = Symmetrized_H.Length - 2
                     Case ".ldt", ".LDT"
                         Horizontal_EndIndex = Symmetrized_H.Length - 2
                 End Select
@@ -750,17 +752,17 @@ Public Class SaveOperations
 
         Select Case SaveAs_FileExtension
             Case ".IES", ".ies"
-                If FileFormat = ".IES" Then
+                If FileFormat = ".IES" Or FileFormat = ".ies" Then
                     SaveAs_IES_Into_IES()
                 End If
-                If FileFormat = ".LDT" Then
+                If FileFormat = ".LDT" Or FileFormat = ".ldt" Then
                     SaveAs_LDT_Into_IES()
                 End If
             Case ".LDT", ".ldt"
-                If FileFormat = ".IES" Then
+                If FileFormat = ".IES" Or FileFormat = ".ies" Then
                     SaveAs_IES_Into_LDT()
                 End If
-                If FileFormat = ".LDT" Then
+                If FileFormat = ".LDT" Or FileFormat = ".ldt" Then
                     SaveAs_LDT_Into_LDT()
                 End If
         End Select
