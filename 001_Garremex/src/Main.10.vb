@@ -40,12 +40,12 @@ Partial Public Class Main
                     Dim NewIntDistrTable(,) As Double =
                         libcalculation.Averaging.getAveragedIntDistr()
 
-                    ' Yes writes into the selected file and No writes a new file. Cancel leaves
-                    ' through Exit Sub, which skips both the success panel and the final
-                    ' openFileWithShowingChanges call.
+                    ' Yes writes into the selected file and No writes a new file. Cancel reopens
+                    ' the current file and leaves through Exit Sub, which skips the success panel.
                     Select Case MsgBox(GlobalLanguage.AVERAGE_TOOL_OPERATION_MESSAGE3.Trim, MsgBoxStyle.YesNoCancel)
                         Case MsgBoxResult.Cancel
                             Ok = False
+                            openFileWithShowingChanges(currentLoadedFileIndex)
                             Exit Sub
                         Case MsgBoxResult.Yes
                             ' Both save branches set the same type codes and install the averaged
@@ -339,9 +339,11 @@ Partial Public Class Main
             ' horizontal order is valid.
             If Start_H > End_H Then
                 MsgBox(GlobalLanguage.SCALING_TOOL_ERROR_MESSAGE2)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             ElseIf Start_V > End_V Then
                 MsgBox(GlobalLanguage.SCALING_TOOL_ERROR_MESSAGE3)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             End If
 
@@ -378,11 +380,12 @@ Partial Public Class Main
                         Next
                 End Select
 
-                ' Yes saves into the selected file and No saves a new file. Cancel leaves at once,
-                ' skipping the message panel and the final reopen of the current file.
+                ' Yes saves into the selected file and No saves a new file. Cancel reopens the
+                ' current file and leaves at once, skipping the message panel.
                 Select Case MsgBox(GlobalLanguage.SCALING_TOOL_OPERATION_MESSAGE1.Trim, MsgBoxStyle.YesNoCancel)
                     Case MsgBoxResult.Cancel
                         Ok = False
+                        openFileWithShowingChanges(currentLoadedFileIndex)
                         Exit Sub
                     Case MsgBoxResult.Yes
                         Symmetrized_IntDistrTable = outIntDistr
@@ -619,9 +622,11 @@ Partial Public Class Main
             ' message and leaves before any cell is written.
             If Start_H > End_H Then
                 MsgBox(GlobalLanguage.ADJUSTING_TOOL_ERROR_MESSAGE2)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             ElseIf Start_V > End_V Then
                 MsgBox(GlobalLanguage.ADJUSTING_TOOL_ERROR_MESSAGE3)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             End If
 
@@ -635,11 +640,11 @@ Partial Public Class Main
                     Next
                 Next
 
-                ' Yes saves into the selected file and No saves a new file. Cancel leaves
-                ' immediately, so the panel and the final reopen inside the With block are
-                ' skipped.
+                ' Yes saves into the selected file and No saves a new file. Cancel reopens
+                ' the current file and leaves immediately, so the panel is skipped.
                 Select Case MsgBox(GlobalLanguage.ADJUSTING_TOOL_OPERATION_MESSAGE1.Trim, MsgBoxStyle.YesNoCancel)
                     Case MsgBoxResult.Cancel
+                        openFileWithShowingChanges(currentLoadedFileIndex)
                         Exit Sub
                     Case MsgBoxResult.Yes
                         Symmetrized_IntDistrTable = outIntDistr

@@ -137,10 +137,12 @@ Partial Public Class Main
             ' single row.
             If newStartIndexH > newEndIndexH Then
                 MsgBox(GlobalLanguage.ELIMINATE_TOOL_ERROR_MESSAGE2)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             End If
             If newStartIndexV > newEndIndexV Then
                 MsgBox(GlobalLanguage.ELIMINATE_TOOL_ERROR_MESSAGE3)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             End If
 
@@ -377,10 +379,12 @@ Partial Public Class Main
             ' start angle comes after the end angle.
             If .cbx_StartH.SelectedIndex > .cbx_EndH.SelectedIndex Then
                 MsgBox(GlobalLanguage.ROUND_TOOL_ERROR_MESSAGE2)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             End If
             If .cbx_StartV.SelectedIndex > .cbx_EndV.SelectedIndex Then
                 MsgBox(GlobalLanguage.ROUND_TOOL_ERROR_MESSAGE3)
+                openFileWithShowingChanges(currentLoadedFileIndex)
                 Exit Sub
             End If
 

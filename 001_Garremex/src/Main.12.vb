@@ -236,11 +236,12 @@ Partial Public Class Main
 
                     Select Case MsgBox(GlobalLanguage.FLIP_TOOL_OPERATION_MESSAGE3.Trim, MsgBoxStyle.YesNoCancel)
 
-                        ' Returns at once, so neither the message panel nor the closing
-                        ' openFileWithShowingChanges call runs on this path.
+                        ' Reopens the current file and returns at once, so the message panel
+                        ' does not run on this path.
                         Case MsgBoxResult.Cancel
 
                             IsModificationSave = False
+                            openFileWithShowingChanges(currentLoadedFileIndex)
                             Exit Sub
 
                         Case MsgBoxResult.Yes
@@ -528,9 +529,10 @@ Partial Public Class Main
 
                     Case MsgBoxResult.Cancel
 
-                        ' Returns at once, so the disposals, the message panel and the final
-                        ' reload below are skipped.
+                        ' Reopens the current file and returns at once, so the disposals and
+                        ' the message panel below are skipped.
                         IsModificationSave = False
+                        openFileWithShowingChanges(currentLoadedFileIndex)
                         Exit Sub
 
                     Case MsgBoxResult.Yes
@@ -819,8 +821,9 @@ Partial Public Class Main
                 Case MsgBoxResult.Cancel
 
                     IsModificationSave = False
-                    ' Returns at once, skipping the disposals, the result message and the final
-                    ' reload.
+                    ' Reopens the current file and returns at once, skipping the disposals
+                    ' and the result message.
+                    openFileWithShowingChanges(currentLoadedFileIndex)
                     Exit Sub
 
                 Case MsgBoxResult.Yes
