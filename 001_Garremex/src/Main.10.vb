@@ -165,6 +165,9 @@ Partial Public Class Main
     ''' to disposing the window.
     ''' </summary>
     Private Sub setHandlersForScalingTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_ScaleTool Then Exit Sub
+        handlersTarget = form_ScaleTool
         With form_ScaleTool
             AddHandler .btn_Apply.Click, AddressOf calcIntDistrForScalingTool
             AddHandler .cbx_FileSelector.SelectedIndexChanged, AddressOf changeFileSelectorInScalingTool
@@ -477,6 +480,9 @@ Partial Public Class Main
     ''' the window.
     ''' </summary>
     Private Sub setHandlersForAdjustTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_AdjustTool Then Exit Sub
+        handlersTarget = form_AdjustTool
         With form_AdjustTool
             AddHandler .btn_Apply.Click, AddressOf getAdjustedIntDistr
             AddHandler .cbx_FileSelector.SelectedIndexChanged, AddressOf changeFileSelectorForAdjustTool
@@ -733,6 +739,9 @@ Partial Public Class Main
     ''' the selectors through changeFileSelectorForEliminationTool.
     ''' </summary>
     Private Sub setEliminateToolHandlers()
+        Static handlersTarget As Object
+        If handlersTarget Is form_EliminateTool Then Exit Sub
+        handlersTarget = form_EliminateTool
         With form_EliminateTool
             AddHandler .btn_Apply.Click, AddressOf getEliminatedIntDistr
             AddHandler .btn_Close.Click, AddressOf closeEliminateTool

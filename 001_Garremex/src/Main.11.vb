@@ -247,6 +247,9 @@ Partial Public Class Main
     ''' event handlers.
     ''' </summary>
     Private Sub setHandlersForRoundingTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_RoundTool Then Exit Sub
+        handlersTarget = form_RoundTool
         With form_RoundTool
             AddHandler .btn_Apply.Click, AddressOf getRoundedIntDistr
             AddHandler .btn_Close.Click, AddressOf closeRoundTool

@@ -34,10 +34,13 @@ Partial Public Class Main
 
 #Region "Flipping Tool"
     ''' <summary>
-    ''' AddHandler appends a subscription, so each call on the same form instance adds another one
-    ''' and a click then runs the target once per call.
+    ''' AddHandler appends a subscription, so the handlers are added once per form instance and a
+    ''' click runs each target once.
     ''' </summary>
     Private Sub setHandlersForFlippingTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_FlipTool Then Exit Sub
+        handlersTarget = form_FlipTool
         With form_FlipTool
             AddHandler .btn_Apply.Click, Sub() calcFlippedIntDistr()
             AddHandler .btn_Close.Click, Sub() closeFlippingToolForm()
@@ -373,6 +376,9 @@ Partial Public Class Main
     ''' Apply runs the rotation pipeline; Close disposes the window.
     ''' </summary>
     Private Sub setRotateToolEvents()
+        Static handlersTarget As Object
+        If handlersTarget Is form_RotateTool Then Exit Sub
+        handlersTarget = form_RotateTool
 
         With form_RotateTool
 
@@ -657,6 +663,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub setTiltToolFormEvents()
+        Static handlersTarget As Object
+        If handlersTarget Is form_TiltTool Then Exit Sub
+        handlersTarget = form_TiltTool
         With form_TiltTool
 
             ' Apply runs getTiltedIntDistr on the file chosen in the file selector.
@@ -944,9 +953,12 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Only Apply is wired; each call adds another subscription to the same button.
+    ''' Only Apply is wired, once per form instance.
     ''' </summary>
     Private Sub setHandlersForMergeTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_MergeTool_FORM Then Exit Sub
+        handlersTarget = form_MergeTool_FORM
 
         With form_MergeTool_FORM
             AddHandler .btn_Apply.Click, Sub() applyMergeTool()

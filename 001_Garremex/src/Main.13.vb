@@ -170,6 +170,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub setHandlersForSymmetrizationTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_SymmetrizationTool Then Exit Sub
+        handlersTarget = form_SymmetrizationTool
         With form_SymmetrizationTool
             AddHandler .btn_Apply.Click, AddressOf getSymmetrizatedIntDistr
             AddHandler .btn_Close.Click, AddressOf closeSymmetrizationToolForm
@@ -405,6 +408,9 @@ Partial Public Class Main
     ''' is clicked.
     ''' </summary>
     Private Sub setHandlersForMountingConverterTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_MountingConverterTool Then Exit Sub
+        handlersTarget = form_MountingConverterTool
         With form_MountingConverterTool
             AddHandler .btn_Apply.Click, AddressOf applyMountingConverterTool
         End With
@@ -612,6 +618,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub setHandlersForFluxConverterTool()
+        Static handlersTarget As Object
+        If handlersTarget Is form_FluxConverterTool Then Exit Sub
+        handlersTarget = form_FluxConverterTool
         With form_FluxConverterTool
             AddHandler .btn_Apply.Click, AddressOf applyFluxConverter
 
@@ -784,6 +793,9 @@ Partial Public Class Main
     ''' Apply and Close are routed to applyResolutionTool and closeResolutionTool.
     ''' </summary>
     Private Sub setResolutionToolHandlers()
+        Static handlersTarget As Object
+        If handlersTarget Is form_ResolutionTool Then Exit Sub
+        handlersTarget = form_ResolutionTool
         With form_ResolutionTool
 
             AddHandler .btn_Apply.Click, AddressOf applyResolutionTool

@@ -308,6 +308,9 @@ Partial Public Class Main
     ''' holds at that moment.
     ''' </summary>
     Private Sub Set_Events_For_ZonalLumensTable()
+        Static handlersTarget As Object
+        If handlersTarget Is ZonalLumensTableWindow Then Exit Sub
+        handlersTarget = ZonalLumensTableWindow
 
         With ZonalLumensTableWindow
 

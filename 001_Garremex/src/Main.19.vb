@@ -76,9 +76,12 @@ Partial Public Class Main
 
     ''' <summary>
     ''' Wires the polar plot menu items to handlers in this class through lambdas. AddHandler adds a
-    ''' new delegate on each call, so this is meant to run once per window instance.
+    ''' new delegate on each call, so it runs once per window instance.
     ''' </summary>
     Private Sub addPolarPlotEventHandlers()
+        Static handlersTarget As Object
+        If handlersTarget Is PolarPlot3DWindow Then Exit Sub
+        handlersTarget = PolarPlot3DWindow
         With PolarPlot3DWindow
             AddHandler .tsmi_Refresh.Click, Sub() refresh_3D_PolarPlot()
             AddHandler .tsmi_ExportDiagram.Click, Sub() export_3D_PolarPlot_Diagram()
@@ -265,6 +268,9 @@ Partial Public Class Main
     ''' Hooks the form's Refresh menu item to a recalculation through a lambda.
     ''' </summary>
     Private Sub setBeamAndFieldAngleClickEvents()
+        Static handlersTarget As Object
+        If handlersTarget Is form_BeamAndFieldAngles Then Exit Sub
+        handlersTarget = form_BeamAndFieldAngles
         With form_BeamAndFieldAngles
             AddHandler .tsmi_Refresh.Click, Sub() clickRefreshBeamAndFieldAngle()
         End With

@@ -375,10 +375,13 @@ Partial Public Class Main
 
         ' Paint handlers run in the order they were added, so the base diagram is drawn first and
         ' the house and street curves are drawn over it.
+        RemoveHandler CU_Diagram.CUDiagram.Paint, AddressOf CUDiagramCurves.DrawCuDiagram
         AddHandler CU_Diagram.CUDiagram.Paint, AddressOf CUDiagramCurves.DrawCuDiagram
         CUDiagramCurves.Set_CU_Curve_HouseValues = House_CurveValues
+        RemoveHandler CU_Diagram.CUDiagram.Paint, AddressOf CUDiagramCurves.DrawCUDiagramForHouseSide
         AddHandler CU_Diagram.CUDiagram.Paint, AddressOf CUDiagramCurves.DrawCUDiagramForHouseSide
         CUDiagramCurves.Set_CU_Curve_StreetValues = Street_CurveValues
+        RemoveHandler CU_Diagram.CUDiagram.Paint, AddressOf CUDiagramCurves.DrawCUDiagramForStreetSide
         AddHandler CU_Diagram.CUDiagram.Paint, AddressOf CUDiagramCurves.DrawCUDiagramForStreetSide
 
     End Sub

@@ -343,9 +343,12 @@ Partial Public Class Main
 
     ''' <summary>
     ''' Connects the comparison window's export, refresh, properties and grid-editing events to the
-    ''' handlers below; this runs on every comparison click.
+    ''' handlers below, once per window instance.
     ''' </summary>
     Private Sub add_comparation_button_event_handlers()
+        Static handlersTarget As Object
+        If handlersTarget Is ComparationTable Then Exit Sub
+        handlersTarget = ComparationTable
         With ComparationTable
             ' These handlers take no parameters; Visual Basic relaxed delegate conversion lets
             ' them be attached to Click events anyway.

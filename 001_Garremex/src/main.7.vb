@@ -386,6 +386,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub SetZonalLumenCalculatorEvents()
+        Static handlersTarget As Object
+        If handlersTarget Is ZonalLumenCalculatorWindow Then Exit Sub
+        handlersTarget = ZonalLumenCalculatorWindow
         With ZonalLumenCalculatorWindow
             AddHandler .btnCalculate.Click, AddressOf CalculateZonalLumen
             AddHandler .btnClose.Click, AddressOf CloseZonalLumenCalculatorWindow
@@ -650,6 +653,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub ConeLumenCalculatorEventHandlers()
+        Static handlersTarget As Object
+        If handlersTarget Is ConeLumenCalculatorWindow Then Exit Sub
+        handlersTarget = ConeLumenCalculatorWindow
         With ConeLumenCalculatorWindow
             AddHandler .btnCalculate.Click, AddressOf CalculateConeLumen
             AddHandler .btnClose.Click, AddressOf CloseConeLumenCalculatorWindow
