@@ -119,7 +119,7 @@ Public Class Merge_FORM
     ''' <summary>
     ''' This also runs on a title MouseDown, clearing any edge direction.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 

@@ -124,7 +124,7 @@ Public Class Mirroring_FORM
 
     End Sub
 
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 

@@ -122,7 +122,7 @@ Public Class SymmetryManager_FORM
     ''' Mouse moves over the caption reach this handler, not the form's own MouseMove, so the
     ''' direction is reset here; it also runs on presses on the title label.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
     ''' <summary>

@@ -211,7 +211,7 @@ Public Class DimensionManager_FORM_LDT
     ''' Resets the resize direction, and through the property setter the cursor. It also runs on a
     ''' title-label mouse down, alongside pnlCaption_MouseDown.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         Me.resizeDir = ResizeDirection.None
     End Sub
 

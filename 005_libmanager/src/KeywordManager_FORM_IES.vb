@@ -613,7 +613,7 @@ Public Class KeywordManager_FORM_IES
     ''' Moving over the caption clears the resize direction, so the edge band counts only on the
     ''' form's own surface.
     ''' </summary>
-    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseDown
+    Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lblTitle.MouseMove
         resizeDir = ResizeDirection.None
     End Sub
 
