@@ -153,14 +153,15 @@ Public Class KeywordsManager_CTRL
 
     ''' <summary>
     ''' The order matters: stored defaults are restored, the grid is reloaded from them, and then
-    ''' they are written back. SaveAs_BTN catches its own exceptions, so only the first two steps
-    ''' can reach this Catch, and its message is overwritten below.
+    ''' they are written back. SaveAs_BTN catches its own exceptions, so its failure is passed on
+    ''' to this Catch.
     ''' </summary>
     Public Sub Restore_BTN()
         Try
             DefaultControls.RestoreProperties.Restore_KeywordsManager_Properties()
             Load_KeywordsManager_DataTable_Parameters()
             SaveAs_BTN()
+            If EventMessageIndicator = -1 Then Throw New Exception(EventMessageText)
 
             EventMessageText = libcore.GlobalLanguage.OPERATION_MESSAGE_3
             EventMessageIndicator = 1

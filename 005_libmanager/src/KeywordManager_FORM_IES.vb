@@ -160,8 +160,8 @@ Public Class KeywordManager_FORM_IES
             .Columns(0).Name = "Keywords Name"
             .Columns(1).Name = "Keywords Value"
             For i = 0 To max
-                .Rows(i).Cells(0).Value = GlobalVariables.KeywordsManager_DefaultKeywords(i, 0).ToString.Trim
-                .Rows(i).Cells(1).Value = GlobalVariables.KeywordsManager_DefaultKeywords(i, 1).ToString.Trim
+                .Rows(i).Cells(0).Value = If(GlobalVariables.KeywordsManager_DefaultKeywords(i, 0), "").Trim
+                .Rows(i).Cells(1).Value = If(GlobalVariables.KeywordsManager_DefaultKeywords(i, 1), "").Trim
             Next i
         End With
     End Sub
