@@ -542,20 +542,20 @@ Public Class _3DPlotter_FORM
     ''' <summary>
     ''' "Maximized" here means filling the primary screen's working area, not
     ''' FormWindowState.Maximized, so the taskbar stays visible and WindowState stays Normal. If the
-    ''' form already has the working-area size, it is put back at the corner when Top and Left are
-    ''' both non-zero, and restored to normal size otherwise. Any other size maximizes.
+    ''' form already has the working-area size, it is put back at the corner when Top or Left is
+    ''' non-zero, and restored to normal size otherwise. Any other size maximizes.
     ''' </summary>
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-            If Me.Top <> 0 And Me.Left <> 0 Then
-                maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_NormalizePanel_Icon)
+            If Me.Top <> 0 Or Me.Left <> 0 Then
+                set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_MaximazePanel_Icon)
+                set_maximazePanel_Image(_ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
-            maximazePanel.BackgroundImage = Image.FromFile(_ControlPanel_NormalizePanel_Icon)
+            set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
     End Sub
@@ -672,16 +672,16 @@ Public Class _3DPlotter_FORM
 
     End Sub
 
-    ''' <summary>
-    ''' Resets the resize direction so the cursor returns to the default whenever the pointer is
-    ''' over the caption.
-    ''' </summary>
     Private Sub set_maximazePanel_Image(ByVal path As String)
         Dim oldImage As Image = maximazePanel.BackgroundImage
         maximazePanel.BackgroundImage = Image.FromFile(path)
         If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' Resets the resize direction so the cursor returns to the default whenever the pointer is
+    ''' over the caption.
+    ''' </summary>
     Private Sub pnlCaption_MouseMove(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseMove, lbl_Title.MouseMove
         resizeDir = ResizeDirection.None
 

@@ -254,14 +254,14 @@ Public Class BeamAnglesForm
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
             'If window form use all the screen
             If Me.Top <> 0 Or Me.Left <> 0 Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+            SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
     End Sub
@@ -371,7 +371,6 @@ Public Class BeamAnglesForm
                 SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             End If
 
-            SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
     End Sub
@@ -396,9 +395,9 @@ Public Class BeamAnglesForm
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If

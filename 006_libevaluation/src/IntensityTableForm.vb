@@ -363,9 +363,6 @@ Public Class IntensityTableForm
             Else
                 SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
             End If
-            ' Whichever branch ran above, this line leaves the maximise icon shown before the drag
-            ' starts.
-            SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
     End Sub

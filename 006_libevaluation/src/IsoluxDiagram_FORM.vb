@@ -175,16 +175,22 @@ Public Class IsoluxDiagram_FORM
             If Me.Top <> 0 Or Me.Left <> 0 Then
                 ' The icon is swapped before the resize so that it shows the action the next click
                 ' will take.
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
                 Exit Sub
             End If
-            maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+            SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
             Normalize_WindowForm()
             Exit Sub
         End If
-        maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+        SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
         Maximize_WindowForm()
+    End Sub
+
+    Private Sub SetMaximazeImage(path As String)
+        Dim oldImage As Image = maximazePanel.BackgroundImage
+        maximazePanel.BackgroundImage = Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -284,9 +290,9 @@ Public Class IsoluxDiagram_FORM
     Private Sub pnlCaption_MouseDown(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseDown, lbl_Title.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
             End If
             MoveForm()
         End If
@@ -308,9 +314,9 @@ Public Class IsoluxDiagram_FORM
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
                 Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
             Else
-                maximazePanel.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
             End If
             ' When resizeDir is None, ResizeForm does nothing, so a plain click on the form
             ' background only refreshes the maximise icon.

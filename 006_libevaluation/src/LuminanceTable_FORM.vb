@@ -357,7 +357,6 @@ Public Class LuminanceTable_FORM
             Else
                 Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
             End If
-            Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
             Call MoveForm()
         End If
     End Sub

@@ -156,7 +156,7 @@ Public Class PolarDiagram
 
     ''' <summary>
     ''' The window counts as maximised when its size equals the working area. In that case, a window
-    ''' at Top 0 or Left 0 is normalised. A full-size window that has moved away from both axes is
+    ''' at Top 0 and Left 0 is normalised. A full-size window that has moved away from either axis is
     ''' snapped back to fill the screen. Any other size is maximised.
     ''' </summary>
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles pnl_MaximazeWindow.Click
@@ -164,17 +164,17 @@ Public Class PolarDiagram
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
            Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
 
-            If Me.Top <> 0 And Me.Left <> 0 Then
-                pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+            If Me.Top <> 0 Or Me.Left <> 0 Then
+                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
 
             Else
-                pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
 
         Else
-            pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+            SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
 
@@ -292,10 +292,6 @@ Public Class PolarDiagram
                 SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
             End If
 
-            ' Whatever the branch above chose, the Maximaze image is the one showing when the drag
-            ' starts.
-            SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
-
             MoveForm()
         End If
     End Sub
@@ -322,10 +318,10 @@ Public Class PolarDiagram
         If e.Button = MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
            Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_NormalizePanel_Icon)
+                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
 
             Else
-                pnl_MaximazeWindow.BackgroundImage = Image.FromFile(ControlPanel_MaximazePanel_Icon)
+                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If

@@ -205,13 +205,12 @@ Public Class ZonalLumensTable
 
     ''' <summary>
     ''' "Maximized" here means the size equals the primary screen's working area, because
-    ''' WindowState is never changed. At that size, the window maximizes again only when both Top
-    ''' and Left are nonzero, which snaps it back to the origin; any other position, including 0,0,
-    ''' restores it. Any other size maximizes.
+    ''' WindowState is never changed. At that size, the window maximizes again when Top or Left
+    ''' is nonzero, which snaps it back to the origin; at 0,0 it is restored. Any other size maximizes.
     ''' </summary>
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-            If Me.Top <> 0 And Me.Left <> 0 Then
+            If Me.Top <> 0 Or Me.Left <> 0 Then
                 SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
@@ -330,9 +329,6 @@ Public Class ZonalLumensTable
             Else
                 SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
             End If
-            ' Sets the maximize icon whichever branch ran above, so after a caption press the
-            ' button always shows maximize.
-            SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
             MoveForm()
         End If
     End Sub
