@@ -207,4 +207,9 @@ Public Class About
 
     End Sub
 
+    Private Sub About_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

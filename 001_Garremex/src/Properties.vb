@@ -678,4 +678,9 @@ Public Class Properties
         End If
     End Sub
 
+    Private Sub Properties_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If ClosePanel.BackgroundImage IsNot Nothing Then ClosePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -2128,4 +2128,10 @@ Public Class _3DPlotter_FORM
     End Sub
 #End Region
 
+    Private Sub _3DPlotter_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+        If maximazePanel.BackgroundImage IsNot Nothing Then maximazePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -263,4 +263,9 @@ Public Class Adjusting_FORM
 
 #End Region
 
+    Private Sub Adjusting_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

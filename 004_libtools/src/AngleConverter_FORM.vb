@@ -280,4 +280,10 @@ Public Class AngleConverter_FORM
         Me.Controls.Add(rightBorder)
         rightBorder.BringToFront()
     End Sub
+
+    Private Sub AngleConverter_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

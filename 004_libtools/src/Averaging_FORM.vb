@@ -216,4 +216,9 @@ Public Class Averaging_FORM
 
 #End Region
 
+    Private Sub Averaging_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -248,4 +248,9 @@ Public Class Elimination_FORM
         Me.Close()
     End Sub
 
+    Private Sub Elimination_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

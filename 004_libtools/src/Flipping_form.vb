@@ -243,4 +243,10 @@ Public Class Flipping_FORM
     Private Sub cbx_FileSelector_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbx_FileSelector.SelectedIndexChanged
 
     End Sub
+
+    Private Sub Flipping_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -256,4 +256,10 @@ Public Class FluxConverter_FORM
     Private Sub tsmi_Close_Click(sender As Object, e As EventArgs)
         Me.Close()
     End Sub
+
+    Private Sub FluxConverter_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -1315,4 +1315,9 @@ Public Class DimensionManager_FORM_IES
         IES_LuminousHeight = (NumericUpDown2.Value * -1)
     End Sub
 
+    Private Sub DimensionManager_FORM_IES_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

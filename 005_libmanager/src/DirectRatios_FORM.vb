@@ -311,4 +311,10 @@ Public Class DirectRatios_FORM
         window_RIGHT.BringToFront()
 
     End Sub
+
+    Private Sub DirectRatios_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

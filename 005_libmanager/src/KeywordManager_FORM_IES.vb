@@ -639,4 +639,9 @@ Public Class KeywordManager_FORM_IES
 
 #End Region
 
+    Private Sub KeywordManager_FORM_IES_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If ClosePanel.BackgroundImage IsNot Nothing Then ClosePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -225,4 +225,9 @@ Partial Public Class LampManager_FORM_LDT
 
 #End Region
 
+    Private Sub LampManager_FORM_LDT_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -492,4 +492,10 @@ Public Class BeamAnglesForm
 
 
 
+    Private Sub BeamAnglesForm_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If maximazePanel.BackgroundImage IsNot Nothing Then maximazePanel.BackgroundImage.Dispose()
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

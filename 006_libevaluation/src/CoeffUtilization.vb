@@ -359,4 +359,9 @@ Public Class CoeffUtilization
     End Sub
 #End Region
 
+    Private Sub CoeffUtilization_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -221,4 +221,9 @@ Public Class ConeLumenCalculator_Form
 
 #End Region
 
+    Private Sub ConeLumenCalculator_Form_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

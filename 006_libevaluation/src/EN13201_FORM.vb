@@ -191,4 +191,10 @@ Public Class EN13201_FORM
     Private Sub tsmi_close_Click(sender As Object, e As EventArgs) Handles tsmi_close.Click
         Me.Close()
     End Sub
+
+    Private Sub EN13201_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

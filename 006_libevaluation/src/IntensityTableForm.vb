@@ -536,4 +536,10 @@ Public Class IntensityTableForm
         p_Right.BringToFront()
     End Sub
 
+    Private Sub IntensityTableForm_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If maximazePanel.BackgroundImage IsNot Nothing Then maximazePanel.BackgroundImage.Dispose()
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

@@ -446,4 +446,10 @@ Public Class IsoluxDiagram_FORM
 
     End Sub
 
+    Private Sub IsoluxDiagram_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If maximazePanel.BackgroundImage IsNot Nothing Then maximazePanel.BackgroundImage.Dispose()
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

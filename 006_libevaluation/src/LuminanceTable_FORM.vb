@@ -541,4 +541,10 @@ Public Class LuminanceTable_FORM
     End Sub
 
 
+    Private Sub LuminanceTable_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If maximazePanel.BackgroundImage IsNot Nothing Then maximazePanel.BackgroundImage.Dispose()
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class

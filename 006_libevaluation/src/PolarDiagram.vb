@@ -414,4 +414,11 @@ Public Class PolarDiagram
         Me.Controls.Add(rightBorder)
         rightBorder.BringToFront()
     End Sub
+
+    Private Sub PolarDiagram_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If pnl_MaximazeWindow.BackgroundImage IsNot Nothing Then pnl_MaximazeWindow.BackgroundImage.Dispose()
+        If pnl_CloseWindow.BackgroundImage IsNot Nothing Then pnl_CloseWindow.BackgroundImage.Dispose()
+        If pnl_MinimazeWindow.BackgroundImage IsNot Nothing Then pnl_MinimazeWindow.BackgroundImage.Dispose()
+    End Sub
+
 End Class

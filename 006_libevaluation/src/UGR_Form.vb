@@ -230,4 +230,10 @@ Public Class UGR_FORM
         ' ToString uses the current culture, so the decimal separator can appear as a comma.
         lbl_user_SHR.Text = "Spacing to height ratio (SHR): " + user_SHR.ToString
     End Sub
+
+    Private Sub UGR_FORM_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If closePanel.BackgroundImage IsNot Nothing Then closePanel.BackgroundImage.Dispose()
+        If minimizePanel.BackgroundImage IsNot Nothing Then minimizePanel.BackgroundImage.Dispose()
+    End Sub
+
 End Class
