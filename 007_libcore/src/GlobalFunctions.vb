@@ -265,7 +265,7 @@ Public Class GlobalFunctions
                 ' Extensions not listed below keep this default and are written as JPEG.
                 Dim _imgExtension As ImageFormat = ImageFormat.Jpeg
                 Dim extension As String = System.IO.Path.GetExtension(SaveFileDialog.FileName)
-                Select Case extension
+                Select Case extension.ToLowerInvariant()
                     Case ".jpg"
                         _imgExtension = ImageFormat.Jpeg
                     Case ".bmp"
@@ -400,7 +400,7 @@ Public Class GlobalFunctions
             Try
 
                 Dim extension As String = System.IO.Path.GetExtension(SaveFileDialog.FileName)
-                Select Case extension
+                Select Case extension.ToLowerInvariant()
                     Case ".jpg"
                         B_.Save(picturebox_filename, ImageFormat.Jpeg)
                     Case ".bmp"
