@@ -541,9 +541,9 @@ Partial Public Class Main
     ''' </summary>
     Private Sub SaveAll_TemporaryFile_Into_OriginalFile()
         Dim currentRow As Integer
-        currentRow = OpenedFilesDataGridView.CurrentRow.Index
 
         If OpenedFilesDataGridView.RowCount > 0 Then
+            currentRow = OpenedFilesDataGridView.CurrentRow.Index
 
             For i As Integer = 0 To OpenedFilesDataGridView.RowCount - 1 Step 1
                 OpenedFilesDataGridView.ClearSelection()
