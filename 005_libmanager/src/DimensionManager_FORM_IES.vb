@@ -477,6 +477,7 @@ Public Class DimensionManager_FORM_IES
     ''' </summary>
     Private Sub Set_Active_Luminous_Shape_Parameters()
 
+        Dim oldImage As System.Drawing.Image = pbxLumShape.Image
         Select Case IES_LuminousShape.Trim
 
             Case "Point"
@@ -524,6 +525,7 @@ Public Class DimensionManager_FORM_IES
             Case "Vertical Ellipse Facing Photometric Horizontal"
                 Vertical_Ellipse_Facing_Photometric_Horizontal()
         End Select
+        If oldImage IsNot Nothing AndAlso oldImage IsNot pbxLumShape.Image Then oldImage.Dispose()
 
     End Sub
 
