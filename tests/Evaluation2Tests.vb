@@ -48,6 +48,26 @@ Public Class Evaluation2Tests
     End Sub
 
     <Fact>
+    Public Sub CoefficientOfUtilizationOfUplightOnlyDataHasNumbers()
+        ' uplight.ies with 0 cd at γ 90: all light goes up.
+        Dim copy = Path.Combine(Path.GetTempPath(), "uplight-" & Guid.NewGuid().ToString("N") & ".ies")
+        File.WriteAllText(copy, File.ReadAllText(Path.Combine(DataDir, "uplight.ies")).Replace("100 200 300", "0 200 300"))
+        Dim main = Open(copy)
+        Try
+            CallSteps(main, "set_handlers_for_coeffutilization", "set_window_form_design_for_coeffutilization", "set_language_for_coeffutilization",
+                "set_default_cu_datatable_for_coeffutilization", "get_cu_for_coeffutilization", "set_datatable_for_coeffutilization", "set_datatable_design_for_coeffutilization")
+            Dim grid = main.CoeffUtilization_FORM.dgv_CU
+            For r = 3 To grid.RowCount - 1
+                For c = 1 To grid.ColumnCount - 1
+                    Assert.NotEqual("NaN", CStr(grid.Rows(r).Cells(c).Value))
+                Next
+            Next
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WallAndCeilingCavityExitanceTables()
         Dim main = Open("test.ies")
         Try
@@ -218,7 +238,7 @@ Public Class Evaluation2Tests
 
     <Fact>
     Public Sub ZonalLumenCalculator()
-        Dim main = Open("test.ldt")
+        Dim main = Open("test.ldt", "test.ies")
         Try
             CallSteps(main, "SetZonalLumenCalculatorStartValues", "SetZonalLumenCalculatorEvents", "SetZonalLumenCalculatorWindowStyle", "SetZonalLumenCalculatorLanguage", "ShowZonalLumenCalculatorWindow")
             Dim z = main.ZonalLumenCalculatorWindow
@@ -229,10 +249,13 @@ Public Class Evaluation2Tests
             z.cbxInverseCalc.Checked = True
             z.btnCalculate.PerformClick()
             Assert.Equal("706.86 lm", z.lblCalculatedZonalLumen.Text)
+            ' A refused angle order on another file leaves the shown file loaded.
+            z.cbxFileSelector.SelectedItem = "test.ies"
             z.cmbHEndPoint.Text = "0"
             z.btnCalculate.PerformClick()
             Assert.Contains(Answered, Function(a) a.Contains(libcore.GlobalLanguage.INFORMATION_MESSAGE_1))
             Assert.False(z.lblCalculatedZonalLumen.Visible)
+            Assert.Equal("test.ldt", libcore.GlobalVariables.Filename)
         Finally
             main.Close()
         End Try

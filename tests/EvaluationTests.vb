@@ -88,6 +88,21 @@ Public Class EvaluationTests
         End Try
     End Sub
 
+    ''' <summary>uplight.ies: 100, 200 and 300 cd at γ 90, 135 and 180, so the minimum is the first cell.</summary>
+    <Fact>
+    Public Sub IntensityTableShowsAMinimumInItsFirstCell()
+        Dim main = Open("uplight.ies")
+        Try
+            CallPrivate(main, "show_intDistrTable", main, EventArgs.Empty)
+            Dim grid = main.IntensityTable.IntensityTable_DGV
+            grid.ClearSelection()
+            main.IntensityTable.ShowMininum_In_IntensityTable.PerformClick()
+            Assert.True(grid.Rows(1).Cells(1).Selected)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LuminanceTableOfTheCosineIsConstantAndExportsFromItsMenu()
         Dim main = Open("cosine.ldt")
@@ -143,10 +158,12 @@ Public Class EvaluationTests
         End Try
     End Sub
 
+    ''' <summary>Read with a candela multiplier of 2, as a file that declares it.</summary>
     <Fact>
     Public Sub BeamAndFieldAnglesOfTheCosine()
         Dim main = Open("cosine.ies")
         Try
+            libcore.GlobalVariables.CandellaMultiplier = 2
             CallSteps(main, "setBeamAndFieldAngleFormDesign", "setBeamAndFieldAngleClickEvents", "setBeamAndFieldAngleLanguage", "showBeamAndFieldAngleForm", "calcBeamAndFieldAngle")
             Dim form = main.form_BeamAndFieldAngles
             Dim until = DateTime.Now.AddSeconds(20)
@@ -157,6 +174,7 @@ Public Class EvaluationTests
             Assert.Equal("60° (Full: 120°)", form.lbl_BeamEllipseLongAxisValue.Text)
             Assert.Equal("120°", form.lbl_DeclaredBeamAngleValue.Text)
             Assert.StartsWith("84.", form.lbl_FieldEllipseShortAxisValue.Text)
+            Assert.Equal("2000 cd", form.lbl_CentreBeamIntensityValue.Text)
         Finally
             main.Close()
         End Try
@@ -189,6 +207,16 @@ Public Class EvaluationTests
             End While
             ' The label texture loads without a message box.
             Assert.Empty(Answered)
+            ' Zooming keeps the field of view between 0 and π, where the projection is defined.
+            Dim plot = main.PolarPlot3DWindow
+            For k = 1 To 100
+                plot.btn_ZoomIn.PerformClick()
+            Next
+            Assert.True(plot.nud_fov.Value > 0D)
+            For k = 1 To 400
+                plot.btn_ZoomOut.PerformClick()
+            Next
+            Assert.True(plot.nud_fov.Value <= CDec(Math.PI))
             Dim png = SaveAs(AddressOf main.PolarPlot3DWindow.tsmi_ExportDiagram.PerformClick, ".png")
             Assert.True(HasDrawing(png))
         Finally

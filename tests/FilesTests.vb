@@ -53,6 +53,37 @@ Public Class FilesTests
     End Sub
 
     <Fact>
+    Public Sub AFileNameOf51CharactersIsShownWithAnEllipsis()
+        Dim folder = Path.GetDirectoryName(Copies("files_5deg.ldt")(0))
+        Dim name = New String("a"c, 47) & ".ldt"
+        File.Move(Path.Combine(folder, "files_5deg.ldt"), Path.Combine(folder, name))
+        Dim main = TestSupport.MainWithFiles(Path.Combine(folder, name))
+        Try
+            Assert.Equal(name & "...", main.lbl_Filename_value.Text)
+            Assert.Equal("942 lm", main.TF_value.Text)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    ''' <summary>cosine.ldt is rotationally symmetric: one stored plane, shown as many.</summary>
+    <Fact>
+    Public Sub ANegativeValueOfASymmetricFileIsCorrectedOnOpening()
+        Dim copy = Copies("cosine.ldt")(0)
+        Dim lines = File.ReadAllLines(copy)
+        lines(75) = "-5"
+        File.WriteAllText(copy, String.Join(vbCrLf, lines) & vbCrLf)
+        Dim main = TestSupport.MainWithFiles(copy)
+        Try
+            Assert.Contains("less than zero", main.Label28.Text)
+            Assert.DoesNotContain(libcore.GlobalVariables.Symmetrized_IntDistrTable.Cast(Of Double)(), Function(v) v < 0)
+            Assert.Equal(0.0, libcore.GlobalVariables.IntensityTable(0, 10))
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AverageIntensityTabResamplesTenDegreeStepsToFive()
         Dim main = TestSupport.MainWithFiles("test.ldt")
         Try
@@ -171,6 +202,13 @@ Public Class FilesTests
             libcore.GlobalVariables.SaveAs_FileName = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
             libcore.GlobalVariables.SaveAs_FileExtension = extension
             libcore.SaveOperations.SaveAsFile()
+            If extension = ".ldt" Then
+                ' No symmetry: one intensity line per plane and angle the header counts.
+                Dim lines = File.ReadAllLines(libcore.GlobalVariables.SaveAs_FileName)
+                Dim planes = CInt(lines(3)), angles = CInt(lines(5))
+                Assert.Equal("0", lines(2))
+                Assert.Equal(42 + planes + angles + planes * angles, lines.Length)
+            End If
             TestSupport.AnswerDialogs(DialogResult.Yes)
             TestSupport.CallPrivate(main, "addNewFileIntoTheDataTable")
 

@@ -105,11 +105,15 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 35: input watts, and absolute photometry saved as -1 lumens per lamp.</summary>
+    ''' <summary>
+    ''' Job 35: input watts, and absolute photometry saved as -1 lumens per lamp. The menu is chosen
+    ''' twice while the window stays open; Apply still saves one version.
+    ''' </summary>
     <Fact>
     Public Sub IesLampValuesAreSaved()
         Dim main = TestSupport.MainWithFiles("test.ies")
         Try
+            TestSupport.CallPrivate(main, "load_parameters_to_lamp_manager")
             TestSupport.CallPrivate(main, "load_parameters_to_lamp_manager")
             Dim form = main.IES_LampManager
             Assert.Equal(1000D, form.LumenPerLampNUD.Value)
@@ -189,12 +193,16 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 38: C0-C180 symmetry after Yes; only the planes C0..C180 are written.</summary>
+    ''' <summary>
+    ''' Job 38: C0-C180 symmetry after Yes; only the planes C0..C180 are written. The menu is chosen
+    ''' twice while the window stays open; Apply still asks once and saves one version.
+    ''' </summary>
     <Fact>
     Public Sub SymmetryIsSaved()
         Dim main = TestSupport.MainWithFiles("test.ldt")
         Try
             TestSupport.AnswerDialogs(DialogResult.Yes)
+            TestSupport.CallPrivate(main, "load_parameters_to_symmetry_manager")
             TestSupport.CallPrivate(main, "load_parameters_to_symmetry_manager")
             Dim form = main.SymmetryManagerWindow
             Assert.True(form.rbn_NoSymmetry.Checked)

@@ -95,6 +95,27 @@ Public Class OptionsTests
         End Try
     End Sub
 
+    ''' <summary>A keyword table without any named row is saved as default and read at the next start.</summary>
+    <Fact>
+    Public Sub AnEmptyKeywordTableIsSavedAndReadAtNextStart()
+        Dim main = TestSupport.MainWithFiles()
+        loadSettingsAsAtStart()
+        libcore.GlobalVariables.KeywordsManager_DefaultKeywords = New String(0, 1) {}
+        Dim props = openProperties(main, "Keywords manager")
+        Try
+            TestSupport.CallPrivate(props, "SaveAs_Default_Click", props, EventArgs.Empty)
+            loadSettingsAsAtStart()
+            Assert.Equal(-1, libcore.GlobalVariables.KeywordsManager_DefaultKeywords.GetUpperBound(0))
+
+            TestSupport.AnswerDialogs(DialogResult.Yes)
+            TestSupport.CallPrivate(props, "RestoreDefault_BTN_Click", props, EventArgs.Empty)
+            TestSupport.CallPrivate(props, "SaveAs_Default_Click", props, EventArgs.Empty)
+        Finally
+            props.Close()
+            main.Close()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Restore answered No leaves the page as it is; the "Restore all" item answered Yes resets
     ''' every page, also those never shown.

@@ -48,9 +48,10 @@ Public Class ToolsTests
         Return {t(0, g), t(1, g), t(2, g), t(3, g)}
     End Function
 
+    ''' <summary>The tool is opened twice from the menu while its window stays open.</summary>
     <Fact>
     Public Sub Average_LineMethodAveragesCWithItsMirror()
-        Dim t = RunTool("form_AverageTool", "setHandlersForAveragingTool setWindowFormDesignForAveragingTool setLanguageForAveragingTool showAveragingToolForm",
+        Dim t = RunTool("form_AverageTool", "setHandlersForAveragingTool setWindowFormDesignForAveragingTool setLanguageForAveragingTool showAveragingToolForm setHandlersForAveragingTool",
                         Sub(f) f.cbx_AveragingMethodSelector.SelectedIndex = 1)
         ' C90 and C270 pair up: (80 + 60) / 2.
         Assert.Equal({90.0, 70, 70, 70}, AtGamma(t, 1))
@@ -111,6 +112,27 @@ Public Class ToolsTests
         Assert.Equal({60.0, 90, 80, 70}, AtGamma(t, 1).Select(Function(v) Math.Round(v, 1)))
     End Sub
 
+    ''' <summary>tools.ldt with a conversion factor of 0.5 turns the same way.</summary>
+    <Fact>
+    Public Sub Rotate_By90KeepsTheValuesOfAFileWithAConversionFactor()
+        Dim copy = IO.Path.Combine(IO.Path.GetTempPath(), "tools-" & Guid.NewGuid().ToString("N") & ".ldt")
+        Dim lines = IO.File.ReadAllLines(IO.Path.Combine(TestSupport.DataDir, "tools.ldt"))
+        lines(23) = "0.5"
+        IO.File.WriteAllText(copy, String.Join(vbCrLf, lines) & vbCrLf)
+        Dim main = TestSupport.MainWithFiles(copy)
+        Try
+            TestSupport.CallSteps(main, "setRotateToolEvents setRotateToolFormDesign setRotateToolLanguage setRotateToolDefaultValues showRotateToolForm".Split(" "c))
+            main.form_RotateTool.nud_RotationAngle.Value = 90
+            TestSupport.AnswerDialogs(DialogResult.Yes)
+            main.form_RotateTool.btn_Apply.PerformClick()
+            TestSupport.CallPrivate(main, "openFileWithoutShowingChanges", 0)
+            Assert.Equal({60.0, 90, 80, 70}, AtGamma(Symmetrized_IntDistrTable, 1).Select(Function(v) Math.Round(v, 1)))
+        Finally
+            main.form_RotateTool.Close()
+            main.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Tilt_By30TurnsTheNadirIntoC0AndKeepsTheFlux()
         Dim flux As Double
@@ -141,6 +163,23 @@ Public Class ToolsTests
                         Sub(f) f.cbx_MirroringPlane.SelectedIndex = 2)
         ' C270 takes C90.
         Assert.Equal({90.0, 80, 70, 80}, AtGamma(t, 1))
+    End Sub
+
+    <Fact>
+    Public Sub Mirror_CancelOnAnotherFileKeepsTheShownFile()
+        Dim main As Garremex.Main = Nothing
+        Dim form = OpenTool("form_MirrorTool", "setHandlersForMirrorTool setFormStyleForMirrorTool setLanguageForMirrorTool setDefaultValuesForMirrorTool", main)
+        Try
+            form.cbx_FileSelector.SelectedItem = "test.ies"
+            TestSupport.AnswerDialogs(DialogResult.Cancel)
+            form.btn_Apply.PerformClick()
+            Assert.Equal("tools.ldt", libcore.GlobalVariables.Filename)
+            Assert.Equal(4, Symmetrized_H.Length - 1)
+            Assert.Equal(0, CInt(main.OpenedFilesDataGridView.Rows(1).Cells(4).Value))
+        Finally
+            form.Close()
+            main.Close()
+        End Try
     End Sub
 
     <Fact>
