@@ -293,7 +293,9 @@ Public Class IsolineDiagram
     Private Sub drawIsolineDiagram(ByVal X As Double(), ByVal Y As Double(), ByVal Z As Double(,))
         gr.PageUnit = GraphicsUnit.Pixel
         gr.Clear(bgColor)
-        gr.FillRectangle(New SolidBrush(bgDiagramColor), x_shift, y_shift, curveWidth, curveHeight)
+        Using diagramBrush As New SolidBrush(bgDiagramColor)
+            gr.FillRectangle(diagramBrush, x_shift, y_shift, curveWidth, curveHeight)
+        End Using
 
         Dim steps As Integer = CInt(2 * (rangeX(1) - rangeX(0)))
         For Each lineColor As Color In {subLineColor, mainLineColor}
@@ -303,8 +305,10 @@ Public Class IsolineDiagram
                 If (i Mod 2 = 0) <> (lineColor = mainLineColor) Then Continue For
                 Dim xPixel As Single = CSng(x_shift + i / steps * curveWidth)
                 Dim yPixel As Single = CSng(y_shift + i / steps * curveHeight)
-                gr.DrawLine(New Pen(lineColor, 1), xPixel, y_shift, xPixel, y_shift + curveHeight)
-                gr.DrawLine(New Pen(lineColor, 1), x_shift, yPixel, x_shift + curveWidth, yPixel)
+                Using gridPen As New Pen(lineColor, 1)
+                    gr.DrawLine(gridPen, xPixel, y_shift, xPixel, y_shift + curveHeight)
+                    gr.DrawLine(gridPen, x_shift, yPixel, x_shift + curveWidth, yPixel)
+                End Using
             Next
         Next
 
@@ -314,7 +318,9 @@ Public Class IsolineDiagram
             drawCrossAtSpecifiedPosition(anglePositionOfMBCP(0), anglePositionOfMBCP(1))
         End If
 
-        gr.DrawRectangle(New Pen(diagramFrameColor, 1), x_shift, y_shift, curveWidth, curveHeight)
+        Using framePen As New Pen(diagramFrameColor, 1)
+            gr.DrawRectangle(framePen, x_shift, y_shift, curveWidth, curveHeight)
+        End Using
         drawInformations()
     End Sub
 
@@ -412,9 +418,12 @@ Public Class IsolineDiagram
         gr.DrawString("Isolines [lx]", fontStyle, brush, xLegend, yLegend)
         For k = 0 To contourLines.Length - 1
             yLegend += lineHeight
-            gr.DrawLine(New Pen(contourLineColors(k), 2), xLegend, yLegend + lineHeight / 2, xLegend + 30, yLegend + lineHeight / 2)
+            Using legendPen As New Pen(contourLineColors(k), 2)
+                gr.DrawLine(legendPen, xLegend, yLegend + lineHeight / 2, xLegend + 30, yLegend + lineHeight / 2)
+            End Using
             gr.DrawString(contourLines(k).ToString(), fontStyle, brush, xLegend + 40, yLegend)
         Next
+        brush.Dispose()
     End Sub
 
 

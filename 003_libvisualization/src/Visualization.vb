@@ -1427,6 +1427,11 @@ Public Class Visualization
         ''' </summary>
         Public Sub DrawLCSDiagram(ByVal sender As Object, ByVal e As PaintEventArgs)
             Dim Graphic As System.Drawing.Graphics = e.Graphics
+            Dim SideInformationBrush As New SolidBrush(Set_SideInformationColor)
+            Dim AngleInformationBrush As New SolidBrush(Set_AngleInformationColor)
+            Dim AreaInformationBrush As New SolidBrush(Set_AreaInformationColor)
+            Dim FluxValues_BackgroundBrush As New SolidBrush(Set_FluxValues_BackgroundColor)
+            Dim FluxValueInformationBrush As New SolidBrush(Set_FluxValueInformationColor)
             ' Boundary angles in degrees from the downward vertical for the lower zones; each is
             ' drawn on both sides of the axis.
             Dim LineCounter As Integer() = {30, 60, 80}
@@ -1493,8 +1498,8 @@ Public Class Visualization
             ' Captions at fixed corners: house side at (10, 10), left, and street side at (480,
             ' 10), right.
             If Set_Show_SideInformations = True Then
-                Graphic.DrawString("House Side", Set_SideInformationFont, New SolidBrush(Set_SideInformationColor), 10, 10)
-                Graphic.DrawString("Street Side", Set_SideInformationFont, New SolidBrush(Set_SideInformationColor), 480, 10)
+                Graphic.DrawString("House Side", Set_SideInformationFont, SideInformationBrush, 10, 10)
+                Graphic.DrawString("Street Side", Set_SideInformationFont, SideInformationBrush, 480, 10)
             End If
 
             If Set_Show_AngleInformations = True Then
@@ -1502,58 +1507,58 @@ Public Class Visualization
                 ' Angle labels sit at their angle just outside the outer ring: 10 px further out
                 ' on the right, 30 px on the left. Text extends rightwards from its anchor, and
                 ' the larger left offset keeps those labels clear of the ring.
-                Graphic.DrawString("0°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + MaxLengthOfTheDiagram * Sin(0) - 5, Y_CenterPoint + MaxLengthOfTheDiagram * Cos(0) + 10)
+                Graphic.DrawString("0°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + MaxLengthOfTheDiagram * Sin(0) - 5, Y_CenterPoint + MaxLengthOfTheDiagram * Cos(0) + 10)
 
-                Graphic.DrawString("30°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(30 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(30 / 180 * PI) + 5)
+                Graphic.DrawString("30°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(30 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(30 / 180 * PI) + 5)
 
-                Graphic.DrawString("60°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(60 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(60 / 180 * PI))
+                Graphic.DrawString("60°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(60 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(60 / 180 * PI))
 
-                Graphic.DrawString("80°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(80 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(80 / 180 * PI) - 3)
+                Graphic.DrawString("80°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(80 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(80 / 180 * PI) - 3)
 
-                Graphic.DrawString("90°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(90 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(90 / 180 * PI) - 5)
+                Graphic.DrawString("90°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(90 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(90 / 180 * PI) - 5)
 
-                Graphic.DrawString("100°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(100 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(100 / 180 * PI) - 10)
+                Graphic.DrawString("100°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(100 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(100 / 180 * PI) - 10)
 
-                Graphic.DrawString("180°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(180 / 180 * PI) - 12, Y_CenterPoint + MaxLengthOfTheDiagram * Cos(180 / 180 * PI) - 20)
+                Graphic.DrawString("180°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(180 / 180 * PI) - 12, Y_CenterPoint + MaxLengthOfTheDiagram * Cos(180 / 180 * PI) - 20)
 
-                Graphic.DrawString("30°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-30 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-30 / 180 * PI) + 5)
+                Graphic.DrawString("30°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-30 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-30 / 180 * PI) + 5)
 
-                Graphic.DrawString("60°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-60 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-60 / 180 * PI))
+                Graphic.DrawString("60°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-60 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-60 / 180 * PI))
 
-                Graphic.DrawString("80°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-80 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-80 / 180 * PI) - 3)
+                Graphic.DrawString("80°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-80 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-80 / 180 * PI) - 3)
 
-                Graphic.DrawString("90°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-90 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-90 / 180 * PI) - 5)
+                Graphic.DrawString("90°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-90 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-90 / 180 * PI) - 5)
 
-                Graphic.DrawString("100°", Set_AngleInformationFont, New SolidBrush(Set_AngleInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-100 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-100 / 180 * PI) - 10)
+                Graphic.DrawString("100°", Set_AngleInformationFont, AngleInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-100 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-100 / 180 * PI) - 10)
             End If
 
             ' Zone names sit at the middle of each zone. The right side gets FL at 15°, FM at 45°,
             ' FH at 70° and FVH at 85°, and the left side gets the B names at the same angles. UL
             ' goes at 95° and UH at 140° on both sides.
             If Set_Show_AreaInformations = True Then
-                Graphic.DrawString("FL", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + MaxLengthOfTheDiagram * Sin(15 / 180 * PI) - 5, Y_CenterPoint + MaxLengthOfTheDiagram * Cos(15 / 180 * PI) + 10)
+                Graphic.DrawString("FL", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + MaxLengthOfTheDiagram * Sin(15 / 180 * PI) - 5, Y_CenterPoint + MaxLengthOfTheDiagram * Cos(15 / 180 * PI) + 10)
 
-                Graphic.DrawString("FM", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(45 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(45 / 180 * PI) + 5)
+                Graphic.DrawString("FM", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(45 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(45 / 180 * PI) + 5)
 
-                Graphic.DrawString("FH", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(70 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(70 / 180 * PI))
+                Graphic.DrawString("FH", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(70 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(70 / 180 * PI))
 
-                Graphic.DrawString("FVH", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(85 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(85 / 180 * PI) - 3)
+                Graphic.DrawString("FVH", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(85 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(85 / 180 * PI) - 3)
 
-                Graphic.DrawString("UL", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(95 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(95 / 180 * PI) - 5)
+                Graphic.DrawString("UL", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(95 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(95 / 180 * PI) - 5)
 
-                Graphic.DrawString("UH", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(140 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(140 / 180 * PI) - 15)
+                Graphic.DrawString("UH", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 10) * Sin(140 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(140 / 180 * PI) - 15)
 
-                Graphic.DrawString("BL", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-15 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-15 / 180 * PI) + 10)
+                Graphic.DrawString("BL", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-15 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-15 / 180 * PI) + 10)
 
-                Graphic.DrawString("BM", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-45 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-45 / 180 * PI) + 5)
+                Graphic.DrawString("BM", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-45 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-45 / 180 * PI) + 5)
 
-                Graphic.DrawString("BH", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-70 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-70 / 180 * PI))
+                Graphic.DrawString("BH", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-70 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-70 / 180 * PI))
 
-                Graphic.DrawString("BVH", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-85 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-85 / 180 * PI) - 3)
+                Graphic.DrawString("BVH", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-85 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-85 / 180 * PI) - 3)
 
-                Graphic.DrawString("UL", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-95 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-95 / 180 * PI) - 5)
+                Graphic.DrawString("UL", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-95 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-95 / 180 * PI) - 5)
 
-                Graphic.DrawString("UH", Set_AreaInformationFont, New SolidBrush(Set_AreaInformationColor), X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-140 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-140 / 180 * PI) - 15)
+                Graphic.DrawString("UH", Set_AreaInformationFont, AreaInformationBrush, X_CenterPoint + (MaxLengthOfTheDiagram + 30) * Sin(-140 / 180 * PI), Y_CenterPoint + MaxLengthOfTheDiagram * Cos(-140 / 180 * PI) - 15)
             End If
 
 
@@ -1574,41 +1579,46 @@ Public Class Visualization
                 MeasureData = TextRenderer.MeasureText(Trim(CandellaData), Set_FluxValueInformationFont)
                 Information_X_Position = X_CenterPoint - (MeasureData.Width / 2)
                 Information_Y_Position = Y_CenterPoint - (MeasureData.Height / 2) - MaxLengthOfTheDiagram
-                Graphic.FillRectangle(New SolidBrush(Set_FluxValues_BackgroundColor), Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
-                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, New SolidBrush(Set_FluxValueInformationColor), Information_X_Position, Information_Y_Position)
+                Graphic.FillRectangle(FluxValues_BackgroundBrush, Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
+                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, FluxValueInformationBrush, Information_X_Position, Information_Y_Position)
 
                 CandellaData = Math.Round(4 * Target / 5, 0)
                 MeasureData = TextRenderer.MeasureText(Trim(CandellaData), Set_FluxValueInformationFont)
                 Information_X_Position = X_CenterPoint - (MeasureData.Width / 2)
                 Information_Y_Position = Y_CenterPoint - (MeasureData.Height / 2) - (4 * MaxLengthOfTheDiagram / 5)
-                Graphic.FillRectangle(New SolidBrush(Set_FluxValues_BackgroundColor), Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
-                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, New SolidBrush(Set_FluxValueInformationColor), Information_X_Position, Information_Y_Position)
+                Graphic.FillRectangle(FluxValues_BackgroundBrush, Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
+                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, FluxValueInformationBrush, Information_X_Position, Information_Y_Position)
 
                 CandellaData = Math.Round(3 * Target / 5, 0)
                 MeasureData = TextRenderer.MeasureText(Trim(CandellaData), Set_FluxValueInformationFont)
                 Information_X_Position = X_CenterPoint - (MeasureData.Width / 2)
                 Information_Y_Position = Y_CenterPoint - (MeasureData.Height / 2) - (3 * MaxLengthOfTheDiagram / 5)
-                Graphic.FillRectangle(New SolidBrush(Set_FluxValues_BackgroundColor), Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
-                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, New SolidBrush(Set_FluxValueInformationColor), Information_X_Position, Information_Y_Position)
+                Graphic.FillRectangle(FluxValues_BackgroundBrush, Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
+                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, FluxValueInformationBrush, Information_X_Position, Information_Y_Position)
 
                 CandellaData = Math.Round(2 * Target / 5, 0)
                 MeasureData = TextRenderer.MeasureText(Trim(CandellaData), Set_FluxValueInformationFont)
                 Information_X_Position = X_CenterPoint - (MeasureData.Width / 2)
                 Information_Y_Position = Y_CenterPoint - (MeasureData.Height / 2) - (2 * MaxLengthOfTheDiagram / 5)
-                Graphic.FillRectangle(New SolidBrush(Set_FluxValues_BackgroundColor), Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
-                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, New SolidBrush(Set_FluxValueInformationColor), Information_X_Position, Information_Y_Position)
+                Graphic.FillRectangle(FluxValues_BackgroundBrush, Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
+                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, FluxValueInformationBrush, Information_X_Position, Information_Y_Position)
 
                 CandellaData = Math.Round(1 * Target / 5, 0)
                 MeasureData = TextRenderer.MeasureText(Trim(CandellaData), Set_FluxValueInformationFont)
                 Information_X_Position = X_CenterPoint - (MeasureData.Width / 2)
                 Information_Y_Position = Y_CenterPoint - (MeasureData.Height / 2) - (1 * MaxLengthOfTheDiagram / 5)
-                Graphic.FillRectangle(New SolidBrush(Set_FluxValues_BackgroundColor), Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
-                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, New SolidBrush(Set_FluxValueInformationColor), Information_X_Position, Information_Y_Position)
+                Graphic.FillRectangle(FluxValues_BackgroundBrush, Information_X_Position + Shift_X_For_Information_Rectangle, Information_Y_Position + Shift_Y_For_Information_Rectangle, MeasureData.Width + Math.Abs(Shift_X_For_Information_Rectangle * 2), MeasureData.Height + Math.Abs(Shift_Y_For_Information_Rectangle * 2))
+                Graphic.DrawString(Trim(CandellaData).ToString, Set_FluxValueInformationFont, FluxValueInformationBrush, Information_X_Position, Information_Y_Position)
 
                 ' The caption sits 20 px above the diagram height, at (10, 480) with the default
                 ' size.
-                Graphic.DrawString("Values on the diagram in lm.", Set_FluxValueInformationFont, New SolidBrush(Set_FluxValueInformationColor), 10, Set_Diagram_Height - 20)
+                Graphic.DrawString("Values on the diagram in lm.", Set_FluxValueInformationFont, FluxValueInformationBrush, 10, Set_Diagram_Height - 20)
             End If
+            SideInformationBrush.Dispose()
+            AngleInformationBrush.Dispose()
+            AreaInformationBrush.Dispose()
+            FluxValues_BackgroundBrush.Dispose()
+            FluxValueInformationBrush.Dispose()
         End Sub
 
         ''' <summary>
@@ -2005,12 +2015,18 @@ Public Class Visualization
         ''' </summary>
         Public Sub DrawCuDiagram(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
             Dim Graphic As System.Drawing.Graphics = e.Graphics
+            Dim DiagramBackGroundBrush As New SolidBrush(Set_CUDiagram_DiagramBackGroundColor)
+            Dim AxisLinePen As New Pen(Set_CUDiagram_AxisLineColor, 2)
+            Dim SideInformationBrush As New SolidBrush(Set_CUDIagram_SideInformationColor)
+            Dim MountingStreetDIVInformationBrush As New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor)
+            Dim AxisValueInformationBrush As New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor)
+            Dim InformationBrush As New SolidBrush(Set_CUDiagram_InformationColor)
 
 
             Graphic.Clear(Set_CUDiagram_PictureBoxBackGroundColor)
             ' Width 50 + 450 = 500 and height 30 + 470 = 500, exactly the grid area from (50, 30)
             ' to (550, 530).
-            Graphic.FillRectangle(New SolidBrush(Set_CUDiagram_DiagramBackGroundColor), New Rectangle(X_StartPoint, Y_StartPoint, X_StartPoint + 450, Y_StartPoint + 470))
+            Graphic.FillRectangle(DiagramBackGroundBrush, New Rectangle(X_StartPoint, Y_StartPoint, X_StartPoint + 450, Y_StartPoint + 470))
 
             ' 51 fine lines each way, every 10 px, including both edges of the 500-px area.
             Dim SubLinesPen As New Pen(Set_CUDiagram_SubLinesColor, 1)
@@ -2029,14 +2045,14 @@ Public Class Visualization
             MainLinesPen.Dispose()
             ' Axes 2 px wide: the vertical one at x = 300 between the two sides, the horizontal
             ' one at y = 530 as the 0% baseline.
-            Graphic.DrawLine(New Pen(Set_CUDiagram_AxisLineColor, 2), X_StartPoint + 250, Y_StartPoint, X_StartPoint + 250, Y_StartPoint + 500)
-            Graphic.DrawLine(New Pen(Set_CUDiagram_AxisLineColor, 2), X_StartPoint, Y_StartPoint + 500, X_StartPoint + 500, Y_StartPoint + 500)
+            Graphic.DrawLine(AxisLinePen, X_StartPoint + 250, Y_StartPoint, X_StartPoint + 250, Y_StartPoint + 500)
+            Graphic.DrawLine(AxisLinePen, X_StartPoint, Y_StartPoint + 500, X_StartPoint + 500, Y_StartPoint + 500)
 
             ' Captions 20 px above the grid, house side at the left edge and street side at the
             ' right.
             If Set_CUDIagram_SideInformationShow = True Then
-                Graphic.DrawString("House Side", Set_CUDIagram_SideInformationFont, New SolidBrush(Set_CUDIagram_SideInformationColor), New PointF(X_StartPoint, Y_StartPoint - 20))
-                Graphic.DrawString("Street Side", Set_CUDIagram_SideInformationFont, New SolidBrush(Set_CUDIagram_SideInformationColor), New PointF(X_StartPoint + 435, Y_StartPoint - 20))
+                Graphic.DrawString("House Side", Set_CUDIagram_SideInformationFont, SideInformationBrush, New PointF(X_StartPoint, Y_StartPoint - 20))
+                Graphic.DrawString("Street Side", Set_CUDIagram_SideInformationFont, SideInformationBrush, New PointF(X_StartPoint + 435, Y_StartPoint - 20))
             End If
 
 
@@ -2044,16 +2060,16 @@ Public Class Visualization
             ' 240 cover the left, and 1h at 340 through 5h at 540 cover the right. The centre line
             ' gets no label.
             If Set_CUDiagram_MountingStreetDIVInformationShow = True Then
-                Graphic.DrawString("5h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10, Y_StartPoint + 510))
-                Graphic.DrawString("4h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 50, Y_StartPoint + 510))
-                Graphic.DrawString("3h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 100, Y_StartPoint + 510))
-                Graphic.DrawString("2h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 150, Y_StartPoint + 510))
-                Graphic.DrawString("1h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 200, Y_StartPoint + 510))
-                Graphic.DrawString("1h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 300, Y_StartPoint + 510))
-                Graphic.DrawString("2h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 350, Y_StartPoint + 510))
-                Graphic.DrawString("3h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 400, Y_StartPoint + 510))
-                Graphic.DrawString("4h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 450, Y_StartPoint + 510))
-                Graphic.DrawString("5h", Set_CUDiagram_MountingStreetDIVInformationFont, New SolidBrush(Set_CUDiagram_MountingStreetDIVInformationColor), New PointF(X_StartPoint - 10 + 500, Y_StartPoint + 510))
+                Graphic.DrawString("5h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10, Y_StartPoint + 510))
+                Graphic.DrawString("4h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 50, Y_StartPoint + 510))
+                Graphic.DrawString("3h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 100, Y_StartPoint + 510))
+                Graphic.DrawString("2h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 150, Y_StartPoint + 510))
+                Graphic.DrawString("1h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 200, Y_StartPoint + 510))
+                Graphic.DrawString("1h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 300, Y_StartPoint + 510))
+                Graphic.DrawString("2h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 350, Y_StartPoint + 510))
+                Graphic.DrawString("3h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 400, Y_StartPoint + 510))
+                Graphic.DrawString("4h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 450, Y_StartPoint + 510))
+                Graphic.DrawString("5h", Set_CUDiagram_MountingStreetDIVInformationFont, MountingStreetDIVInformationBrush, New PointF(X_StartPoint - 10 + 500, Y_StartPoint + 510))
             End If
 
             ' Percentage labels sit 5 px above their grid lines: "100 %" at y = 25 for the top
@@ -2061,34 +2077,40 @@ Public Class Visualization
             ' of the grid, and one at x = 10, left of it; 0% has no label.
             If Set_CUDiagram_AxisValueInformationShow = True Then
                 Dim HouseSideXValue As Integer = 505
-                Graphic.DrawString("100 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint - 5))
-                Graphic.DrawString("90 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 45))
-                Graphic.DrawString("80 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 95))
-                Graphic.DrawString("70 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 145))
-                Graphic.DrawString("60 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 195))
-                Graphic.DrawString("50 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 245))
-                Graphic.DrawString("40 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 295))
-                Graphic.DrawString("30 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 345))
-                Graphic.DrawString("20 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 395))
-                Graphic.DrawString("10 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 445))
+                Graphic.DrawString("100 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint - 5))
+                Graphic.DrawString("90 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 45))
+                Graphic.DrawString("80 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 95))
+                Graphic.DrawString("70 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 145))
+                Graphic.DrawString("60 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 195))
+                Graphic.DrawString("50 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 245))
+                Graphic.DrawString("40 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 295))
+                Graphic.DrawString("30 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 345))
+                Graphic.DrawString("20 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 395))
+                Graphic.DrawString("10 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + HouseSideXValue, Y_StartPoint + 445))
 
                 Dim StreetSideXValue As Integer = -40
-                Graphic.DrawString("100 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint - 5))
-                Graphic.DrawString("90 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 45))
-                Graphic.DrawString("80 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 95))
-                Graphic.DrawString("70 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 145))
-                Graphic.DrawString("60 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 195))
-                Graphic.DrawString("50 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 245))
-                Graphic.DrawString("40 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 295))
-                Graphic.DrawString("30 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 345))
-                Graphic.DrawString("20 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 395))
-                Graphic.DrawString("10 %", Set_CUDiagram_AxisValueInformationFont, New SolidBrush(Set_CUDiagram_AxisValueInformationFontColor), New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 445))
+                Graphic.DrawString("100 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint - 5))
+                Graphic.DrawString("90 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 45))
+                Graphic.DrawString("80 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 95))
+                Graphic.DrawString("70 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 145))
+                Graphic.DrawString("60 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 195))
+                Graphic.DrawString("50 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 245))
+                Graphic.DrawString("40 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 295))
+                Graphic.DrawString("30 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 345))
+                Graphic.DrawString("20 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 395))
+                Graphic.DrawString("10 %", Set_CUDiagram_AxisValueInformationFont, AxisValueInformationBrush, New PointF(X_StartPoint + StreetSideXValue, Y_StartPoint + 445))
 
             End If
             If Set_CUDiagram_InformationShow = True Then
                 ' Caption at (40, 575), below the h labels.
-                Graphic.DrawString("h = Street width/Mounting height", Set_CUDiagram_InformationFont, New SolidBrush(Set_CUDiagram_InformationColor), New PointF(X_StartPoint - 10, Y_StartPoint + 545))
+                Graphic.DrawString("h = Street width/Mounting height", Set_CUDiagram_InformationFont, InformationBrush, New PointF(X_StartPoint - 10, Y_StartPoint + 545))
             End If
+            DiagramBackGroundBrush.Dispose()
+            AxisLinePen.Dispose()
+            SideInformationBrush.Dispose()
+            MountingStreetDIVInformationBrush.Dispose()
+            AxisValueInformationBrush.Dispose()
+            InformationBrush.Dispose()
         End Sub
         ''' <summary>
         ''' Street-side curve: element i goes to x = 300 + 10i, y = 530 - v × 500. Example: v = 0.35
@@ -2109,7 +2131,9 @@ Public Class Visualization
                 PointsList(i) = New Point(CU_Curve_StartPoint_X + (10 * (i)), CU_Curve_StartPoint_Y - CalculatedYPos)
             Next
 
-            Graphic.DrawCurve(New Pen(Set_CUDiagram_StreetSide_LineColor, 2), PointsList)
+            Using CurvePen As New Pen(Set_CUDiagram_StreetSide_LineColor, 2)
+                Graphic.DrawCurve(CurvePen, PointsList)
+            End Using
         End Sub
         ''' <summary>
         ''' House-side curve, the mirror of the street side: element i goes to x = 300 - 10i. Index
@@ -2128,7 +2152,9 @@ Public Class Visualization
                 PointsList(i) = New Point(CU_Curve_StartPoint_X + (-10 * (i)), CU_Curve_StartPoint_Y - CalculatedYPos)
             Next
 
-            Graphic.DrawCurve(New Pen(Set_CUDiagram_HouseSide_LineColor, 2), PointsList)
+            Using CurvePen As New Pen(Set_CUDiagram_HouseSide_LineColor, 2)
+                Graphic.DrawCurve(CurvePen, PointsList)
+            End Using
         End Sub
 
     End Class
