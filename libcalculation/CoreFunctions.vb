@@ -160,8 +160,8 @@ Public Class CoreFunctions
     End Class
 
     ''' <summary>
-    ''' EN 13201-2 classes of a road luminaire. main.17 imports this class and fills the two shared
-    ''' objects, then reads their classification.
+    ''' EN 13201-2 classes of a road luminaire. Main.EN13201AndUGR.vb imports this class and fills
+    ''' the two shared objects, then reads their classification.
     ''' </summary>
     Public Class Luminaire_classification
         Public Shared calc_IntClass As New IntensityClass

@@ -3,7 +3,7 @@ Imports Xunit
 Public Class FormsTests
 
     ''' <summary>
-    ''' Opens the LDT lamp manager the way Main.8.vb does (theme from GlobalVariables, then Show)
+    ''' Opens the LDT lamp manager the way the Manager menu does (theme from GlobalVariables, then Show)
     ''' with two lamp sets; img/ must be in the working directory.
     ''' </summary>
     Private Shared Function ShowLampManager(relative As Boolean) As libmanager.LampManager_FORM_LDT
