@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
-''' Evaluation and Extension menus, jobs 61 to 71. Each window is built by the steps its menu
+''' Evaluation and Extension menus. Each window is built by the steps its menu
 ''' handler runs after the licence gate, on the sample files whose distribution is
 ''' I = 300·cos γ·(1 + 0.2·cos C) cd/klm below the horizon and 0 above it (1000 lm lamp, so about
 ''' 942 lm leave the luminaire); uplight.ies has light only above the horizon and no dimensions.

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
-''' Evaluation menu, jobs 55 to 60, on cosine.ldt / cosine.ies: a rotationally symmetric
+''' Evaluation menu, on cosine.ldt / cosine.ies: a rotationally symmetric
 ''' I = 1000·cos γ cd below the horizon (0 above) on a 0.5 m × 0.5 m luminous area. Its flux is
 ''' 1000·π lm, its half maximum lies at γ = 60° and its luminance is 1000 / 0.25 = 4000 cd/m² in
 ''' every direction below the horizon. Each window is built by the steps its menu handler runs

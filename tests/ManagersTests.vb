@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' MANAGER menu (jobs 31–38). Each test starts behind the licence gate: it opens the manager with
+''' MANAGER menu. Each test starts behind the licence gate: it opens the manager with
 ''' the code the menu handler runs after the gate, edits the form's controls, presses the button the
 ''' program wires to its save and reads back the new working version of the file.
 ''' </summary>
@@ -13,7 +13,7 @@ Public Class ManagersTests
         Return libcore.Crypt.decode_file(libcore.GlobalVariables.TempFilePath)
     End Function
 
-    ''' <summary>Job 31: a keyword typed and confirmed with Enter is normalised, a deleted row goes.</summary>
+    ''' <summary>A keyword typed and confirmed with Enter is normalised, a deleted row goes.</summary>
     <Fact>
     Public Sub IesKeywordsAreSaved()
         Dim main = TestSupport.MainWithFiles("test.ies")
@@ -46,7 +46,7 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 32: the luminaire name and the type indicator chosen in the combo box.</summary>
+    ''' <summary>The luminaire name and the type indicator chosen in the combo box.</summary>
     <Fact>
     Public Sub LdtLuminaireInformationIsSaved()
         Dim main = TestSupport.MainWithFiles("test.ldt")
@@ -66,7 +66,7 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 33: a circular luminous shape is written with negative width and length.</summary>
+    ''' <summary>A circular luminous shape is written with negative width and length.</summary>
     <Fact>
     Public Sub IesDimensionsAreSaved()
         Dim main = TestSupport.MainWithFiles("test.ies")
@@ -85,7 +85,7 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 34: a width of 0 marks a round luminaire in the form and is saved.</summary>
+    ''' <summary>A width of 0 marks a round luminaire in the form and is saved.</summary>
     <Fact>
     Public Sub LdtDimensionsAreSaved()
         Dim main = TestSupport.MainWithFiles("test.ldt")
@@ -106,7 +106,7 @@ Public Class ManagersTests
     End Sub
 
     ''' <summary>
-    ''' Job 35: input watts, and absolute photometry saved as -1 lumens per lamp. The menu is chosen
+    ''' Input watts, and absolute photometry saved as -1 lumens per lamp. The menu is chosen
     ''' twice while the window stays open; Apply still saves one version.
     ''' </summary>
     <Fact>
@@ -129,7 +129,7 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 36: the flux of the first lamp set, typed in its tab.</summary>
+    ''' <summary>The flux of the first lamp set, typed in its tab.</summary>
     <Fact>
     Public Sub LdtLampSetIsSaved()
         Dim main = TestSupport.MainWithFiles("test.ldt")
@@ -157,7 +157,7 @@ Public Class ManagersTests
         Return main.DirectRatios_FORM
     End Function
 
-    ''' <summary>Job 37 (LDT): Calculate fills k1..k10, an edited k1 is saved in the LDT ratios.</summary>
+    ''' <summary>LDT: Calculate fills k1..k10, an edited k1 is saved in the LDT ratios.</summary>
     <Fact>
     Public Sub LdtDirectRatiosAreCalculatedAndSaved()
         Dim main = TestSupport.MainWithFiles("test.ldt")
@@ -177,7 +177,7 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 37 (IES): the ratios are kept as [_DIRECT_RATIOS_Kn] keywords and read back.</summary>
+    ''' <summary>IES: the ratios are kept as [_DIRECT_RATIOS_Kn] keywords and read back.</summary>
     <Fact>
     Public Sub IesDirectRatiosAreSavedAsKeywords()
         Dim main = TestSupport.MainWithFiles("test.ies")
@@ -194,7 +194,7 @@ Public Class ManagersTests
     End Sub
 
     ''' <summary>
-    ''' Job 38: C0-C180 symmetry after Yes; only the planes C0..C180 are written. The menu is chosen
+    ''' C0-C180 symmetry after Yes; only the planes C0..C180 are written. The menu is chosen
     ''' twice while the window stays open; Apply still asks once and saves one version.
     ''' </summary>
     <Fact>
@@ -218,7 +218,7 @@ Public Class ManagersTests
         End Try
     End Sub
 
-    ''' <summary>Job 38: answering No to the question leaves the file as it was.</summary>
+    ''' <summary>Answering No to the question leaves the file as it was.</summary>
     <Fact>
     Public Sub SymmetryIsNotChangedOnNo()
         Dim main = TestSupport.MainWithFiles("test.ldt")

@@ -4,7 +4,7 @@ Imports Garremex
 Imports Xunit
 
 ''' <summary>
-''' Jobs 5, 6, 8 and 72–78: the Properties window's pages and buttons, the licence manager page and
+''' The Properties window's pages and buttons, the licence manager page and
 ''' message box, About and the event log, each opened the way the main window opens it.
 ''' </summary>
 Public Class OptionsTests

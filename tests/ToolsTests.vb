@@ -2,7 +2,7 @@ Imports Xunit
 Imports libcore.GlobalVariables
 
 ''' <summary>
-''' Tools menu (jobs 39–52). Each test runs a tool as its menu handler does after the licence gate
+''' Tools menu. Each test runs a tool as its menu handler does after the licence gate
 ''' on tools.ldt: C 0, 90, 180, 270 (C360 repeats C0), γ 0 to 180 by 30, at γ 30 the planes hold
 ''' 90, 80, 70 and 60 cd, at γ 60 they hold 60.4, 50.6, 40.25 and 30.75 cd.
 ''' </summary>

@@ -6,8 +6,8 @@ Imports Garremex
 Imports Xunit
 
 ''' <summary>
-''' Jobs 4 and 9 against the stand-in vendor server (stubs/UpdateServer) on a free port of
-''' 127.0.0.1: the program's own update check and splash campaign request.
+''' The program's own update check and splash campaign request, against the stand-in vendor
+''' server (stubs/UpdateServer) on a free port of 127.0.0.1.
 ''' </summary>
 Public Class UpdateServerTests
 
