@@ -9,7 +9,7 @@ Imports Xunit
 ''' every direction below the horizon. Each window is built by the steps its menu handler runs
 ''' after the licence gate.
 ''' </summary>
-Public Class EvaluationTests
+Public Class LampEvaluationTests
 
     ''' <summary>Loads the settings as the splash screen does before Main, then opens the file.</summary>
     Private Shared Function Open(file As String) As Garremex.Main

@@ -8,7 +8,7 @@ Imports Xunit
 ''' I = 300·cos γ·(1 + 0.2·cos C) cd/klm below the horizon and 0 above it (1000 lm lamp, so about
 ''' 942 lm leave the luminaire); uplight.ies has light only above the horizon and no dimensions.
 ''' </summary>
-Public Class Evaluation2Tests
+Public Class LuminaireEvaluationTests
 
     ''' <summary>
     ''' Gives the diagram and table options their factory values (what the splash screen loads from
