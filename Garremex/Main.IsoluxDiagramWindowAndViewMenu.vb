@@ -374,16 +374,16 @@ Partial Public Class Main
 #Region "Move WindowForm, Resize WindowForm, UnSelect , WindowFormElements_Resize, Manual event handlers"
     ''' <summary>
     ''' Releases capture, then re-sends the press to the window as a non-client left-button-down
-    ''' with wParam 2. Windows then takes over the drag until the button is released.
+    ''' with wParam HTCAPTION. Windows then takes over the drag until the button is released.
     ''' </summary>
     Private Sub MoveForm()
         ReleaseCapture()
-        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, 2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HTCAPTION, 0)
     End Sub
 
     ''' <summary>
     ''' Maps a direction to its hit-test code and hands the press to Windows, which sizes from that
-    ''' edge until the button is released. BottomLeft uses the literal 16. None, or any unmatched
+    ''' edge until the button is released. BottomLeft uses HTBOTTOMLEFT. None, or any unmatched
     ''' value, keeps the -1 sentinel, so nothing is sent and a click away from the edges does
     ''' nothing.
     ''' </summary>
@@ -406,7 +406,7 @@ Partial Public Class Main
             Case ResizeDirection.Bottom
                 dir = HTBOTTOM
             Case ResizeDirection.BottomLeft
-                dir = 16
+                dir = HTBOTTOMLEFT
         End Select
 
         If dir <> -1 Then
@@ -458,26 +458,26 @@ Partial Public Class Main
     End Sub
 
     ''' <summary>
-    ''' Checks the pointer against a 6-pixel band along each edge, testing corners first so a point
+    ''' Checks the pointer against a BorderWidth band along each edge, testing corners first so a point
     ''' near two edges gets the diagonal. For a 1200x800 window, (3, 3) is TopLeft, (1197, 797) is
     ''' BottomRight, (1197, 400) is Right, (600, 3) is Top and (600, 400) is None.
     ''' </summary>
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        If e.Location.X < 6 And e.Location.Y < 6 Then
+        If e.Location.X < BorderWidth And e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.TopLeft
-        ElseIf e.Location.X < 6 And e.Location.Y > (Me.Height - 6) Then
+        ElseIf e.Location.X < BorderWidth And e.Location.Y > (Me.Height - BorderWidth) Then
             resizeDir = ResizeDirection.BottomLeft
-        ElseIf e.Location.X > (Me.Width - 6) And e.Location.Y > (Me.Height - 6) Then
+        ElseIf e.Location.X > (Me.Width - BorderWidth) And e.Location.Y > (Me.Height - BorderWidth) Then
             resizeDir = ResizeDirection.BottomRight
-        ElseIf e.Location.X > (Me.Width - 6) And e.Location.Y < 6 Then
+        ElseIf e.Location.X > (Me.Width - BorderWidth) And e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.TopRight
-        ElseIf e.Location.X < 6 Then
+        ElseIf e.Location.X < BorderWidth Then
             resizeDir = ResizeDirection.Left
-        ElseIf e.Location.X > (Me.Width - 6) Then
+        ElseIf e.Location.X > (Me.Width - BorderWidth) Then
             resizeDir = ResizeDirection.Right
-        ElseIf e.Location.Y < 6 Then
+        ElseIf e.Location.Y < BorderWidth Then
             resizeDir = ResizeDirection.Top
-        ElseIf e.Location.Y > (Me.Height - 6) Then
+        ElseIf e.Location.Y > (Me.Height - BorderWidth) Then
             resizeDir = ResizeDirection.Bottom
         Else
             resizeDir = ResizeDirection.None

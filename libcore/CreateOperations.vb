@@ -24,8 +24,7 @@ Public Class CreateOperations
     End Sub
 
     Public Shared Sub CreateEmptyTemporaryFile(tempFileName As String, version As Integer)
-        Dim target As String = getTempFileName(tempFileName, version)
-        File.WriteAllText(target, "")
+        File.WriteAllText(getTempFileName(tempFileName, version), "")
     End Sub
 
 End Class

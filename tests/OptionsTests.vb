@@ -226,9 +226,8 @@ Public Class OptionsTests
 End Class
 
 ''' <summary>
-''' The start path (issue "The program compiles and starts under Mono"): start-up values, temp
-''' files cleared, the first start with the free version chosen on the first-start screen, and
-''' the main window shown by the splash screen.
+''' The start path: start-up values, temp files cleared, the first start with the free version
+''' chosen on the first-start screen, and the main window shown by the splash screen.
 ''' </summary>
 Public Class StartPathTests
 
