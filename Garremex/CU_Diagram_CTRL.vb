@@ -84,10 +84,10 @@ Public Class CU_Diagram_CTRL
     End Sub
 
     ''' <summary>
-    ''' Despite its name, this handler is wired by its Handles clause to the flux ratio font button,
-    ''' and it writes to the flux ratio text box.
+    ''' Wired by its Handles clause to the flux ratio font button; it writes to the flux ratio text
+    ''' box.
     ''' </summary>
-    Private Sub CU_AxisInformationFontFamily_BTN_Click(sender As Object, e As EventArgs) Handles CU_FluxRatioInformationFontFamily_BTN.Click
+    Private Sub CU_FluxRatioInformationFontFamily_BTN_Click(sender As Object, e As EventArgs) Handles CU_FluxRatioInformationFontFamily_BTN.Click
 
         If FontDialogBox.ShowDialog() = DialogResult.OK Then
             CU_FluxRatioInformationFontFamily_TXTBox.Font = FontDialogBox.Font
@@ -97,9 +97,9 @@ Public Class CU_Diagram_CTRL
     End Sub
 
     ''' <summary>
-    ''' Wired to the flux ratio colour button; the handler name does not match what it sets.
+    ''' Wired to the flux ratio colour button.
     ''' </summary>
-    Private Sub CU_AxisInformationFontColor_BTN_Click(sender As Object, e As EventArgs) Handles CU_FluxRatioInformationFontColor_BTN.Click
+    Private Sub CU_FluxRatioInformationFontColor_BTN_Click(sender As Object, e As EventArgs) Handles CU_FluxRatioInformationFontColor_BTN.Click
 
         ColorDialogBox.AllowFullOpen = True
         ColorDialogBox.ShowHelp = True
@@ -178,10 +178,10 @@ Public Class CU_Diagram_CTRL
     End Sub
 
     ''' <summary>
-    ''' Despite the name, this handler serves CUDiagram_DiagramBackGroundColor, which maps to
+    ''' Serves CUDiagram_DiagramBackGroundColor, which maps to
     ''' GlobalVariables.CUDiagram_DiagramBackGroundColor.
     ''' </summary>
-    Private Sub CU_Diagram_BackGroundColor_Click(sender As Object, e As EventArgs) Handles CUDiagram_DiagramBackGroundColor.Click
+    Private Sub CUDiagram_DiagramBackGroundColor_Click(sender As Object, e As EventArgs) Handles CUDiagram_DiagramBackGroundColor.Click
         ColorDialogBox.AllowFullOpen = True
         ColorDialogBox.ShowHelp = True
 

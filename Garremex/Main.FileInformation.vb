@@ -41,34 +41,34 @@ Partial Public Class Main
         ' Indexed by TypeOfPhotometric minus one, so 1 maps to Type C, 2 to Type B and 3 to Type
         ' A.
         Dim s() As String = {"Type C", "Type B", "Type A"}
-        Dim ULBP1, ULBP2 As Double
+        Dim usefulLumen90, usefulLumen120 As Double
         ' All inputs come from the symmetrized tables, together with the file's original angle
         ' types and candela multiplier, and must be set before TotalLumen is called.
-        Dim FFC As New libcalculation.Calculation
-        FFC.O_HType = GlobalVariables.Original_HType
-        FFC.O_VType = GlobalVariables.Original_VType
-        FFC.O_CandelaMultiplier = GlobalVariables.CandellaMultiplier
+        Dim coneFluxCalculation As New libcalculation.Calculation
+        coneFluxCalculation.O_HType = GlobalVariables.Original_HType
+        coneFluxCalculation.O_VType = GlobalVariables.Original_VType
+        coneFluxCalculation.O_CandelaMultiplier = GlobalVariables.CandellaMultiplier
 
-        FFC.O_HorizontalAngles = GlobalVariables.Symmetrized_H
-        FFC.O_VerticalAngles = GlobalVariables.Symmetrized_V
-        FFC.O_IntDistr = GlobalVariables.Symmetrized_IntDistrTable
+        coneFluxCalculation.O_HorizontalAngles = GlobalVariables.Symmetrized_H
+        coneFluxCalculation.O_VerticalAngles = GlobalVariables.Symmetrized_V
+        coneFluxCalculation.O_IntDistr = GlobalVariables.Symmetrized_IntDistrTable
 
         ' The horizontal range 0–360 covers every C-plane while the vertical end limits the
         ' integration to a cone; 45 here gives the 90° cone.
-        FFC.Set_Start_HorizontalAngleIndex = 0.0
-        FFC.Set_End_HorizontalAngleIndex = 360.0
-        FFC.Set_Start_VerticalAngleIndex = 0.0
-        FFC.Set_End_VerticalAngleIndex = 45.0
-        ULBP1 = FFC.TotalLumen()
+        coneFluxCalculation.Set_Start_HorizontalAngleIndex = 0.0
+        coneFluxCalculation.Set_End_HorizontalAngleIndex = 360.0
+        coneFluxCalculation.Set_Start_VerticalAngleIndex = 0.0
+        coneFluxCalculation.Set_End_VerticalAngleIndex = 45.0
+        usefulLumen90 = coneFluxCalculation.TotalLumen()
         ' Every bound is set again before the second integration; only the vertical end changes,
         ' to 60 for the 120° cone.
-        FFC.Set_Start_HorizontalAngleIndex = 0.0
-        FFC.Set_End_HorizontalAngleIndex = 360.0
-        FFC.Set_Start_VerticalAngleIndex = 0.0
-        FFC.Set_End_VerticalAngleIndex = 60.0
-        ULBP2 = FFC.TotalLumen()
-        Me.useful_lumen_90_value.Text = Round(ULBP1, 0).ToString & " lm"
-        Me.useful_lumen_120_value.Text = Round(ULBP2, 0).ToString & " lm"
+        coneFluxCalculation.Set_Start_HorizontalAngleIndex = 0.0
+        coneFluxCalculation.Set_End_HorizontalAngleIndex = 360.0
+        coneFluxCalculation.Set_Start_VerticalAngleIndex = 0.0
+        coneFluxCalculation.Set_End_VerticalAngleIndex = 60.0
+        usefulLumen120 = coneFluxCalculation.TotalLumen()
+        Me.useful_lumen_90_value.Text = Round(usefulLumen90, 0).ToString & " lm"
+        Me.useful_lumen_120_value.Text = Round(usefulLumen120, 0).ToString & " lm"
 
         'GENERAL INFORMATION/////////////////////////
         Select Case GlobalVariables.FileFormat

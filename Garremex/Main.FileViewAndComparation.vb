@@ -27,8 +27,6 @@ Partial Public Class Main
     ''' exception, and that text is displayed.
     ''' </summary>
     Private Sub FillZonalLumens()
-        Dim streamdensity(-1, -1) As Double
-
         ' Clearing first lets the method be called again for another file without stacking rows.
         ZonalLumensDataTable1.Rows.Clear()
         ' A row takes its height from RowTemplate when it is added, so the template is raised to

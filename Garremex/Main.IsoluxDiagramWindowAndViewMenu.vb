@@ -151,7 +151,7 @@ Partial Public Class Main
         Dim fullFilePath As String = getRoadwayIsoluxDiagramFilePath()
         ' Image.FromFile keeps its source file locked until the image is disposed, so the previous
         ' picture must be released before the renderer overwrites that path.
-        isIsoluxDiagramExist(fullFilePath)
+        disposeIsoluxDiagramImage(fullFilePath)
 
         IsolineDiagram.O_VerticalAngles = Symmetrized_V
         checkSeledtedIsoluxDiagramLuminaireMountingStd()
@@ -189,7 +189,7 @@ Partial Public Class Main
     ''' Disposes the image currently in the dialog's picture box, if there is one. The path argument
     ''' is not used.
     ''' </summary>
-    Private Sub isIsoluxDiagramExist(image_filepath As String)
+    Private Sub disposeIsoluxDiagramImage(image_filepath As String)
         If form_IsoluxDiagram.pbx_IsoluxDiagram.Image IsNot Nothing Then
             form_IsoluxDiagram.pbx_IsoluxDiagram.Image.Dispose()
         End If

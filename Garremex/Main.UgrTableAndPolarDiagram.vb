@@ -160,7 +160,7 @@ Partial Public Class Main
         libcalculation.UGR2.luminous_side_area = libcore.GlobalVariables.Aside
         libcalculation.UGR2.luminous_end_area = libcore.GlobalVariables.Aend
 
-        Dim nrefi As Double = 0
+        Dim fluxCorrection As Double = 0
         ' The maximum starts at 0, so if every corrected value were negative the reported maximum
         ' would stay 0.
         Dim max_UGR As Double = 0
@@ -172,9 +172,9 @@ Partial Public Class Main
             ' The correction scales with flux relative to 1000 lm. REL_TotalFlux 2000 gives 8 ×
             ' log10(2) ≈ 2.41 added to every cell; 1000 gives 0; 500 gives about -2.41. A flux of
             ' 0 makes Math.Log10 return negative infinity, which then shows in every cell.
-            nrefi = 8.0 * Math.Log10(libcore.GlobalVariables.REL_TotalFlux / 1000.0)
+            fluxCorrection = 8.0 * Math.Log10(libcore.GlobalVariables.REL_TotalFlux / 1000.0)
         Else
-            nrefi = 0
+            fluxCorrection = 0
         End If
 
         For rw As Integer = 0 To UGR_table.GetUpperBound(0)
@@ -182,15 +182,15 @@ Partial Public Class Main
                 ' Each cell is written as text rounded to one decimal, so a table value of 19.26
                 ' with a correction of 2.41 appears as "21.7". The unrounded sum is what feeds the
                 ' maximum and the average.
-                eval_UGR.dgv_UGR.Rows(rw + UGR_offset_row).Cells(clmn + UGR_offset_column).Value = Math.Round(UGR_table(rw, clmn) + nrefi, 1).ToString
+                eval_UGR.dgv_UGR.Rows(rw + UGR_offset_row).Cells(clmn + UGR_offset_column).Value = Math.Round(UGR_table(rw, clmn) + fluxCorrection, 1).ToString
 
                 'Max UGR tabella esetén = a legnagyobb érték
-                If max_UGR < (UGR_table(rw, clmn) + nrefi) Then
-                    max_UGR = (UGR_table(rw, clmn) + nrefi)
+                If max_UGR < (UGR_table(rw, clmn) + fluxCorrection) Then
+                    max_UGR = (UGR_table(rw, clmn) + fluxCorrection)
                 End If
 
                 'UGR tabella esetén avg UGR = 190 x átlag értéknek kell lennie
-                avg_UGR += UGR_table(rw, clmn) + nrefi
+                avg_UGR += UGR_table(rw, clmn) + fluxCorrection
             Next
         Next
         eval_UGR.lbl_avgUGR.Text = libcore.GlobalLanguage.UGR_INFO1.Trim & ": " & Math.Round(max_UGR, 1).ToString

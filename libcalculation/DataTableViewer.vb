@@ -6,13 +6,13 @@ Public Class DataTableViewer
     ''' Sizes the grid to the array's bounds, copies each element into the matching cell, then shows
     ''' the window without blocking the caller.
     ''' </summary>
-    Public Sub ShowDataTable(ByVal dgv As Double(,))
+    Public Sub ShowDataTable(ByVal values As Double(,))
 
-        Me.DataGridView1.RowCount = dgv.GetUpperBound(0) + 1
-        Me.DataGridView1.ColumnCount = dgv.GetUpperBound(1) + 1
-        For i = 0 To dgv.GetUpperBound(0)
-            For j = 0 To dgv.GetUpperBound(1)
-                Me.DataGridView1.Rows(i).Cells(j).Value = dgv(i, j)
+        Me.DataGridView1.RowCount = values.GetUpperBound(0) + 1
+        Me.DataGridView1.ColumnCount = values.GetUpperBound(1) + 1
+        For i = 0 To values.GetUpperBound(0)
+            For j = 0 To values.GetUpperBound(1)
+                Me.DataGridView1.Rows(i).Cells(j).Value = values(i, j)
 
             Next
         Next

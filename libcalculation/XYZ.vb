@@ -580,7 +580,7 @@ Public Class XYZ
         Dim Hmin As Double
         Dim Hmax As Double
         Dim IntMin As Double
-        Dim intLast_V_valueIToso3 As Integer = 0
+        Dim scanStartRow As Integer = 0
         Dim target_H_value As Double
         Dim target_V_value As Double
 
@@ -617,7 +617,7 @@ Public Class XYZ
                 target_V_value = T_VerticalAngles(V_linker_wert)
                 ' The start row changes only once per call, because additionalVcheck is never
                 ' reset. Every later scan in this call starts from that row.
-                For ind = intLast_V_valueIToso3 To ent_corners_H.GetUpperBound(0)
+                For ind = scanStartRow To ent_corners_H.GetUpperBound(0)
                     Hmin = ent_corners_H(ind, 0)
                     Vmin = ent_corners_H(ind, 1)
                     ' Skips points that lie both before the C window and below the gamma window.
@@ -629,7 +629,7 @@ Public Class XYZ
                         Exit For
                     End If
                     If (Vmin >= Vmax_V_index And Hmin >= Hmin_H_index) And additionalVcheck = False Then
-                        intLast_V_valueIToso3 = ind
+                        scanStartRow = ind
                         additionalVcheck = True
                     End If
                     'use second & third (v) 

@@ -628,11 +628,12 @@ Public Class GlobalFunctions
 
     ''' <summary>
     ''' Appends one event by reading the whole file through getLogFileContent, adding the event
-    ''' markup and writing everything back through saveLogFileContent. m goes into the Module
-    ''' element and f into the function element. l is wrapped in a tag named after e, and s goes
-    ''' into Status. Every call rewrites the full file, so its cost grows with the log.
+    ''' markup and writing everything back through saveLogFileContent. moduleName goes into the
+    ''' Module element and functionName into the Function element. text is wrapped in a tag named
+    ''' after eventTag, and status goes into Status. Every call rewrites the full file, so its cost
+    ''' grows with the log.
     ''' </summary>
-    Public Shared Sub createLog(m As String, f As String, e As String, s As String, l As String)
+    Public Shared Sub createLog(moduleName As String, functionName As String, eventTag As String, status As String, text As String)
         'This function use for logging an important process
         'Get required information
         Dim dateInformation As String
@@ -650,12 +651,12 @@ Public Class GlobalFunctions
         ' ToString is called on GlobalVariables.Filename, so it must not be Nothing when an event
         ' is logged.
         log_line &= "  <CurrentFile>" & currentFile.ToString & "</CurrentFile>"
-        log_line &= "  <Module>" & m.ToString & "</Module>"
-        log_line &= "  <Function>" & f.ToString & "</Function>"
-        ' e is used as both the opening and the closing tag name, so it must be a single word
-        ' without spaces or angle brackets for the element to stay well formed.
-        log_line &= "  <" & e.ToString & ">" & l.ToString & "</" & e.ToString & ">"
-        log_line &= "  <Status>" & s.ToString & "</Status>"
+        log_line &= "  <Module>" & moduleName.ToString & "</Module>"
+        log_line &= "  <Function>" & functionName.ToString & "</Function>"
+        ' eventTag is used as both the opening and the closing tag name, so it must be a single
+        ' word without spaces or angle brackets for the element to stay well formed.
+        log_line &= "  <" & eventTag.ToString & ">" & text.ToString & "</" & eventTag.ToString & ">"
+        log_line &= "  <Status>" & status.ToString & "</Status>"
         log_line &= "</Event>"
 
         saveLogFileContent(log_line)

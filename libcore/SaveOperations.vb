@@ -225,25 +225,25 @@ Public Class SaveOperations
     ''' </summary>
     Public Shared Function getVerticalAnglesListForIesFile()
         Dim i As Integer = 0 ' String array getUpperBound
-        Dim asd(Vertical_EndIndex - Vertical_StartIndex) As String
-        Dim help As Integer = 0
+        Dim texts(Vertical_EndIndex - Vertical_StartIndex) As String
+        Dim lineLength As Integer = 0
         Dim ret As String = String.Empty
 
         For index = Vertical_StartIndex To Vertical_EndIndex
-            asd(i) = Symmetrized_V(index).ToString + " "
-            help = help + asd(i).Length
-            If help > 240 Then
-                asd(i).Trim()
-                asd(i) += vbNewLine
-                help = 0
+            texts(i) = Symmetrized_V(index).ToString + " "
+            lineLength = lineLength + texts(i).Length
+            If lineLength > 240 Then
+                texts(i).Trim()
+                texts(i) += vbNewLine
+                lineLength = 0
             End If
             i = i + 1
         Next
-        help = 0
+        lineLength = 0
 
         ' Joining with an empty separator works because each element already carries its
         ' trailing space or line break.
-        ret = String.Join("", asd)
+        ret = String.Join("", texts)
         ret.TrimEnd()
         ret = Replace(ret, ",", ".")
         ret += vbNewLine
@@ -257,23 +257,23 @@ Public Class SaveOperations
     ''' </summary>
     Public Shared Function getHorizontalAnglesListForIesFile()
         Dim i As Integer = 0 ' String array getUpperBound
-        Dim asd(Horizontal_EndIndex - Horizontal_StartIndex) As String
-        Dim help As Integer = 0
+        Dim texts(Horizontal_EndIndex - Horizontal_StartIndex) As String
+        Dim lineLength As Integer = 0
         Dim ret As String = String.Empty
 
         For index = Horizontal_StartIndex To Horizontal_EndIndex
-            asd(i) = Symmetrized_H(index).ToString + " "
-            help = help + asd(i).Length
-            If help > 240 Then
-                asd(i).Trim()
-                asd(i) += vbNewLine
-                help = 0
+            texts(i) = Symmetrized_H(index).ToString + " "
+            lineLength = lineLength + texts(i).Length
+            If lineLength > 240 Then
+                texts(i).Trim()
+                texts(i) += vbNewLine
+                lineLength = 0
             End If
             i = i + 1
         Next
-        help = 0
+        lineLength = 0
 
-        ret = String.Join("", asd)
+        ret = String.Join("", texts)
         ret.TrimEnd()
         ret = Replace(ret, ",", ".")
         ret += vbNewLine
@@ -282,14 +282,14 @@ Public Class SaveOperations
 
     ''' <summary>
     ''' Writes one block per horizontal plane, each listing the rounded candela values for the
-    ''' vertical range. The buffer asd and index i are reused for every plane and the character
+    ''' vertical range. The buffer texts and index i are reused for every plane and the character
     ''' count resets per plane. As a result, wrapping at 170 characters never carries across
     ''' planes, and every plane starts on a new line.
     ''' </summary>
     Public Shared Function getIntDistrForIesFile()
         Dim i As Integer = 0
-        Dim asd(Vertical_EndIndex - Vertical_StartIndex) As String
-        Dim help As Integer = 0
+        Dim texts(Vertical_EndIndex - Vertical_StartIndex) As String
+        Dim lineLength As Integer = 0
         Dim ret As String = String.Empty
         Dim ret2 As String = String.Empty
 
@@ -297,18 +297,18 @@ Public Class SaveOperations
             For i3 = Vertical_StartIndex To Vertical_EndIndex
                 ' Values are rounded to two decimals; for example 123.456 becomes 123.46,
                 ' shown with a point after the comma replacement.
-                asd(i) = Math.Round(Symmetrized_IntDistrTable(i2, i3), 2).ToString + " "
-                help = help + asd(i).Length
-                If help > 170 Then
-                    asd(i).Trim()
-                    asd(i) += vbNewLine
-                    help = 0
+                texts(i) = Math.Round(Symmetrized_IntDistrTable(i2, i3), 2).ToString + " "
+                lineLength = lineLength + texts(i).Length
+                If lineLength > 170 Then
+                    texts(i).Trim()
+                    texts(i) += vbNewLine
+                    lineLength = 0
                 End If
                 i = i + 1
             Next
-            help = 0
+            lineLength = 0
 
-            ret = String.Join("", asd)
+            ret = String.Join("", texts)
             ret.TrimEnd()
             ret = Replace(ret, ",", ".")
             ret2 += ret + vbNewLine

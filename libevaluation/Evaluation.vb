@@ -19,15 +19,12 @@ Public Class Evaluation
         'First check the exitence of the matrix and vectors compatibility
         If c.Length > 0 And h.Length > 0 And v.Length > 0 Then
 
-            Dim zltab As New ZonalLumensTable
+            Dim zonalLumensForm As New ZonalLumensTable
             ' One slot per vertical angle; freshly allocated, every element is 0.
-            Dim zmi(v.Length - 1) As Double
-            Dim zma(v.Length - 1) As Double
-            Dim zmim(v.Length - 1) As Double
-            Dim lamp_fl As Double = 0
-            Dim obj_fl As Double = 0
+            Dim averageIntensities(v.Length - 1) As Double
+            Dim maxIntensities(v.Length - 1) As Double
 
-            With zltab.ZonalLumensTable_DGV
+            With zonalLumensForm.ZonalLumensTable_DGV
                 .ColumnCount = 6
                 .Columns(0).HeaderCell.Value = "Average Intensity [cd]"
                 .Columns(1).HeaderCell.Value = "Max Intensity [cd]"
@@ -54,8 +51,8 @@ Public Class Evaluation
                 For i = 0 To v.Length - 1
                     ' Indexing by i assumes the grid held no rows before the first loop, so row i
                     ' matches v(i); column 5 is never assigned.
-                    .Rows(i).Cells(0).Value = zmi(i)
-                    .Rows(i).Cells(1).Value = zma(i)
+                    .Rows(i).Cells(0).Value = averageIntensities(i)
+                    .Rows(i).Cells(1).Value = maxIntensities(i)
                     .Rows(i).Cells(2).Value = 0.0 'min
                     .Rows(i).Cells(3).Value = 0.0
                     .Rows(i).Cells(4).Value = 0.0
@@ -64,7 +61,7 @@ Public Class Evaluation
 
             End With
             ' Show is modeless, so the method returns while the form stays open.
-            zltab.Show()
+            zonalLumensForm.Show()
         Else
             ' Reached when c, h or v has zero elements.
             MsgBox("There is not opened intensity file(s)." & vbNewLine & _

@@ -57,12 +57,12 @@ Friend Class DefaultFunctions
             If Type.GetType("Mono.Runtime") IsNot Nothing Then Return 1
             Dim g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
             Dim desktop As IntPtr = g.GetHdc
-            Dim logicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))
+            Dim physicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))
             g.ReleaseHdc(desktop)
             g.Dispose()
             ' Ratio of the DESKTOPHORZRES width to the width Screen reports, rounded to two
             ' decimals: 1920 over 1536 gives 1.25.
-            Dim ScaleX As Single = Math.Round(logicalScreenSize.Width / Screen.PrimaryScreen.Bounds.Width, 2)
+            Dim ScaleX As Single = Math.Round(physicalScreenSize.Width / Screen.PrimaryScreen.Bounds.Width, 2)
             Return ScaleX
         End Function
 
@@ -71,11 +71,11 @@ Friend Class DefaultFunctions
             If Type.GetType("Mono.Runtime") IsNot Nothing Then Return 1
             Dim g As Graphics = Graphics.FromHwnd(IntPtr.Zero)
             Dim desktop As IntPtr = g.GetHdc
-            Dim logicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))
+            Dim physicalScreenSize As New Size(GetDeviceCaps(desktop, DESKTOPHORZRES), GetDeviceCaps(desktop, DESKTOPVERTRES))
             g.ReleaseHdc(desktop)
             g.Dispose()
             ' Same ratio using the heights instead, e.g. 1080 over 864 gives 1.25.
-            Dim ScaleY As Single = Math.Round(logicalScreenSize.Height / Screen.PrimaryScreen.Bounds.Height, 2)
+            Dim ScaleY As Single = Math.Round(physicalScreenSize.Height / Screen.PrimaryScreen.Bounds.Height, 2)
             Return ScaleY
         End Function
 

@@ -466,8 +466,8 @@ Public Class PolarDiagram
             Dim y_start As Integer = CInt(Y_CenterPoint + (IntDistr(0, 0) / MaxInt * bigRadius))
             ' Both pens are set to 10 px wide below, so the curves stand out against the 1 px
             ' grid.
-            Dim pngraphes1 As Pen = New Pen(System.Drawing.Color.Red)
-            Dim pngraphes2 As Pen = New Pen(System.Drawing.Color.Blue)
+            Dim penC0C180 As Pen = New Pen(System.Drawing.Color.Red)
+            Dim penC90C270 As Pen = New Pen(System.Drawing.Color.Blue)
             ' Index of the last vertical angle. Each polyline gets one point per vertical angle.
             Dim SizeList As Integer = VerticalAngles.Length - 1
             ' With SampleRate 1, every vertical angle is used and point index VPlaneA / SampleRate
@@ -477,8 +477,8 @@ Public Class PolarDiagram
             ' divide MaxInt by the same factor so the circles show the intensity they actually
             ' represent.
             Dim ScaleFactor As Double = 0.9
-            pngraphes1.Width = 10
-            pngraphes2.Width = 10
+            penC0C180.Width = 10
+            penC90C270.Width = 10
             Dim arrayOfPoints As Point() = New Point(CInt(SizeList / SampleRate)) {}
 
             For HPlane = 0 To HorizontalAngles.Length - 1
@@ -512,7 +512,7 @@ Public Class PolarDiagram
                         Next
                         ' DrawLines needs at least two points. With only one vertical angle it
                         ' throws, and createPolarDiagram's Catch reports the error.
-                        gr.DrawLines(pngraphes1, arrayOfPoints)
+                        gr.DrawLines(penC0C180, arrayOfPoints)
                     Case 90, 90
                         For VPlaneA = 0 To SizeList Step SampleRate
                             Select Case VerticalAngles(VPlaneA)
@@ -522,7 +522,7 @@ Public Class PolarDiagram
                                     arrayOfPoints(CInt(VPlaneA / SampleRate)) = New Point(CInt(X_CenterPoint + ((Math.Cos((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MaxInt * (ScaleFactor) * bigRadius)), CInt(Y_CenterPoint - ((Math.Sin((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MaxInt * (ScaleFactor) * bigRadius)))
                             End Select
                         Next
-                        gr.DrawLines(pngraphes2, arrayOfPoints)
+                        gr.DrawLines(penC90C270, arrayOfPoints)
                     Case 180, 180
                         For VPlaneA = 0 To SizeList Step SampleRate
                             Select Case VerticalAngles(VPlaneA)
@@ -535,7 +535,7 @@ Public Class PolarDiagram
                                     arrayOfPoints(CInt(VPlaneA / SampleRate)) = New Point(CInt(X_CenterPoint - ((Math.Cos((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MaxInt * (ScaleFactor) * bigRadius)), CInt(Y_CenterPoint - ((Math.Sin((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MaxInt * (ScaleFactor) * bigRadius)))
                             End Select
                         Next
-                        gr.DrawLines(pngraphes1, arrayOfPoints)
+                        gr.DrawLines(penC0C180, arrayOfPoints)
                     Case 270, 270
                         For VPlaneA = 0 To SizeList Step SampleRate
                             Select Case VerticalAngles(VPlaneA)
@@ -545,7 +545,7 @@ Public Class PolarDiagram
                                     arrayOfPoints(CInt(VPlaneA / SampleRate)) = New Point(CInt(X_CenterPoint - ((Math.Cos((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MaxInt * (ScaleFactor) * bigRadius)), CInt(Y_CenterPoint - ((Math.Sin((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MaxInt * (ScaleFactor) * bigRadius)))
                             End Select
                         Next
-                        gr.DrawLines(pngraphes2, arrayOfPoints)
+                        gr.DrawLines(penC90C270, arrayOfPoints)
                 End Select
             Next
 
@@ -572,9 +572,9 @@ Public Class PolarDiagram
             gr.DrawString("C0-180", font, New SolidBrush(color), New PointF(500, Height - 300))
             ' A 300 px sample stroke drawn with each curve's pen acts as the legend key beside the
             ' plane-pair name.
-            gr.DrawLine(pngraphes1, New PointF(800, Height - 260), New PointF(800 + 300, Height - 260))
+            gr.DrawLine(penC0C180, New PointF(800, Height - 260), New PointF(800 + 300, Height - 260))
             gr.DrawString("C90-270", font, New SolidBrush(color), New PointF(X_CenterPoint + 100, Height - 300))
-            gr.DrawLine(pngraphes2, New PointF(X_CenterPoint + 400, Height - 260), New PointF(X_CenterPoint + 400 + 300, Height - 260))
+            gr.DrawLine(penC90C270, New PointF(X_CenterPoint + 400, Height - 260), New PointF(X_CenterPoint + 400 + 300, Height - 260))
 
             gr.DrawString("Values in cd", font, New SolidBrush(color), New PointF(Width - 500, 100))
 
@@ -1374,15 +1374,15 @@ Public Class PolarDiagram
             Dim x_start As Integer = CInt(point_DiagramCenter.X)
             Dim y_start As Integer = CInt(point_DiagramCenter.Y + (IntDistr(0, 0) / MBCP * CandelaMultiplier * bigRadius))
 
-            Dim pngraphes1 As Pen = New Pen(Set_PenColor_For_C0_C180)
-            Dim pngraphes2 As Pen = New Pen(Set_PenColor_For_C90_C270)
+            Dim penC0C180 As Pen = New Pen(Set_PenColor_For_C0_C180)
+            Dim penC90C270 As Pen = New Pen(Set_PenColor_For_C90_C270)
             Dim SizeList As Integer = VerticalAngles.Length - 1
             Dim SampleRate As Integer = 1
-            pngraphes1.Width = 10
-            pngraphes2.Width = 10
+            penC0C180.Width = 10
+            penC90C270.Width = 10
             ' GDI+ scales dash lengths by the pen width, so with a 10 px pen the pattern {3, 3}
             ' gives 30 px dashes and 30 px gaps.
-            pngraphes2.DashPattern = New Single() {3.0F, 3.0F}
+            penC90C270.DashPattern = New Single() {3.0F, 3.0F}
 
             Dim arrayOfPoints As Point() = New Point(CInt(SizeList / SampleRate)) {}
 
@@ -1415,7 +1415,7 @@ Public Class PolarDiagram
                         ' DrawLines needs at least two points. A VerticalAngles array with one
                         ' entry throws here, and the error ends up in createPolarDiagram's message
                         ' box.
-                        gr.DrawLines(pngraphes1, arrayOfPoints)
+                        gr.DrawLines(penC0C180, arrayOfPoints)
                     Case 90, 90
                         For VPlaneA = 0 To SizeList Step SampleRate
                             Select Case VerticalAngles(VPlaneA)
@@ -1425,7 +1425,7 @@ Public Class PolarDiagram
                                     arrayOfPoints(CInt(VPlaneA / SampleRate)) = New Point(CInt(point_DiagramCenter.X + (Math.Cos((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MBCP * bigRadius), CInt(point_DiagramCenter.Y - (Math.Sin((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MBCP * bigRadius))
                             End Select
                         Next
-                        gr.DrawLines(pngraphes2, arrayOfPoints)
+                        gr.DrawLines(penC90C270, arrayOfPoints)
 
                     Case 180, 180
                         For VPlaneA = 0 To SizeList Step SampleRate
@@ -1438,7 +1438,7 @@ Public Class PolarDiagram
                                     arrayOfPoints(CInt(VPlaneA / SampleRate)) = New Point(CInt(point_DiagramCenter.X - (Math.Cos((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MBCP * bigRadius), CInt(point_DiagramCenter.Y - (Math.Sin((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MBCP * bigRadius))
                             End Select
                         Next
-                        gr.DrawLines(pngraphes1, arrayOfPoints)
+                        gr.DrawLines(penC0C180, arrayOfPoints)
                     Case 270, 270
                         For VPlaneA = 0 To SizeList Step SampleRate
                             Select Case VerticalAngles(VPlaneA)
@@ -1448,7 +1448,7 @@ Public Class PolarDiagram
                                     arrayOfPoints(CInt(VPlaneA / SampleRate)) = New Point(CInt(point_DiagramCenter.X - (Math.Cos((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MBCP * bigRadius), CInt(point_DiagramCenter.Y - (Math.Sin((VerticalAngles(VPlaneA) - 90) / 180 * Math.PI) * IntDistr(HPlane, VPlaneA)) / MBCP * bigRadius))
                             End Select
                         Next
-                        gr.DrawLines(pngraphes2, arrayOfPoints)
+                        gr.DrawLines(penC90C270, arrayOfPoints)
                 End Select
             Next
 
@@ -1474,14 +1474,14 @@ Public Class PolarDiagram
             Dim x_start As Integer = CInt(point_DiagramCenter.X)
             Dim y_start As Integer = CInt(point_DiagramCenter.Y + (IntDistr(0, 0) / MBCP * CandelaMultiplier * bigRadius))
 
-            Dim pngraphes1 As Pen = New Pen(Set_PenColor_Under_Rotation)
+            Dim penRotation As Pen = New Pen(Set_PenColor_Under_Rotation)
             ' The row indices are read once. An index outside IntDistr's first dimension, such as
             ' the default −1, throws on the first point and is reported by createPolarDiagram.
             Dim Plane1_for_Rotation As Integer = Set_Horizontal_HalfPlane1_For_Rotation_Diagram
             Dim Plane2_for_Rotation As Integer = Set_Horizontal_HalfPlane2_For_Rotation_Diagram
             Dim SizeList As Integer = VerticalAngles.Length - 1
             Dim SampleRate As Integer = 1
-            pngraphes1.Width = 10
+            penRotation.Width = 10
 
 
             ' Sized straight from SizeList, since SampleRate is 1 and each vertical angle fills
@@ -1498,7 +1498,7 @@ Public Class PolarDiagram
 
                 End Select
             Next
-            gr.DrawLines(pngraphes1, arrayOfPoints)
+            gr.DrawLines(penRotation, arrayOfPoints)
             ' The array is replaced before the second plane, so none of the first plane's points
             ' carry over.
             arrayOfPoints = New Point(SizeList) {}
@@ -1514,7 +1514,7 @@ Public Class PolarDiagram
 
                 End Select
             Next
-            gr.DrawLines(pngraphes1, arrayOfPoints)
+            gr.DrawLines(penRotation, arrayOfPoints)
 
         End Sub
         ''' <summary>
@@ -1539,25 +1539,25 @@ Public Class PolarDiagram
 
 
             'pen under Rotation
-            Dim pngraphes1 As Pen = New Pen(Set_PenColor_Under_Rotation)
+            Dim penRotation As Pen = New Pen(Set_PenColor_Under_Rotation)
             ' The same row indices as drawAnimatedPolarCurve, so the legend names the planes
             ' actually drawn.
             Dim Plane1_for_Rotation As Integer = Set_Horizontal_HalfPlane1_For_Rotation_Diagram
             Dim Plane2_for_Rotation As Integer = Set_Horizontal_HalfPlane2_For_Rotation_Diagram
 
             'pen for C0_C180
-            Dim pngraphes2 As Pen = New Pen(Set_PenColor_For_C0_C180)
+            Dim penC0C180 As Pen = New Pen(Set_PenColor_For_C0_C180)
             'pen for C90_C270
-            Dim pngraphes3 As Pen = New Pen(Set_PenColor_For_C90_C270)
+            Dim penC90C270 As Pen = New Pen(Set_PenColor_For_C90_C270)
 
             'Diagram
             Dim diagramBorderPen As Pen = New Pen(Set_Diagram_BorderLines_Color, 1)
 
             ' These pens copy the curve pens' width and dash pattern, so each legend key looks
             ' like its curve.
-            pngraphes2.Width = 10
-            pngraphes3.Width = 10
-            pngraphes3.DashPattern = New Single() {3.0F, 3.0F}
+            penC0C180.Width = 10
+            penC90C270.Width = 10
+            penC90C270.DashPattern = New Single() {3.0F, 3.0F}
 
             ' Top band (0, 0, 3000, 250), left band (0, 0, 250, 3250) and right band (2750, 0,
             ' 250, 3250) frame the square from 250 to 2750.
@@ -1653,7 +1653,7 @@ Public Class PolarDiagram
                     ' since both halves share it.
                     informationString = "C" + HorizontalAngles(Plane1_for_Rotation).ToString + "-" + HorizontalAngles(Plane2_for_Rotation).ToString
                     gr.DrawString(informationString, Set_InformationsFontFamily, New SolidBrush(Set_InformationsColor), New PointF(500, size_PictureHeight - 300))
-                    gr.DrawLine(pngraphes1, 950, size_PictureHeight - 275, 1300, size_PictureHeight - 275)
+                    gr.DrawLine(penRotation, 950, size_PictureHeight - 275, 1300, size_PictureHeight - 275)
                     ' The second plane is drawn left of the axis, so its label goes into the
                     ' bottom-left corner of the square at x = 300, 50 px above the bottom edge.
                     informationString = "C" + HorizontalAngles(Plane2_for_Rotation).ToString
@@ -1677,9 +1677,9 @@ Public Class PolarDiagram
                 Else
 
                     gr.DrawString("C0-180", Set_InformationsFontFamily, New SolidBrush(Set_InformationsColor), New PointF(500, size_PictureHeight - 300))
-                    gr.DrawLine(pngraphes2, 950, size_PictureHeight - 275, 1300, size_PictureHeight - 275)
+                    gr.DrawLine(penC0C180, 950, size_PictureHeight - 275, 1300, size_PictureHeight - 275)
                     gr.DrawString("C90-270", Set_InformationsFontFamily, New SolidBrush(Set_InformationsColor), New PointF(500, size_PictureHeight - 200))
-                    gr.DrawLine(pngraphes3, 950, size_PictureHeight - 175, 1300, size_PictureHeight - 175)
+                    gr.DrawLine(penC90C270, 950, size_PictureHeight - 175, 1300, size_PictureHeight - 175)
                 End If
             End If
 
