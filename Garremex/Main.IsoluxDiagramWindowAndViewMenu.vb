@@ -277,18 +277,12 @@ Partial Public Class Main
     ''' </summary>
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-            setMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             Normalize_WindowForm()
         Else
-            setMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
-    End Sub
-
-    Private Sub setMaximazePanelIcon(iconPath As String)
-        Dim oldImage As Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = Image.FromFile(iconPath)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Function set_mainWindowSize_height()
@@ -425,9 +419,9 @@ Partial Public Class Main
             '--->Else - the simple use case - change the icon of the maximize button to the maximize icon.
 
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                setMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                setMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
             MoveForm()
         End If
@@ -449,9 +443,9 @@ Partial Public Class Main
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                setMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                setMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If

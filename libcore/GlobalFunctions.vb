@@ -901,6 +901,16 @@ Public Class GlobalFunctions
 
 
     ''' <summary>
+    ''' Loads an image file as the control's BackgroundImage and disposes the image it replaces,
+    ''' as the window chrome does on every maximise-button swap.
+    ''' </summary>
+    Public Shared Sub replaceBackgroundImage(target As Control, path As String)
+        Dim oldImage As Image = target.BackgroundImage
+        target.BackgroundImage = Image.FromFile(path)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+    End Sub
+
+    ''' <summary>
     ''' Colour conversions; convertHexToRGB and convertRGBtoHex form the pair that StringOperations
     ''' uses to store colours as text.
     ''' </summary>

@@ -254,14 +254,14 @@ Public Class BeamAnglesForm
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
             'If window form use all the screen
             If Me.Top <> 0 Or Me.Left <> 0 Then
-                SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
-            SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
     End Sub
@@ -366,19 +366,13 @@ Public Class BeamAnglesForm
 
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
 
             MoveForm()
         End If
-    End Sub
-
-    Private Sub SetMaximazePanelIcon(ByVal iconPath As String)
-        Dim oldImage As Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = Image.FromFile(iconPath)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     ''' <summary>
     ''' Moving over the caption clears any edge direction left over from the form surface, and that
@@ -395,9 +389,9 @@ Public Class BeamAnglesForm
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazePanelIcon(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazePanelIcon(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If

@@ -112,17 +112,11 @@ Public Class Comparation_FORM
             Me.Bounds = New Rectangle(WorkingArea.Left + (WorkingArea.Width - WindowSize_Width) \ 2,
                                       WorkingArea.Top + (WorkingArea.Height - WindowSize_Height) \ 2,
                                       WindowSize_Width, WindowSize_Height)
-            SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
         Else
             Me.Bounds = WorkingArea
-            SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
         End If
-    End Sub
-
-    Private Sub SetMaximazeImage(path As String)
-        Dim oldImage As System.Drawing.Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(path)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     Private Sub minimizePanel_MouseEnter(sender As Object, e As EventArgs) Handles minimizePanel.MouseEnter

@@ -237,22 +237,17 @@ Public Class IntensityTableForm
             ' Full size but not at the origin: Maximize_WindowForm runs again to move the window
             ' to 0,0. Only full size placed at the origin leads to Normalize_WindowForm.
             If Me.Top <> 0 Or Me.Left <> 0 Then
-                SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, Me.ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, Me.ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
             ' Any other size, including a size set by dragging, goes straight to full screen.
-            SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, Me.ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
-    End Sub
-    Private Sub SetMaximazeIcon(path As String)
-        Dim oldImage As System.Drawing.Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = System.Drawing.Image.FromFile(path)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
     Private Sub Normalize_WindowForm()
 
@@ -359,9 +354,9 @@ Public Class IntensityTableForm
         If e.Button = MouseButtons.Left And WindowState <> FormWindowState.Maximized Then
             'Wenn das Fenster maximiert ist
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, Me.ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, Me.ControlPanel_MaximazePanel_Icon)
             End If
             MoveForm()
         End If
@@ -380,9 +375,9 @@ Public Class IntensityTableForm
         If e.Button = MouseButtons.Left And WindowState <> FormWindowState.Maximized Then
 
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeIcon(Me.ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, Me.ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazeIcon(Me.ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, Me.ControlPanel_MaximazePanel_Icon)
             End If
             ' Uses the direction last stored by Form1_MouseMove. With None, ResizeForm sends
             ' nothing.

@@ -175,22 +175,16 @@ Public Class IsoluxDiagram_FORM
             If Me.Top <> 0 Or Me.Left <> 0 Then
                 ' The icon is swapped before the resize so that it shows the action the next click
                 ' will take.
-                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
                 Exit Sub
             End If
-            SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             Normalize_WindowForm()
             Exit Sub
         End If
-        SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+        libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
         Maximize_WindowForm()
-    End Sub
-
-    Private Sub SetMaximazeImage(path As String)
-        Dim oldImage As Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = Image.FromFile(path)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -290,9 +284,9 @@ Public Class IsoluxDiagram_FORM
     Private Sub pnlCaption_MouseDown(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseDown, lbl_Title.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
             MoveForm()
         End If
@@ -314,9 +308,9 @@ Public Class IsoluxDiagram_FORM
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
                 Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
             ' When resizeDir is None, ResizeForm does nothing, so a plain click on the form
             ' background only refreshes the maximise icon.

@@ -235,17 +235,17 @@ Public Class LuminanceTable_FORM
             ' Maximize_WindowForm moves it back to (0,0). Otherwise the click restores the normal
             ' size.
             If Me.Top <> 0 Or Me.Left <> 0 Then
-                Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
                 Call Maximize_WindowForm()
             Else
-                Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
                 Call Normalize_WindowForm()
 
             End If
         Else
             ' Any other size, including a user-resized window, is treated as normal, so the click
             ' maximises.
-            Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Call Maximize_WindowForm()
         End If
       
@@ -353,9 +353,9 @@ Public Class LuminanceTable_FORM
         ' state is still Normal, so the caption can still be dragged.
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
             Call MoveForm()
         End If
@@ -366,12 +366,6 @@ Public Class LuminanceTable_FORM
         resizeDir = 0
     End Sub
 
-    Private Sub Set_MaximazePanel_Image(path As String)
-        Dim oldImage As Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = Image.FromFile(path)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
-    End Sub
-
 
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
 
@@ -380,9 +374,9 @@ Public Class LuminanceTable_FORM
         ' caption.
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                Call Set_MaximazePanel_Image(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_NormalizePanel_Icon)
             Else
-                Call Set_MaximazePanel_Image(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, ControlPanel_MaximazePanel_Icon)
             End If
 
             ' Uses the zone set by the last MouseMove. If the pointer is not near an edge, the

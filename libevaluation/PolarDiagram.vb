@@ -165,16 +165,16 @@ Public Class PolarDiagram
            Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
 
             If Me.Top <> 0 Or Me.Left <> 0 Then
-                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(pnl_MaximazeWindow, ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
 
             Else
-                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(pnl_MaximazeWindow, ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
 
         Else
-            SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(pnl_MaximazeWindow, ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
 
@@ -286,20 +286,14 @@ Public Class PolarDiagram
         If e.Button = MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
            Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(pnl_MaximazeWindow, ControlPanel_NormalizePanel_Icon)
 
             Else
-                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(pnl_MaximazeWindow, ControlPanel_MaximazePanel_Icon)
             End If
 
             MoveForm()
         End If
-    End Sub
-
-    Private Sub SetMaximazeImage(path As String)
-        Dim oldImage As Image = pnl_MaximazeWindow.BackgroundImage
-        pnl_MaximazeWindow.BackgroundImage = Image.FromFile(path)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -318,10 +312,10 @@ Public Class PolarDiagram
         If e.Button = MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And
            Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeImage(ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(pnl_MaximazeWindow, ControlPanel_NormalizePanel_Icon)
 
             Else
-                SetMaximazeImage(ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(pnl_MaximazeWindow, ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If

@@ -211,22 +211,16 @@ Public Class ZonalLumensTable
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
             If Me.Top <> 0 Or Me.Left <> 0 Then
-                SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, GlobalVariables.ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, GlobalVariables.ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
-            SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, GlobalVariables.ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
-    End Sub
-
-    Private Sub SetMaximazeImage(ByVal path As String)
-        Dim oldImage As Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = Image.FromFile(path)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -325,9 +319,9 @@ Public Class ZonalLumensTable
     Private Sub pnlCaption_MouseDown(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseDown, lblTitle.MouseDown
         If e.Button() = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, GlobalVariables.ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, GlobalVariables.ControlPanel_MaximazePanel_Icon)
             End If
             MoveForm()
         End If
@@ -347,9 +341,9 @@ Public Class ZonalLumensTable
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
         If e.Button() = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                SetMaximazeImage(GlobalVariables.ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, GlobalVariables.ControlPanel_NormalizePanel_Icon)
             Else
-                SetMaximazeImage(GlobalVariables.ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, GlobalVariables.ControlPanel_MaximazePanel_Icon)
             End If
             ResizeForm(resizeDir)
         End If

@@ -548,14 +548,14 @@ Public Class _3DPlotter_FORM
     Private Sub maximazePanel_Click(sender As Object, e As EventArgs) Handles maximazePanel.Click
         If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
             If Me.Top <> 0 Or Me.Left <> 0 Then
-                set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, _ControlPanel_NormalizePanel_Icon)
                 Maximize_WindowForm()
             Else
-                set_maximazePanel_Image(_ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, _ControlPanel_MaximazePanel_Icon)
                 Normalize_WindowForm()
             End If
         Else
-            set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
+            libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, _ControlPanel_NormalizePanel_Icon)
             Maximize_WindowForm()
         End If
     End Sub
@@ -663,19 +663,13 @@ Public Class _3DPlotter_FORM
     Private Sub pnlCaption_MouseDown(sender As Object, e As MouseEventArgs) Handles pnlCaption.MouseDown, lbl_Title.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, _ControlPanel_NormalizePanel_Icon)
             Else
-                set_maximazePanel_Image(_ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, _ControlPanel_MaximazePanel_Icon)
             End If
             MoveForm()
         End If
 
-    End Sub
-
-    Private Sub set_maximazePanel_Image(ByVal path As String)
-        Dim oldImage As Image = maximazePanel.BackgroundImage
-        maximazePanel.BackgroundImage = Image.FromFile(path)
-        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     ''' <summary>
@@ -695,9 +689,9 @@ Public Class _3DPlotter_FORM
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             If Me.Height = Screen.PrimaryScreen.WorkingArea.Height And Me.Width = Screen.PrimaryScreen.WorkingArea.Width Then
-                set_maximazePanel_Image(_ControlPanel_NormalizePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, _ControlPanel_NormalizePanel_Icon)
             Else
-                set_maximazePanel_Image(_ControlPanel_MaximazePanel_Icon)
+                libcore.GlobalFunctions.replaceBackgroundImage(maximazePanel, _ControlPanel_MaximazePanel_Icon)
             End If
 
             ResizeForm(resizeDir)
