@@ -405,11 +405,11 @@ Partial Public Class Main
                 .tb_TrackH.Maximum = libcore.GlobalVariables.Symmetrized_H.Length - 1
                 .tb_TrackH.Value = 0
                 .tb_TrackH.Enabled = True
-                .cbx_ShowUserDefinedHalfPlanes.Checked = False
-                ' With the flag set, clearing the items and setting SelectedIndex below do not
-                ' each start a load-render-restore cycle through
+                ' With the flag set, unchecking the box, clearing the items and setting
+                ' SelectedIndex below do not each start a load-render-restore cycle through
                 ' changePolarDiagramSelectedIntDistrPlane.
                 _isPolarDiagramSelectedFileChanged = True
+                .cbx_ShowUserDefinedHalfPlanes.Checked = False
                 .cbx_DiagramLeftSide.Items.Clear()
                 .cbx_DiagramRightSide.Items.Clear()
 

@@ -12,9 +12,9 @@ Imports Xunit
 Public Class LampEvaluationTests
 
     ''' <summary>Loads the settings as the splash screen does before Main, then opens the file.</summary>
-    Private Shared Function Open(file As String) As Garremex.Main
+    Private Shared Function Open(ParamArray files As String()) As Garremex.Main
         Garremex.DefaultControls.LoadProperties.LoadAppAllProperties()
-        Return MainWithFiles(file)
+        Return MainWithFiles(files)
     End Function
 
     ''' <summary>
@@ -182,7 +182,7 @@ Public Class LampEvaluationTests
 
     <Fact>
     Public Sub PolarDiagramIsDrawnAndExportedAsImage()
-        Dim main = Open("cosine.ldt")
+        Dim main = Open("cosine.ldt", "tools.ldt")
         ' Under the test host the colour settings read back empty (transparent), so the
         ' diagram starts from the default colours that Options › Restore sets.
         Garremex.DefaultControls.RestoreProperties.Restore_PolarDiagram_Properties()
@@ -191,6 +191,10 @@ Public Class LampEvaluationTests
             Assert.NotNull(main.form_AdvancedPolarDiagram.pbx_PolarDiagram.Image)
             Dim png = SaveAs(AddressOf main.form_AdvancedPolarDiagram.tsmi_Export.PerformClick, ".png")
             Assert.True(HasDrawing(png))
+            ' Another file picked with user-defined half planes on lists that file's C-planes.
+            main.form_AdvancedPolarDiagram.cbx_ShowUserDefinedHalfPlanes.Checked = True
+            main.form_AdvancedPolarDiagram.cbx_FileSelector.SelectedItem = "tools.ldt"
+            Assert.Equal(5, main.form_AdvancedPolarDiagram.cbx_DiagramLeftSide.Items.Count)
         Finally
             main.Close()
         End Try
