@@ -70,9 +70,9 @@ Partial Public Class Main
         TempFilePath = getTempFilePath()
         TempFileFolder = getTempFileFolder()
 
-        ' Writes the current content as the next temp version and marks the row at
-        ' currentLoadedFileIndex as unsaved.
-        saveModificationIntoTempFile(currentLoadedFileIndex)
+        ' Writes the current content as the new row's next temp version and marks that row as
+        ' unsaved.
+        saveModificationIntoTempFile(_rowIndex)
 
     End Sub
 

@@ -184,6 +184,9 @@ Public Class FilesTests
             TestSupport.CallPrivate(main, "openFileWithShowingChanges", 0)
             Assert.EndsWith("_V1.tmp", libcore.GlobalVariables.TempFilePath)
             Assert.Equal(shown, libcore.GlobalVariables.Symmetrized_IntDistrTable)
+            ' A new file gets its own first temp version and the unsaved mark.
+            main.create_new_file("new.ldt")
+            Assert.Equal("1 1 1", list.Rows(1).Cells(3).Value & " " & list.Rows(1).Cells(4).Value & " " & list.Rows(1).Cells(6).Value)
         Finally
             main.Close()
         End Try
