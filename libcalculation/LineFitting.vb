@@ -16,10 +16,10 @@ Public Class LineFitting
         Private Const HALF_PI As Double = 1.5707963267948966
         Private Const MAX_ITERATIONS As Integer = 50
         ''' <summary>
-        ''' Being the Integer 0, this makes has_converged accept only corrections that are exactly
-        ''' zero; otherwise the loop ends through MAX_ITERATIONS.
+        ''' has_converged ends the loop once no correction is larger than this; otherwise the loop
+        ''' ends through MAX_ITERATIONS.
         ''' </summary>
-        Private Const CONVERGENCE_CRITERIA As Integer = 0
+        Private Const CONVERGENCE_CRITERIA As Double = 0.000000001
         ''' <summary>
         ''' m_provisionals holds x0, y0, a, b and theta as a 5×1 column. m_design holds one row of
         ''' derivatives per point, m_l the per-point misclosures, and m_qweight a diagonal weight
