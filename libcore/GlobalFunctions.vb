@@ -393,8 +393,6 @@ Public Class GlobalFunctions
 
         If (SaveFileDialog.ShowDialog() = DialogResult.OK) Then
 
-
-            glcontrol.DrawToBitmap(B_, glcontrol.ClientRectangle)
             ' As in ExportPictureBox, Path.Combine yields the dialog's full path unchanged.
             picturebox_filename = System.IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, SaveFileDialog.FileName)
             Try
